@@ -1,0 +1,3 @@
+Friend Class FrmReporte
+
+End Class
