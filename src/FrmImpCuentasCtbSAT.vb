@@ -260,7 +260,8 @@ Public Class frmImpCuentasCtbSAT
             ' All inserts share this transaction. It must be committed or rolled back below, and
             ' is cleared afterwards so it is not reused.
             Transa = Glb_cnnServer.BeginTransaction
-            Do While Fila < Grid.Rows.Count - 1
+            Fila = 0
+            Do While Fila < Grid.Rows.Count
                 ' Trim strips the display indentation added while loading, so accounts and names
                 ' are stored without leading spaces.
                 Nivel = Trim(Grid.Rows(Fila).Cells("ColNivel").Value.ToString)

@@ -62,6 +62,7 @@ L0:
         pubRellenarCboSucursales(Cbo_id_Sucursal, False, Glb_TipoSucursales_Contabilidad)
 
         CrearDtDetallePoliza()
+        txtSeriePoliza.Text = Trim(pubTraerSeriePoliza("ALMACEN", "TRASPASOS"))
         Cmd_GrabarPoliza.Enabled = False
 
         ' These strings are parsed with the current culture as day/month/year. In June the range

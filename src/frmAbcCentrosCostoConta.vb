@@ -288,7 +288,7 @@ L0:
         Cursor = Cursors.Default
         ' This blank row is always appended, so after a refresh the grid holds at least one row
         ' even when nothing matched.
-        Grid.Rows.Add("", "", "", "", "", "", "") 'agregamos una fila vacia con el proposito de que se vea la ultima actualizacion
+        Grid.Rows.Add("", "", "", "", "", "") 'agregamos una fila vacia con el proposito de que se vea la ultima actualizacion
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
         ' The count excludes the blank row.
         Me.Text = My.Application.Info.ProductName + " (" & conta & ") Centros de Costo de Contabilidad Encontrados "

@@ -1234,8 +1234,8 @@ MError:
 
                         'validamos u modificamos la afectabilidad de la cuentaPadre
 
-                        AfecCtaAnt()
                         drdTmp.Close()
+                        AfecCtaAnt()
                         drdTmp = Nothing
 
                         'validamos que no este repetida la cuenta de nivel superior

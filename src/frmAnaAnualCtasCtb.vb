@@ -128,7 +128,7 @@ Public Class frmAnaAnualCtasCtb
     End Function
 
     Private Sub cmdRefrescar_Click(sender As Object, e As EventArgs) Handles cmdRefrescar.Click
-
+        RellenaGrid()
     End Sub
 
 End Class

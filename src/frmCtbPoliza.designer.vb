@@ -1051,7 +1051,7 @@ Partial Class frmCtbPoliza
         '
         COLRENGLON.Frozen = True
         Me.COLRENGLON.HeaderText = "Ren"
-        Me.COLRENGLON.Name = "COLRENGLON"
+        Me.COLRENGLON.Name = "ColRenglon"
         Me.COLRENGLON.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.COLRENGLON.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         Me.COLRENGLON.Width = 32

@@ -58,10 +58,6 @@ Partial Public Class frmCtbPoliza
     ''' </summary>
     Dim DebeAnt As Decimal
     Dim HaberAnt As Decimal
-    Dim NumDebe As Integer
-    Dim NumHaber As Integer
-    Dim TotHaber As Decimal
-    Dim NumAsientos As Integer
 
     ''' <summary>
     ''' A SqlTransaction keeps its connection tied up until it is committed or rolled back. As a

@@ -197,7 +197,7 @@ Public Class frmCuentasCtbCodigoSAT
         ' The trailing yellow row is a blank end marker. Saving, lookups and the edit and refresh
         ' checks all count it and skip it, so any change to it has to be made in all those places
         ' too.
-        Me.Grid.Rows.Add("", "", "", "", "", "", "", "", "", "", "", "", "")
+        Me.Grid.Rows.Add("", "", "", "", "", "", "")
         Me.Grid.Rows(Me.Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
 
         Exit Sub

@@ -25,7 +25,7 @@ Public Class frmPolizasPendientes
         Grid.Columns("ColFecha").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColFechaCap").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColRenglones").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Grid.Columns("Coldebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Grid.Columns("ColDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColDescuadre").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColFum").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -195,7 +195,7 @@ L0:
                       FormatNumber(TotalDebe, 2),
                       FormatNumber(TotalHaber, 2),
                       FormatNumber(TotalHaber - TotalDebe, 2),
-                      "", "", "", "")
+                      "", "", "")
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
         XRs.Close()
         XRs = Nothing

@@ -119,8 +119,7 @@ L0:
                 Trim(Rs!concepto),
                 Trim(Rs!referencia),
                  Trim(Rs!Sublibro),
-                  Trim(Rs!NomSublibro),
-                Trim(Rs!autonumsuc))
+                  Trim(Rs!NomSublibro))
 
                 ' A line with a nonzero debit counts as a debit line; every other line, including
                 ' one with both amounts zero, counts as a credit line.

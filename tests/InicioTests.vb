@@ -1,0 +1,55 @@
+Imports elraVia
+
+'The program's start: login against Gob_Usuarios, the side menu built from the profile's rows and the company switch.
+<TestFixture>
+Public Class InicioTests
+
+    Private ReadOnly Property Login As frmLogin
+        Get
+            Return Global.elraVia.My.MyProject.Forms.frmLogin
+        End Get
+    End Property
+
+    Private ReadOnly Property Principal As MdiPrincipal
+        Get
+            Return Global.elraVia.My.MyProject.Forms.MdiPrincipal
+        End Get
+    End Property
+
+    <SetUp>
+    Public Sub Iniciar()
+        Dialogos.Iniciar()
+        Glb_Usuario = ""
+    End Sub
+
+    Private Sub Entrar(Usuario As String, Password As String)
+        Login.Show()
+        Login.TxtUsuario.Text = Usuario
+        Login.TxtPassword.Text = Password
+        Login.CmdAceptar.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    <Test>
+    Public Sub ElUsuarioEntraYVeElMenuDeSuPerfil()
+        Entrar("ADMIN", "admin")
+        Assert.That(Glb_Usuario, [Is].EqualTo("ADMIN"))
+        Assert.That(Principal.Visible, [Is].True)
+        Dim Grupos() As String = {"panelGeneralSubMenu", "panelOperacionesSubMenu", "panelReportesSubMenu",
+                                  "panelUtileriasSubMenu", "panelContaSubMenu", "panelEdosFinancieros"}
+        Dim Paneles = Grupos.Select(Function(n) Principal.Controls.Find(n, True).Single()).ToList()
+        Assert.That(Paneles.Sum(Function(p) p.Controls.OfType(Of Button).Count()), [Is].EqualTo(Glb_dtAccesos_Perfil.Rows.Count))
+        Assert.That(Paneles(0).Controls.ContainsKey("frmAbcCuentasContables"), [Is].True)
+        Assert.That(Paneles(5).Controls.ContainsKey("FrmRptEEFF"), [Is].True)
+        Assert.That(Principal.CboEmpresas.Text, [Is].EqualTo("01"))
+        Assert.That(GLb_NombreEmpresa, [Is].EqualTo("EMPRESA DEMO"))
+    End Sub
+
+    <Test>
+    Public Sub UnaContraseñaEquivocadaSeRechaza()
+        Entrar("ADMIN", "otra")
+        Assert.That(Glb_Usuario, [Is].EqualTo(""))
+        Assert.That(Dialogos.Mensajes.Any(Function(m) m.Contains("incorrectos")), [Is].True)
+    End Sub
+
+End Class

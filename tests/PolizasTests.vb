@@ -1,0 +1,203 @@
+Imports System.Reflection
+Imports System.Data.SqlClient
+Imports elraVia
+
+'What the journal-entry tests share: the session, the database rows they put in and the screens'
+'private buttons and handlers.
+Public MustInherit Class PolizasBase
+
+    Protected Shared Sub Preparar()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Dialogos.Iniciar()
+        If Glb_Usuario = "" Then
+            Dim Login As frmLogin = Global.elraVia.My.MyProject.Forms.frmLogin
+            Login.Show()
+            Login.TxtUsuario.Text = "ADMIN"
+            Login.TxtPassword.Text = "admin"
+            Login.CmdAceptar.PerformClick()
+            Application.DoEvents()
+        End If
+        Dialogos.Respuesta = MsgBoxResult.Yes
+    End Sub
+
+    Protected Shared Sub Sql(ByVal Texto As String, ByVal ParamArray Pares() As Object)
+        Dim Cmd As New SqlCommand(Texto, Glb_cnnServer)
+        For i As Integer = 0 To Pares.Length - 2 Step 2
+            Cmd.Parameters.AddWithValue(Pares(i), Pares(i + 1))
+        Next
+        Cmd.ExecuteNonQuery()
+    End Sub
+
+    Protected Shared Function Valor(ByVal Texto As String, ByVal ParamArray Pares() As Object) As Object
+        Dim Tabla As DataTable = TraeTabla(Texto, Pares)
+        Return If(Tabla.Rows.Count = 0, Nothing, Tabla.Rows(0)(0))
+    End Function
+
+    'Accounts (code, name) of company 01, postable except 9911, the parent of 991101.
+    Protected Shared Sub Cuentas(ByVal ParamArray Pares() As String)
+        For i As Integer = 0 To Pares.Length - 2 Step 2
+            Sql("Delete From CuentasCtb Where id_empresa = '01' And id_cuentactb = @C", "@C", Pares(i))
+            Sql("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, naturaleza, afectable) Values ('01', @C, @M, @N, @Nivel, 'DEUDORA', @A)",
+                "@C", Pares(i), "@M", Left(Pares(i), 4), "@N", Pares(i + 1), "@Nivel", If(Len(Pares(i)) > 4, 2, 1), "@A", If(Pares(i) = "9911", "NO", "SI"))
+        Next
+    End Sub
+
+    Protected Shared Sub Serie(ByVal Clave As String, Optional ByVal Modulo As String = "", Optional ByVal Concepto As String = "")
+        For Each Tabla As String In {"PolizasCapturaDet", "PolizasCaptura", "PolizasDet", "Polizas"}
+            Sql("Delete From " & Tabla & " Where id_empresa = '01' And serie = @S", "@S", Clave)
+        Next
+        Sql("Delete From Series Where id_empresa = '01' And serie = @S", "@S", Clave)
+        Sql("Insert Into Series (id_empresa, serie, nombre, estatus, folio, fechainicio, fechafin, modulo, concepto) Values ('01', @S, @S, 'ACTIVO', 0, @I, @F, @M, @C)",
+            "@S", Clave, "@I", #1/1/2030#, "@F", #12/31/2035#, "@M", Modulo, "@C", Concepto)
+    End Sub
+
+    Protected Shared Function Control(Of T)(ByVal Forma As Object, ByVal Nombre As String) As T
+        Return CType(Forma.GetType().GetProperty(Nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Forma), T)
+    End Function
+
+    'Runs a screen's private handler (sender and EventArgs when it takes them).
+    Protected Shared Sub Llama(ByVal Forma As Object, ByVal Metodo As String)
+        Dim M As MethodInfo = Forma.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).First(Function(x) x.Name = Metodo)
+        M.Invoke(Forma, If(M.GetParameters().Length = 2, New Object() {Forma, EventArgs.Empty}, Nothing))
+        Application.DoEvents()
+    End Sub
+
+    'A captured entry of series PTA with its lines (account, debit, credit), written through the program.
+    Protected Shared Function PolizaCapturada(ByVal Fecha As Date, ByVal ParamArray Lineas() As Object) As String
+        Dim Res() As String = CONTA_Insertar_Poliza_Captura({"01", "", Format(Fecha, "yyyy/MM/dd"), "PTA", "PRUEBA", "", "0", "0", "", "", "", ""})
+        For i As Integer = 0 To Lineas.Length - 3 Step 3
+            Sql("Insert Into PolizasCapturaDet (id_empresa, id_sucursal, fecha, serie, poliza, renglon, id_cuentactb, debe, haber) Values ('01', '001', @F, 'PTA', @P, @R, @C, @D, @H)",
+                "@F", Fecha, "@P", Res(0), "@R", i \ 3 + 1, "@C", Lineas(i), "@D", Lineas(i + 1), "@H", Lineas(i + 2))
+        Next
+        Return Res(0)
+    End Function
+
+End Class
+
+'Journal entries: capture with its lines, posting (balances), refusal of an unbalanced entry, copy,
+'un-posting and import from a workbook.
+<TestFixture>
+Public Class PolizasTests
+    Inherits PolizasBase
+
+    <SetUp>
+    Public Sub Iniciar()
+        Preparar()
+        Cuentas("9911", "CAJA", "991101", "CAJA GENERAL", "9941", "VENTAS PRUEBA")
+        Sql("Delete From CtbSaldos Where id_empresa = '01' And id_cuentactb Like '99%'")
+        Serie("PTA")
+    End Sub
+
+    Private Function Saldo(ByVal Cuenta As String, ByVal Mes As String) As Decimal
+        Return CDec(If(Valor("Select saldo_" & Mes & " From CtbSaldos Where id_empresa = '01' And id_sucursal = '001' And id_cuentactb = @C And ejercicio = 2031", "@C", Cuenta), 0D))
+    End Function
+
+    <Test>
+    Public Sub SeCapturaConDosRenglonesSeActualizaYSeConsulta()
+        Dim Poliza As New frmCtbPoliza
+        Poliza.TxtAccion.Text = "ALTA"
+        Poliza.Show()
+        Poliza.CmbSerie.Text = "PTA"
+        Poliza.DpFecha.Value = #3/10/2031#
+        Poliza.TxtConcepto.Text = "PRUEBA DE CAPTURA"
+        Llama(Poliza, "CmdAceptar_Click")
+        Dim Clave As String = Poliza.TxtPoliza.Text
+        Assert.That(Clave, [Is].EqualTo(FormaPoliza("01", "", "20310310", "PTA", "1", Nothing)))
+        For Each Linea In {({"991101", "150", "0"}), ({"9941", "0", "150"})}
+            Dim Det As New frmCtbPolizaDet
+            Det.TxtAccion.Text = "ALTA" : Det.TxtPoliza.Text = Clave : Det.TxtEmpresa.Text = "01" : Det.TxtSerie.Text = "PTA"
+            Det.TxtFolioPoliza.Text = "000001" : Det.DpFecha.Value = #3/10/2031#
+            Det.Show()
+            Det.TxtCuentaContable.Text = Linea(0) : Det.CboSucursal.Text = "001" : Det.TxtDebe.Text = Linea(1) : Det.txtHaber.Text = Linea(2)
+            Det.TxtConcepto.Text = "ASIENTO"
+            Llama(Det, "CmdAceptar_Click")
+            Det.Close()
+        Next
+        Poliza.Close()
+        Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P", "@P", Clave), [Is].EqualTo("AGREGAR"))
+
+        Dim Pendientes As New frmPolizasPendientes
+        Pendientes.Show()
+        Dim Fila As DataGridViewRow = Pendientes.Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ColPoliza").Value & "" = Clave)
+        Pendientes.Grid.CurrentCell = Fila.Cells("ColPoliza")
+        Llama(Pendientes, "BtnActualiza1Poliza")
+        Pendientes.Close()
+        Assert.That(Valor("Select estatus From Polizas Where poliza = @P", "@P", Clave), [Is].EqualTo("ACTUALIZADA"))
+        Assert.That(Valor("Select count(*) From PolizasCaptura Where poliza = @P", "@P", Clave), [Is].EqualTo(0))
+        Assert.That({Saldo("9911", "mar"), Saldo("991101", "dic"), Saldo("9941", "mar"), Saldo("9911", "feb")}, [Is].EqualTo({150D, 150D, -150D, 0D}))
+
+        Dim Ver As New frmVerPoliza
+        Ver.Txt_Poliza.Text = Clave
+        Ver.Show()
+        Assert.That(Ver.Grid.Rows.Count, [Is].EqualTo(3))
+        Assert.That(Ver.Grid.Rows(0).Cells("ColCuenta").Value, [Is].EqualTo("991101"))
+        Ver.Close()
+    End Sub
+
+    <Test>
+    Public Sub UnaPolizaDescuadradaNoSeActualiza()
+        Dim Clave As String = PolizaCapturada(#3/11/2031#, "991101", 100D, 0D, "9941", 0D, 90D)
+        Assert.That(SP_ActualizaPoliza("01", Clave), [Is].False)
+        Assert.That(Valor("Select count(*) From Polizas Where poliza = @P", "@P", Clave), [Is].EqualTo(0))
+        Assert.That(Dialogos.Mensajes.Any(Function(m) m.Contains("descuadrada")), [Is].True)
+        Assert.That(Saldo("991101", "mar"), [Is].EqualTo(0D))
+    End Sub
+
+    <Test>
+    Public Sub SeCopiaYSeDesactualizaUnaPolizaActualizada()
+        Dim Clave As String = PolizaCapturada(#4/5/2031#, "991101", 80D, 0D, "9941", 0D, 80D)
+        Assert.That(SP_ActualizaPoliza("01", Clave), [Is].True)
+        Dim Copiar As New frmCtbCopiarPoliza
+        Copiar.Show()
+        Dim Origen = Sub()
+                         Copiar.CboSerie0.Text = "PTA" : Copiar.TxtNumero0.Text = "000001" : Copiar.DpFecha0.Value = #4/5/2031#
+                         Llama(Copiar, "DpFecha0_LostFocus")
+                     End Sub
+        Origen()
+        Copiar.ChkCopiar.Checked = True
+        Copiar.txtConcepto1.Text = "COPIA DE PRUEBA"
+        Copiar.DpFecha1.Value = #4/20/2031#
+        Llama(Copiar, "CmdAceptar_Click")
+        Dim Copia As String = FormaPoliza("01", "", "20310420", "PTA", "2", Nothing)
+        Assert.That(Valor("Select concepto From PolizasCaptura Where poliza = @P", "@P", Copia), [Is].EqualTo("COPIA DE PRUEBA"))
+        Assert.That(Valor("Select count(*) From PolizasCapturaDet Where poliza = @P", "@P", Copia), [Is].EqualTo(2))
+
+        Copiar.ChkDesactualizar.Checked = True
+        Origen()
+        Llama(Copiar, "CmdAceptar_Click")
+        Copiar.Close()
+        Assert.That(Valor("Select count(*) From Polizas Where poliza = @P", "@P", Clave), [Is].EqualTo(0))
+        Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P", "@P", Clave), [Is].EqualTo("AGREGAR"))
+        Assert.That(Saldo("991101", "abr"), [Is].EqualTo(0D))
+    End Sub
+
+    <Test>
+    Public Sub SeImportanLosAsientosDeUnLibroDeExcel()
+        Dim Clave As String = PolizaCapturada(#5/6/2031#)
+        Dim Libro As String = IO.Path.Combine(IO.Path.GetTempPath(), "poliza_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using Paquete As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(Libro))
+            Dim Hoja = Paquete.Workbook.Worksheets.Add("Poliza")
+            Dim Filas(,) As Object = {{"Cuenta", "Sucursal", "Nombre", "Debe", "Haber", "Concepto", "Referencia", "Sublibro", "Nombre"},
+                                      {"991101", "001", "", 250, 0, "IMPORTADO", "R1", "", ""},
+                                      {"9941", "001", "", 0, 250, "IMPORTADO", "R1", "", ""}}
+            For r As Integer = 0 To 2
+                For c As Integer = 0 To 8
+                    Hoja.Cells(r + 1, c + 1).Value = Filas(r, c)
+                Next
+            Next
+            Paquete.Save()
+        End Using
+        Dim Poliza As New frmCtbPoliza
+        Poliza.TxtAccion.Text = "MODIFICA" : Poliza.CmbEmpresa.Text = "01" : Poliza.TxtPoliza.Text = Clave
+        Poliza.Show()
+        Poliza.GetType().GetMethod("ImportExcellToDataGridView", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Poliza, {Libro})
+        Assert.That(Poliza.Grid.Rows.Count, [Is].EqualTo(2))
+        Assert.That(CDec(Poliza.TxtDescuadre.Text), [Is].EqualTo(0D))
+        Assert.That(CONTA_SP_ImportarPolizaCaptura("01", "", Glb_Usuario, Clave, Poliza.Grid), [Is].True)
+        Poliza.Close()
+        Assert.That(Valor("Select count(*) From PolizasCapturaDet Where poliza = @P And concepto = 'IMPORTADO'", "@P", Clave), [Is].EqualTo(2))
+        Assert.That(Valor("Select nomcuenta From PolizasCapturaDet Where poliza = @P And renglon = 1", "@P", Clave), [Is].EqualTo("CAJA GENERAL"))
+        Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P", "@P", Clave), [Is].EqualTo("AGREGAR"))
+    End Sub
+
+End Class
