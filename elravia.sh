@@ -5,6 +5,9 @@ set -euo pipefail
 cd "$(dirname "$0")"
 export LANG=es_MX.UTF-8
 bash stubs/SqlServer/start.sh
+# The web hosts the code names (updates, reports pages) answer from stubs/WebServer through the proxy in app.config.
+dotnet build stubs/WebServer/WebServer.vbproj -c Release -nologo -v q
+(dotnet stubs/WebServer/bin/Release/net10.0/WebServer.dll 8088 stubs/WebServer/files > /tmp/elravia-web.log 2>&1 &)
 dotnet build src/elraVia.vbproj -c Release -nologo -v q
 cd src/bin/Release
 export MONO_IOMAP=all

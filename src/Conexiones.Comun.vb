@@ -480,15 +480,12 @@ Partial Public Module Conexiones
 
     'A small "loading" window; the screens run it on a thread of its own and abort the thread when
     'the work is done.
+    'Runs on its own thread while a screen works, until the screen aborts it. The box itself is not drawn
+    'from this thread: Mono's Windows Forms has one UI thread, and a second message loop closes the program's forms.
     Public Sub MostrarBoxLoading()
-        Dim Caja As New Form With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .StartPosition = FormStartPosition.CenterScreen,
-                                   .Size = New Size(260, 80), .Text = My.Application.Info.ProductName, .TopMost = True, .ShowInTaskbar = False}
-        Caja.Controls.Add(New Label With {.Text = "Procesando, espere por favor ...", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter})
         Try
-            Application.Run(Caja)
+            Threading.Thread.Sleep(Threading.Timeout.Infinite)
         Catch ex As Threading.ThreadAbortException
-        Finally
-            Caja.Dispose()
         End Try
     End Sub
 

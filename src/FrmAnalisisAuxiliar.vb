@@ -28,7 +28,7 @@ Public Class FrmAnalisisAuxiliar
 
         Grid.Columns("ColVerPoliza").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColFecha").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Grid.Columns("ColAutoNumSuc").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid.Columns("ColAutonumSuc").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
         Grid.Columns("ColDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -356,7 +356,7 @@ L0:
         If TotalNeto > 0 Then
             Grid.Rows(Grid.Rows.Count - 1).Cells("ColDebe").Value = FormatNumber(TotalNeto, 2)
         Else
-            Grid.Rows(Grid.Rows.Count - 1).Cells("Colhaber").Value = FormatNumber(TotalNeto, 2)
+            Grid.Rows(Grid.Rows.Count - 1).Cells("ColHaber").Value = FormatNumber(TotalNeto, 2)
         End If
         ' The TOTAL row is second to last, directly above the net row.
         Grid.Rows(Grid.Rows.Count - 2).Cells("ColDebe").Value = FormatNumber(DebeTotal, 2)

@@ -451,7 +451,7 @@ MError:
             Cursor = Cursors.WaitCursor
             Try
                 ' EPPlus needs a license context set before the first ExcelPackage is created.
-                ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial
+                ' ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial (EPPlus 5+ only; 4.5.3.3 needs no licence declaration)
 
                 ' cols and titulos must stay the same length and order. Neteo sugerido is left out
                 ' of the export.

@@ -318,7 +318,7 @@ Err_Llena:
         FRep.Show()
     End Sub
 
-    Private Sub cmdReporteGarnozo_Click(sender As Object, e As EventArgs) Handles cmdReporteGarnozo.Click
+    Private Sub cmdReporteGarnozo_Click(sender As Object, e As EventArgs) Handles cmdReporteGarnozo.Click, cmdReporteSilvia.Click
         If MsgBox("Deseas Generar El Reporte IVA Resumido Por Cheque de : " & Trim(glb_Id_Empresa), MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Generar Reporte de Devoluciones de IVA Resumido") = MsgBoxResult.No Then
             Exit Sub
         End If

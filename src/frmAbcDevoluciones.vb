@@ -48,6 +48,19 @@ Partial Public Class frmAbcDevoluciones
     Dim RowTemp As DataRow
 
     ''' <summary>
+    ''' The screen's modes, the values AccionDevoluciones takes when each action button is pressed.
+    ''' </summary>
+    Private Enum Accion
+        Insertar = 1
+        Modificar = 2
+        Consultar = 3
+        Eliminar = 4
+        Cancelar = 5
+        Desbloquear = 6
+        Bloquear = 7
+    End Enum
+
+    ''' <summary>
     ''' Code added to this constructor that uses the controls must go after InitializeComponent,
     ''' since the designer fields are assigned there and are Nothing before.
     ''' </summary>

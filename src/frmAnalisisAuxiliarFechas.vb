@@ -26,7 +26,7 @@ Public Class frmAnalisisAuxiliarFechas
         Grid.Columns("ColPolizaDet").DefaultCellStyle.BackColor = Color.Yellow
         Grid.Columns("ColVerPoliza").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColFecha").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Grid.Columns("ColAutoNumSuc").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Grid.Columns("ColAutonumSuc").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColImporte").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -325,7 +325,7 @@ L0:
             Grid.Rows(Grid.Rows.Count - 1).Cells("ColDebe").Value = FormatNumber(TotNeto, 2)
             Grid.Rows(Grid.Rows.Count - 1).Cells("ColHaber").Value = ""
         Else
-            Grid.Rows(Grid.Rows.Count - 1).Cells("Colhaber").Value = FormatNumber(TotNeto, 2)
+            Grid.Rows(Grid.Rows.Count - 1).Cells("ColHaber").Value = FormatNumber(TotNeto, 2)
             Grid.Rows(Grid.Rows.Count - 1).Cells("ColDebe").Value = ""
         End If
         Grid.Rows(Grid.Rows.Count - 2).Cells("ColDebe").Value = FormatNumber(Debe, 2)

@@ -231,9 +231,9 @@ Public Class frmAuxCuentasCTB
       Dim Numero As String
       Dim Serie As String
       Dim Concepto As String
-      Poliza = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPolizaDet").Value)
+      Poliza = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value)
       FechaPol = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColFechaDet").Value)
-      Empresa = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value)
+      Empresa = Trim(Glb_Id_Empresa)
       Sucursal = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColSucursal").Value)
       Numero = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNumeroDet").Value)
       Serie = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColSerieDet").Value)

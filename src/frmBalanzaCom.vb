@@ -556,7 +556,7 @@ Public Class frmBalanzaCom
 
         Try
             ' EPPlus requires a license context to be set before an ExcelPackage is created.
-            OfficeOpenXml.ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial
+            ' OfficeOpenXml.ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial (EPPlus 5+ only; 4.5.3.3 needs no licence declaration)
 
             'COLUMNAS VISIBLES
             Dim colsVisibles As New List(Of DataGridViewColumn)

@@ -667,7 +667,7 @@ Public Class frmBalanzaComFechas
         Try
 
             ' EPPlus needs the license context set before the first ExcelPackage is created.
-            ExcelPackage.LicenseContext = LicenseContext.Commercial
+            ' ExcelPackage.LicenseContext = LicenseContext.Commercial (EPPlus 5+ only; 4.5.3.3 needs no licence declaration)
 
             ' Columnas visibles que sí se exportan
             Dim columnasVisibles As New List(Of DataGridViewColumn)

@@ -377,7 +377,7 @@ fallo:
             ' DoEvents would otherwise let them fire again mid-export.
             pbCarga.Minimum = 0 : pbCarga.Maximum = cboHoja.Items.Count : pbCarga.Value = 0 : pbCarga.Visible = True
 
-            OfficeOpenXml.ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial
+            ' OfficeOpenXml.ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial (EPPlus 5+ only; 4.5.3.3 needs no licence declaration)
             Using pkg As New OfficeOpenXml.ExcelPackage()
                 Dim nHojas As Integer = cboHoja.Items.Count
                 For h As Integer = 0 To nHojas - 1

@@ -285,7 +285,7 @@ L0:
 
         ' DataGridView column lookup by name ignores case, so "ColPolizaDet" finds the column
         ' named ColPolizadet.
-        Poliza = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPolizaDet").Value)
+        Poliza = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPolizadet").Value)
         ' The bounds checks keep the final totals row from opening the viewer. Other totals rows
         ' carry an empty ColPolizadet, so the length check skips them too.
         If Grid.Rows.Count > 1 Then

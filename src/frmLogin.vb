@@ -24,6 +24,7 @@ Public Class frmLogin
             Glb_Id_Sucursal = Trim(.Item("id_sucursal") & "")
             Glb_Id_Empleado = Trim(.Item("id_empleado") & "")
             Glb_Nombre_Empleado = Trim(.Item("nombre") & "")
+            Glb_NombreUsuario = Trim(.Item("nombre") & "")
             Glb_dtAccesos_Perfil = TraeTabla("Select grupo, tipo, forma, descripcion, alta, modificar, consultar, eliminar From Gob_Perfiles_Accesos Where id_perfil = @Perfil Order By orden_grupo, grupo, orden", "@Perfil", .Item("id_perfil"))
         End With
         Me.Hide()

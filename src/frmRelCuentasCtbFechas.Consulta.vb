@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 'Relation of accounts between two dates: for every account of the range (all levels) its balance
 'before the first date, the debits and credits posted between the dates and the closing balance,
 'shown as debit or credit by the account's nature. Det opens the entry lines of a postable account.

@@ -33,14 +33,14 @@ Public Class frmRepPolPend
 
 
         Grid.Columns("ColDebe").DefaultCellStyle.BackColor = Color.Yellow
-        Grid.Columns("ColHaber").DefaultCellStyle.BackColor = Color.Yellow
+        Grid.Columns("Colhaber").DefaultCellStyle.BackColor = Color.Yellow
         Grid.Columns("ColDescuadre").DefaultCellStyle.BackColor = Color.Yellow
         Grid.Columns("ColPoliza").DefaultCellStyle.BackColor = Color.Yellow
         Grid.Columns("ColUsuario").DefaultCellStyle.BackColor = Color.Yellow
 
         Grid.Columns("ColImprimir").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColDebe").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Grid.Columns("ColHaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        Grid.Columns("Colhaber").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColDescuadre").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Grid.Columns("ColNumero").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         Grid.Columns("ColSerie").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter

@@ -463,7 +463,7 @@ Err_Carga:
             Dim contraparte As Dictionary(Of String, String) = ObtenerContraparte(ejercicio, mesIni, mesFin, polizas6101)
             Dim dt As DataTable = ObtenerDetalle(ejercicio, mesIni, mesFin, contraparte, polizas6101)
 
-            ExcelPackage.LicenseContext = LicenseContext.Commercial
+            ' ExcelPackage.LicenseContext = LicenseContext.Commercial (EPPlus 5+ only; 4.5.3.3 needs no licence declaration)
             Using package As New ExcelPackage()
 
                 ' === HOJAS POR MES ===

@@ -25,12 +25,12 @@ Public Class Session
     Private ReadOnly client As TcpClient, tds As TdsStream
     Private conn As NpgsqlConnection
     Private w As New TokenWriter
-    Private inTran As Boolean, tranId As Long, tranSeq As Long, noCount As Boolean, inRpc As Boolean
+    Private marsAsked As Boolean, inTran As Boolean, tranId As Long, tranSeq As Long, noCount As Boolean, inRpc As Boolean
     Private spell As New Dictionary(Of String, String)
     Private vars As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Private varTypes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Private tableVars As New List(Of String)
-    Private ReadOnly procs As New Dictionary(Of String, (Boolean, String))
+    Private ReadOnly procs As New Dictionary(Of String, (Boolean, String, Boolean))
     Private Shared ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
 
     Public Sub New(c As TcpClient)
@@ -87,7 +87,7 @@ Public Class Session
         Next
         hdr.WriteByte(&HFF) : body.WriteTo(hdr)
         tds.Send(4, hdr.ToArray())
-        tds.Mars = mars = 1
+        marsAsked = mars = 1
     End Sub
 
     Private Function Login(m As Byte()) As Boolean
@@ -130,6 +130,7 @@ Public Class Session
         If (m(27) And &H10) <> 0 Then w.U8(&HAE) : w.U8(&HFF)
         w.Done(&HFD, 0, 0, 0)
         tds.Send(4, w.Finish())
+        tds.Mars = marsAsked ' SqlClient starts SMP framing once the login is done
         Return True
     End Function
 
@@ -194,7 +195,7 @@ Public Class Session
             spell = New Dictionary(Of String, String)
             ok = Guard(Sub()
                            Dim parts = Tokenize(name).Where(Function(k) k.Kind = TK.Word OrElse k.Kind = TK.Ident).Select(Function(k) k.Text).ToList()
-                           Dim args = ps.Where(Function(p) Not p.Output).Select(Function(p) (p.Name.TrimStart("@"c), Lit(p.Value))).ToList()
+                           Dim args = ps.Where(Function(p) Not p.Output).Select(Function(p) (If(p.Name = "", Nothing, p.Name.TrimStart("@"c)), Lit(p.Value))).ToList()
                            CallProc(parts, args, Nothing, outs)
                        End Sub)
         End If
@@ -431,15 +432,15 @@ Public Class Session
         Dim name = LowerAscii(parts(parts.Count - 1))
         Dim schema = If(parts.Count > 1, LowerAscii(parts(parts.Count - 2)), Nothing)
         If schema = "dbo" Then schema = Nothing
-        Dim key = schema & "." & name, info As (Boolean, String)
+        Dim key = schema & "." & name, info As (Boolean, String, Boolean)
         If Not procs.TryGetValue(key, info) Then
-            Using c As New NpgsqlCommand("SELECT bool_and(p.prorettype = 'void'::regtype), string_agg(p.prosrc, ' ') FROM pg_proc p JOIN pg_namespace n ON n.oid = p.pronamespace " &
+            Using c As New NpgsqlCommand("SELECT bool_and(p.prorettype = 'void'::regtype), string_agg(p.prosrc, ' '), bool_and(p.prorettype = 'refcursor'::regtype) FROM pg_proc p JOIN pg_namespace n ON n.oid = p.pronamespace " &
                                          "WHERE p.proname = @n AND (n.nspname = @s OR (@s = '' AND n.nspname = ANY (current_schemas(false))))", conn)
                 c.Parameters.AddWithValue("n", name) : c.Parameters.AddWithValue("s", If(schema, ""))
                 Using rd = c.ExecuteReader()
                     rd.Read()
                     If rd.IsDBNull(0) Then Throw New TdsError(2812, "Could not find stored procedure '" & String.Join(".", parts) & "'.")
-                    info = (rd.GetBoolean(0), rd.GetString(1)) : procs(key) = info
+                    info = (rd.GetBoolean(0), rd.GetString(1), rd.GetBoolean(2)) : procs(key) = info
                 End Using
             End Using
         End If
@@ -453,6 +454,15 @@ Public Class Session
         ElseIf isVoid Then
             Pg("SELECT " & fn)
             w.Done(done, 0, &HE0, 0)
+        ElseIf info.Item3 Then
+            ' A function whose columns depend on its options returns a cursor: its rows are the result set.
+            Dim own = Not inTran
+            If own Then Raw("BEGIN")
+            Try
+                Send(Pg("FETCH ALL FROM " & QuoteName(CStr(Pg("SELECT " & fn).Rows(0)(0)))), &HC1)
+            Finally
+                If own Then Raw("COMMIT")
+            End Try
         Else
             Dim res = Pg("SELECT * FROM " & fn)
             Dim taken = 0

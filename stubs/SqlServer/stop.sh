@@ -6,6 +6,7 @@ if [ -s "$PIDFILE" ]; then
   pid=$(cat "$PIDFILE")
   if kill -0 "$pid" 2>/dev/null; then
     kill "$pid"; for _ in $(seq 1 20); do kill -0 "$pid" 2>/dev/null || break; sleep 0.25; done
+    kill -0 "$pid" 2>/dev/null && kill -9 "$pid"
   fi
   rm -f "$PIDFILE"
 fi

@@ -1,0 +1,208 @@
+Imports System.Reflection
+Imports elraVia
+
+'The utilities (menu group UTILERIAS) and the VAT refunds, opened from the menu and driven through
+'their buttons; the results are checked in the database.
+<TestFixture>
+Public Class UtileriasTests
+
+    Private ReadOnly Property Principal As MdiPrincipal
+        Get
+            Return Global.elraVia.My.MyProject.Forms.MdiPrincipal
+        End Get
+    End Property
+
+    Private Shared ReadOnly Limpieza() As String = {
+        "Delete From Cierre_Procesos Where ejercicio = 2031", "Delete From PolizasCaptura Where serie = 'UC'", "Delete From Series Where serie = 'UC'",
+        "Delete From PolizasDet Where id_cuentactb Like '9U%'", "Delete From Polizas Where serie = 'UC'", "Delete From CtbSaldos Where id_cuentactb Like '9U%'",
+        "Delete From CuentasCtb Where id_cuentactb Like '9U%'", "Delete From DevolucionesIVA Where proveedor In ('9901', '9902')",
+        "Delete From Proveedores Where proveedor = '9901'"}
+
+    <SetUp>
+    Public Sub Iniciar()
+        Dialogos.Iniciar()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        If Not Principal.Visible Then
+            Dim Login As frmLogin = Global.elraVia.My.MyProject.Forms.frmLogin
+            Login.Show()
+            Login.TxtUsuario.Text = "ADMIN"
+            Login.TxtPassword.Text = "admin"
+            Login.CmdAceptar.PerformClick()
+            Application.DoEvents()
+        End If
+        For Each Sql As String In Limpieza
+            ConsultaAparte(Sql)
+        Next
+    End Sub
+
+    <TearDown>
+    Public Sub Terminar()
+        For Each Hijo As Form In Principal.MdiChildren
+            Hijo.Dispose()
+        Next
+        For Each Sql As String In Limpieza
+            ConsultaAparte(Sql)
+        Next
+    End Sub
+
+    Private Function Abrir(Forma As String) As Form
+        lF_oFormulario(Forma)
+        Application.DoEvents()
+        Return Principal.MdiChildren.First(Function(f) f.Name = Forma)
+    End Function
+
+    Private Shared Function C(Of T As Control)(Forma As Form, Nombre As String) As T
+        Return CType(Forma.Controls.Find(Nombre, True).First(), T)
+    End Function
+
+    Private Shared Sub Clic(Forma As Form, Boton As String)
+        C(Of Button)(Forma, Boton).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Evento(Forma As Form, Handler As String, Optional Args As EventArgs = Nothing)
+        Dim Metodo = Forma.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        Metodo.Invoke(Forma, If(Metodo.GetParameters().Length = 0, Nothing, {Forma, If(Args, EventArgs.Empty)}))
+    End Sub
+
+    Private Shared Function Dato(Sql As String) As Object
+        Dim Tabla = ConsultaAparte(Sql)
+        Return If(Tabla.Rows.Count = 0, Nothing, Tabla.Rows(0)(0))
+    End Function
+
+    Private Shared Function Hubo(Texto As String) As Boolean
+        Return Dialogos.Mensajes.Any(Function(m) m.Contains(Texto))
+    End Function
+
+    'The supervisor dialog, each time it shows, is answered by ADMIN (a supervisor).
+    Private Shared Sub Autoriza(Sender As Object, e As EventArgs)
+        Dim F As frmSupervisor = CType(Sender, frmSupervisor)
+        If F.Visible Then F.BeginInvoke(New MethodInvoker(Sub()
+                                                                F.txtUsuario.Text = "ADMIN"
+                                                                F.txtPassword.Text = "admin"
+                                                                F.CmdAceptar.PerformClick()
+                                                            End Sub))
+    End Sub
+
+    'Captures an entry of series UC on the date through the program's capture; True when it was saved.
+    Private Shared Function CapturaPoliza(Fecha As String) As Boolean
+        Return CONTA_Insertar_Poliza_Captura({"01", "", Fecha, "UC", "PRUEBA DE CIERRE", "", "0", "0", "", "", "", "", ""})(1) = "0"
+    End Function
+
+    '##### Cierre de procesos #####
+
+    <Test>
+    Public Sub CerrarUnMesBloqueaLaCapturaYReabrirloLaPermite()
+        ConsultaAparte("Insert Into Series (id_empresa, serie, nombre) Values ('01', 'UC', 'PRUEBA CIERRE')")
+        Dim Supervisor As frmSupervisor = Global.elraVia.My.MyProject.Forms.frmSupervisor
+        AddHandler Supervisor.VisibleChanged, AddressOf Autoriza
+        Try
+            Dim F = Abrir("FrmCierreProcesos")
+            Clic(F, "cmdNuevo")
+            C(Of ComboBox)(F, "CboModulo").Text = "CONTABILIDAD"
+            C(Of ComboBox)(F, "CboSucursal").Text = "TODAS"
+            C(Of ComboBox)(F, "CboEjercicio").Text = "2031"
+            Clic(F, "CmdAceptar")
+            Assert.That(Dato("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And id_empresa = '01' And ejercicio = 2031"), [Is].EqualTo("ABIERTO"))
+
+            Dim Grid = C(Of DataGridView)(F, "Grid")
+            C(Of ComboBox)(F, "CboEjercicioConsulta").Text = "2031"
+            Clic(F, "CmdRefrescar")
+            Dim Renglon = Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ColModulo").Value & "" = "CONTABILIDAD")
+            Dim Marzo As Integer = Grid.Columns("ColMarzo").Index
+            Dialogos.Respuesta = MsgBoxResult.Yes
+            Grid.CurrentCell = Renglon.Cells(Marzo)
+            Evento(F, "Grid_CellContentDoubleClick", New DataGridViewCellEventArgs(Marzo, Renglon.Index))
+            Assert.That(Dato("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And ejercicio = 2031"), [Is].EqualTo("CERRADO"))
+            Assert.That(CapturaPoliza("2031/03/15"), [Is].False)
+            Assert.That(Hubo("cerrado"), [Is].True)
+            Assert.That(CapturaPoliza("2031/04/15"), [Is].True)
+
+            Renglon = Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ColModulo").Value & "" = "CONTABILIDAD")
+            Grid.CurrentCell = Renglon.Cells(Marzo)
+            Evento(F, "Grid_CellContentDoubleClick", New DataGridViewCellEventArgs(Marzo, Renglon.Index))
+            Assert.That(Dato("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And ejercicio = 2031"), [Is].EqualTo("ABIERTO"))
+            Assert.That(CapturaPoliza("2031/03/15"), [Is].True)
+        Finally
+            RemoveHandler Supervisor.VisibleChanged, AddressOf Autoriza
+        End Try
+    End Sub
+
+    '##### Regenerar saldos #####
+
+    <Test>
+    Public Sub RegenerarSaldosLosReconstruyeDeLasPolizasActualizadas()
+        ' The oldest year the screen offers, which no other data uses.
+        Dim Anio As String = CStr(Year(Date.Today) - 10)
+        ConsultaAparte("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, afectable, naturaleza) Values " &
+                       "('01', '9U01', '9U01', 'BANCOS REGENERA', 1, 'NO', 'DEUDORA'), ('01', '9U01.01', '9U01', 'BANCO REGENERA', 2, 'SI', 'DEUDORA')")
+        ConsultaAparte("Insert Into Polizas (id_empresa, id_sucursal, fecha, serie, numero, poliza, periodo, debe, haber, estatus) Values " &
+                       "('01', '001', '" & Anio & "-03-10', 'UC', 1, 'UC-REGENERA', '" & Anio & "03', 500, 120, 'ACTUALIZAD')")
+        ConsultaAparte("Insert Into PolizasDet (id_empresa, id_sucursal, fecha, serie, numero, poliza, renglon, periodo, id_cuentactb, debe, haber) Values " &
+                       "('01', '001', '" & Anio & "-03-10', 'UC', 1, 'UC-REGENERA', 1, '" & Anio & "03', '9U01.01', 500, 0), " &
+                       "('01', '001', '" & Anio & "-03-10', 'UC', 1, 'UC-REGENERA', 2, '" & Anio & "03', '9U01.01', 0, 120)")
+        Dim F = Abrir("FrmCtbRegeneraSal")
+        C(Of ComboBox)(F, "Txt_Ejercicio").Text = Anio
+        C(Of ComboBox)(F, "Cbo_Empresas").Text = "01"
+        Evento(F, "Txt_PerFin_LostFocus")
+        Clic(F, "Cmd_Aceptar")
+        Assert.That(Hubo("Proceso Terminado"), [Is].True)
+        Assert.That(Dato("Select debe_mar - haber_mar From CtbSaldos Where id_cuentactb = '9U01.01' And ejercicio = " & Anio), [Is].EqualTo(380D))
+        Assert.That(Dato("Select saldo_dic From CtbSaldos Where id_cuentactb = '9U01' And ejercicio = " & Anio), [Is].EqualTo(380D))
+    End Sub
+
+    '##### Reorganizar niveles #####
+
+    <Test>
+    Public Sub ReorganizarNivelesDaACadaCuentaElNivelDeSuPadreMasUno()
+        ConsultaAparte("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel) Values " &
+                       "('01', '9U02', '9U02', 'GASTOS NIVELES', 1), ('01', '9U02.01', '9U02', 'PAPELERIA', 1), ('01', '9U02.01.001', '9U02', 'HOJAS', 5)")
+        Dim F = Abrir("frmCtbReorganizarNiveles")
+        C(Of TextBox)(F, "TxtMayor").Text = "9U02"
+        Clic(F, "cmdRefrescar")
+        Assert.That(C(Of DataGridView)(F, "Grid").Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells("ColResultado").Value & "" = "DIFIERE"), [Is].EqualTo(2))
+        Dialogos.Respuesta = MsgBoxResult.Yes
+        Clic(F, "BtnReorganizarCuentas")
+        Assert.That(Dato("Select string_agg(id_cuentactb || '=' || nivel, ',' Order By id_cuentactb) From CuentasCtb Where id_cuentactb Like '9U02%'"),
+                    [Is].EqualTo("9U02=1,9U02.01=2,9U02.01.001=3"))
+    End Sub
+
+    '##### Devoluciones de IVA #####
+
+    Private Sub CapturaDevolucion(F As Form, Proveedor As String)
+        Clic(F, "cmdNuevo")
+        C(Of TextBox)(F, "txtCodProveedor").Text = Proveedor
+        C(Of TextBox)(F, "txtFactura").Text = "F-900"
+        C(Of ComboBox)(F, "txtTasa").Text = "16"
+        C(Of TextBox)(F, "txtSubtotal").Text = "1000"
+        C(Of TextBox)(F, "txtIVA").Text = "160"
+        C(Of TextBox)(F, "txtTotal").Text = "1160"
+        C(Of TextBox)(F, "txtCheque").Text = "4455"
+        Clic(F, "cmdAceptar")
+    End Sub
+
+    <Test>
+    Public Sub UnaDevolucionDeIvaSeCapturaYSuReporteLaTrae()
+        ConsultaAparte("Insert Into Proveedores (proveedor, nombre, rfc) Values ('9901', 'PROVEEDOR IVA', 'PIV010101AB1')")
+        Dim F = Abrir("frmAbcDevoluciones")
+        CapturaDevolucion(F, "9901")
+        Assert.That(Dato("Select iva From DevolucionesIVA Where proveedor = '9901' And cheque = '4455' And estatus = 'CAPTURA'"), [Is].EqualTo(160D))
+        Assert.That(C(Of DataGridView)(F, "Grid").Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells("ColCheque").Value & "" = "4455"), [Is].True)
+
+        Dialogos.Respuesta = MsgBoxResult.Yes
+        Clic(F, "cmdReporteSilvia")
+        Dim Reporte As CrystalDecisions.CrystalReports.Engine.ReportDocument = CType(F, frmAbcDevoluciones).Reporte
+        Assert.That(Reporte.FileName, [Does].EndWith("rptDevolucionesIVADetGarnozo.rpt"))
+        Dim Renglon As DataRow = Reporte.DataSource.Rows.Cast(Of DataRow).Single()
+        Assert.That({Renglon("Cheque"), Renglon("IVA"), Renglon("Importe")}, [Is].EqualTo({"4455", "160.00", "1,160.00"}))
+    End Sub
+
+    <Test>
+    Public Sub UnaDevolucionDeUnProveedorInexistenteNoSeGraba()
+        Dim F = Abrir("frmAbcDevoluciones")
+        CapturaDevolucion(F, "9902")
+        Assert.That(Hubo("No Existe"), [Is].True)
+        Assert.That(Dato("Select Count(*) From DevolucionesIVA Where proveedor = '9902'"), [Is].EqualTo(0))
+    End Sub
+
+End Class
