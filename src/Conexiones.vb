@@ -13,6 +13,7 @@ Public Module Conexiones
             Cadena.InitialCatalog = My.Settings.BaseDatos
             Cadena.UserID = My.Settings.Usuario
             Cadena.Password = My.Settings.Password
+            Cadena.MultipleActiveResultSets = True
             cnnServer = New SqlConnection(Cadena.ConnectionString)
             cnnServer.Open()
         End If
