@@ -46,6 +46,25 @@ Public Class InicioTests
     End Sub
 
     <Test>
+    Public Sub UnBotonDelMenuAbreSuPantallaYCambiarDeEmpresaLaCierra()
+        TraeTabla("Insert Into Empresas (id_empresa, nombre, rfc) Values ('02', 'SEGUNDA EMPRESA', 'SEM020202AB2') On Conflict Do Nothing")
+        Entrar("ADMIN", "admin")
+        Carga_dtEmpresas()
+        If Not Principal.CboEmpresas.Items.Contains("02") Then Principal.CboEmpresas.Items.Add("02")
+        Principal.Controls.Find("btnGeneral", True).OfType(Of Button).Single().PerformClick()
+        Dim Boton As Button = Principal.Controls.Find("frmAbcCentrosCostoConta", True).OfType(Of Button).Single()
+        Boton.PerformClick()
+        Application.DoEvents()
+        Assert.That(Principal.MdiChildren.Select(Function(f) f.Name), Has.Member("frmAbcCentrosCostoConta"))
+        Principal.CboEmpresas.Text = "02"
+        Application.DoEvents()
+        Assert.That(Glb_Id_Empresa, [Is].EqualTo("02"))
+        Assert.That(GLb_NombreEmpresa, [Is].EqualTo("SEGUNDA EMPRESA"))
+        Assert.That(Principal.MdiChildren, [Is].Empty)
+        Principal.CboEmpresas.Text = "01"
+    End Sub
+
+    <Test>
     Public Sub UnaContraseñaEquivocadaSeRechaza()
         Entrar("ADMIN", "otra")
         Assert.That(Glb_Usuario, [Is].EqualTo(""))
