@@ -242,7 +242,7 @@ Public Class FrmAbcEdosFinancieros
             While dr.Read()
                 ' The value order must follow the grid's column order: id, name, concepts, detail
                 ' accounts, FUM, user.
-                Grid.Rows.Add(Trim(dr("Id_ReporteContable")), Trim(dr("ReporteContable")), Trim(dr("numConceptos")), Trim(dr("numDetCtas")), Trim(dr("Fum")), Trim(dr("USUARIO")), "...")
+                Grid.Rows.Add(Trim(dr("Id_ReporteContable")), Trim(dr("ReporteContable")), Trim(dr("numConceptos")), Trim(dr("numDetCtas")), Trim(dr("Fum")), Trim(dr("USUARIO")))
                 cuenta += 1
             End While
         End If

@@ -186,7 +186,7 @@ Public Class FrmAgregaXMLaPoliza
         Cursor = Cursors.Default
         ' This yellow blank row marks the end of the list. The row-count checks treat a grid
         ' holding only this row as empty.
-        Grid.Rows.Add("", "", "", "", "", "", "", "", "", "", "")
+        Grid.Rows.Add("", "", "", "", "", "")
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
         dr.Close()
         dr = Nothing

@@ -363,7 +363,7 @@ SinTabla:
             If ChkOmitirCeros.Checked AndAlso C.Valores.All(Function(v) Math.Round(v, 2) = 0) Then GoTo siguiente
             ' Cell order must match the columns: Concepto, Orden, TF, then ColPer0 onwards.
             Dim FilaVals As New List(Of Object) From {C.Nombre, C.Orden, C.TF}
-            For Each Val In C.Valores
+            For Each Val As Decimal In C.Valores
                 ' Cells hold formatted text in the current culture, and the export parses it back.
                 FilaVals.Add(FormatNumber(Val, 2))
             Next
@@ -431,7 +431,7 @@ e:
         Me.Cursor = Cursors.WaitCursor
         Try
             ' EPPlus needs a license context before a package is created.
-            OfficeOpenXml.ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial
+            ' OfficeOpenXml.ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial (EPPlus 5+ only; 4.5.3.3 needs no licence declaration)
 
             Using PaqueteExcel As New OfficeOpenXml.ExcelPackage()
                 Dim hoja As OfficeOpenXml.ExcelWorksheet = PaqueteExcel.Workbook.Worksheets.Add("EEFF")

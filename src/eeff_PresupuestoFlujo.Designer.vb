@@ -854,7 +854,7 @@ Partial Class eeff_PresupuestoFlujo
         Me.ENE.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.ENE.HeaderText = "ENERO"
         Me.ENE.MinimumWidth = 6
-        Me.ENE.Name = "ENE"
+        Me.ENE.Name = "Ene"
         Me.ENE.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.ENE.Width = 95
         '
@@ -863,75 +863,75 @@ Partial Class eeff_PresupuestoFlujo
         Me.FEB.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.FEB.HeaderText = "FEBRERO"
         Me.FEB.MinimumWidth = 6
-        Me.FEB.Name = "FEB"
+        Me.FEB.Name = "Feb"
         Me.FEB.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.FEB.Width = 117
         '
         'MAR
         '
         Me.MAR.HeaderText = "MARZO"
-        Me.MAR.Name = "MAR"
+        Me.MAR.Name = "Mar"
         Me.MAR.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
         'ABR
         '
         Me.ABR.HeaderText = "ABRIL"
-        Me.ABR.Name = "ABR"
+        Me.ABR.Name = "Abr"
         Me.ABR.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
         'MAY
         '
         Me.MAY.HeaderText = "MAYO"
-        Me.MAY.Name = "MAY"
+        Me.MAY.Name = "May"
         Me.MAY.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
         'JUN
         '
         Me.JUN.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.JUN.HeaderText = "JUNIO"
-        Me.JUN.Name = "JUN"
+        Me.JUN.Name = "Jun"
         Me.JUN.Width = 86
         '
         'JUL
         '
         Me.JUL.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.JUL.HeaderText = "JULIO"
-        Me.JUL.Name = "JUL"
+        Me.JUL.Name = "Jul"
         Me.JUL.Width = 84
         '
         'AGO
         '
         Me.AGO.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.AGO.HeaderText = "AGOSTO"
-        Me.AGO.Name = "AGO"
+        Me.AGO.Name = "Ago"
         Me.AGO.Width = 107
         '
         'SEP
         '
         Me.SEP.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.SEP.HeaderText = "SEPTIEMBRE"
-        Me.SEP.Name = "SEP"
+        Me.SEP.Name = "Sep"
         Me.SEP.Width = 143
         '
         'OCT
         '
         Me.OCT.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.OCT.HeaderText = "OCTUBRE"
-        Me.OCT.Name = "OCT"
+        Me.OCT.Name = "Oct"
         Me.OCT.Width = 118
         '
         'NOV
         '
         Me.NOV.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.NOV.HeaderText = "NOVIEMRE"
-        Me.NOV.Name = "NOV"
+        Me.NOV.Name = "Nov"
         Me.NOV.Width = 124
         '
         'DIC
         '
         Me.DIC.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.DIC.HeaderText = "DICIEMBRE"
-        Me.DIC.Name = "DIC"
+        Me.DIC.Name = "Dic"
         Me.DIC.Width = 129
         '
         'eeff_PresupuestoFlujo

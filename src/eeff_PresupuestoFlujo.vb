@@ -149,7 +149,7 @@ Public Class eeff_PresupuestoFlujo
         If rs.HasRows Then
             While rs.Read
                 Barra.Value = 60
-                GridIngresosDet.Rows.Add(Trim(rs!Movimiento), rs!Id_Concepto, Trim(rs!Concepto), rs!Id_Grupo, Trim(rs!Grupo), Trim(rs!Tipo), FormatNumber(rs!Enero, 2), FormatNumber(rs!Febrero, 2), FormatNumber(rs!Marzo, 2), FormatNumber(rs!Abril, 2), FormatNumber(rs!Mayo, 2), FormatNumber(rs!Junio, 2), FormatNumber(rs!Julio, 2), FormatNumber(rs!Agosto, 2), FormatNumber(rs!Septiembre, 2), FormatNumber(rs!Octubre, 2), FormatNumber(rs!Noviembre, 2), FormatNumber(rs!Diciembre, 2), Trim(rs!Id_Usuario), rs!Fum)
+                GridIngresosDet.Rows.Add(Trim(rs!Movimiento), rs!Id_Concepto, Trim(rs!Concepto), rs!Id_Grupo, Trim(rs!Grupo), Trim(rs!Tipo), FormatNumber(rs!Enero, 2), FormatNumber(rs!Febrero, 2), FormatNumber(rs!Marzo, 2), FormatNumber(rs!Abril, 2), FormatNumber(rs!Mayo, 2), FormatNumber(rs!Junio, 2), FormatNumber(rs!Julio, 2), FormatNumber(rs!Agosto, 2), FormatNumber(rs!Septiembre, 2), FormatNumber(rs!Octubre, 2), FormatNumber(rs!Noviembre, 2), FormatNumber(rs!Diciembre, 2))
 
                 reg = reg + 1
 

@@ -49,8 +49,8 @@ Public Class frmCrearCatalogoXml
             Case "08", "AGOSTO" : CatalogoMesSel = CatalogoMes.Agosto
             Case "09", "SEPTIEMBRE" : CatalogoMesSel = CatalogoMes.Septiembre
             Case "10", "OCTUBRE" : CatalogoMesSel = CatalogoMes.Octubre
-            Case "11", "NOVIEMBRE" : CatalogoMesSel = CatalogoMes.Enero
-            Case "12", "DICIEMBRE" : CatalogoMesSel = CatalogoMes.Enero
+            Case "11", "NOVIEMBRE" : CatalogoMesSel = CatalogoMes.Noviembre
+            Case "12", "DICIEMBRE" : CatalogoMesSel = CatalogoMes.Diciembre
         End Select
         Dim Catalogo13 As New CDx
         Dim RutaArchivoXml As String = ""

@@ -9,7 +9,7 @@ Public Class TdsType
     Public Prec As Byte, Scale As Byte
     Public ReadOnly Property Plp As Boolean
         Get
-            Return (Tag = &HE7 OrElse Tag = &HA5 OrElse Tag = &HA7 OrElse Tag = &HAD OrElse Tag = &HAF OrElse Tag = &HEF) AndAlso Len = &HFFFF
+            Return Tag = &HF1 OrElse (Tag = &HE7 OrElse Tag = &HA5 OrElse Tag = &HA7 OrElse Tag = &HAD OrElse Tag = &HAF OrElse Tag = &HEF) AndAlso Len = &HFFFF
         End Get
     End Property
 End Class
@@ -375,6 +375,7 @@ Public Class TdsReader
             Case &H22 : t.Len = I32()
             Case &H23, &H63 : t.Len = I32() : P += 5
             Case &HF3 : BVarChar() : BVarChar() : BVarChar()
+            Case &HF1 : If U8() <> 0 Then BVarChar() : BVarChar() : Uni(U16()) ' xml: schema collection
             Case Else : Throw New NotSupportedException("TDS type 0x" & t.Tag.ToString("X2"))
         End Select
         Return t
@@ -438,7 +439,7 @@ Public Class TdsReader
                         If t.Tag = &H2B Then P += 2 : Return dt.AddMinutes(BitConverter.ToInt16(D, P - 2))
                         Return dt
                 End Select
-            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD, &H22, &H23, &H63
+            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD, &H22, &H23, &H63, &HF1
                 Dim raw As Byte()
                 If t.Plp Then
                     raw = Plp()
@@ -449,7 +450,7 @@ Public Class TdsReader
                 End If
                 If raw Is Nothing Then Return DBNull.Value
                 Select Case t.Tag
-                    Case &HE7, &HEF, &H63 : Return Encoding.Unicode.GetString(raw)
+                    Case &HE7, &HEF, &H63, &HF1 : Return Encoding.Unicode.GetString(raw)
                     Case &HA7, &HAF, &H23 : Return Encoding.Latin1.GetString(raw)
                     Case Else : Return raw
                 End Select
