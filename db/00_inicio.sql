@@ -118,6 +118,7 @@ INSERT INTO Gob_Perfiles_Accesos (id_perfil, orden_grupo, grupo, orden, tipo, fo
 (1, 5, 'CONTA ELECTRONICA', 2, 'FORMA', 'frmXmlOrganizacionMasiva', 'Organizacion Masiva de XML', 1, 1, 1, 1),
 (1, 5, 'CONTA ELECTRONICA', 3, 'FORMA', 'frmComprobantesRecibidos', 'Comprobantes Recibidos', 1, 1, 1, 1),
 (1, 5, 'CONTA ELECTRONICA', 4, 'FORMA', 'frmFacturasEmitidas', 'Facturas Emitidas', 1, 1, 1, 1),
+(1, 5, 'CONTA ELECTRONICA', 6, 'FORMA', 'frmXmlFacturasDet', 'Detalle de Comprobantes XML', 1, 1, 1, 1),
 (1, 5, 'CONTA ELECTRONICA', 5, 'FORMA', 'FrmRelPolizaComprobantes', 'Polizas - Comprobantes', 1, 1, 1, 1),
 (1, 6, 'EDOS FINANCIEROS', 1, 'FORMA', 'FrmAbcEdosFinancieros', 'Estados Financieros', 1, 1, 1, 1),
 (1, 6, 'EDOS FINANCIEROS', 2, 'FORMA', 'FrmRptEEFF', 'Reporte de Estados Financieros', 1, 1, 1, 1),

@@ -542,6 +542,20 @@ Public Class Session
             Console.WriteLine("failed: " & sql & vbLf & "  " & ex.Message)
             Dim pe = TryCast(ex, PostgresException)
             If pe Is Nothing Then Throw New TdsError(50000, ex.Message)
+            ' A figure written with thousands separators ("1,500.00"), as SQL Server takes it into a money column.
+            Dim fig = Text.RegularExpressions.Regex.Match(pe.MessageText, "^invalid input syntax for type \w+: ""(-?\d{1,3}(,\d{3})+(\.\d+)?)""$")
+            If pe.SqlState = "22P02" AndAlso fig.Success AndAlso sql.Contains("'" & fig.Groups(1).Value & "'") Then
+                Return Pg(sql.Replace("'" & fig.Groups(1).Value & "'", "'" & fig.Groups(1).Value.Replace(",", "") & "'"))
+            End If
+            ' SQL Server converts a COALESCE's '' to 0 for a number, and a number to text for a text column.
+            Dim at = pe.Position - 1
+            If pe.SqlState = "22P02" AndAlso pe.MessageText.EndsWith(": """"") AndAlso at >= 0 AndAlso String.CompareOrdinal(sql, at, "''", 0, 2) = 0 Then
+                Return Pg(sql.Remove(at, 2).Insert(at, "0"))
+            End If
+            Dim lit = If(at >= 0, Text.RegularExpressions.Regex.Match(sql.Substring(at), "^-?\d+(\.\d+)?"), Nothing)
+            If pe.SqlState = "42804" AndAlso pe.MessageText.StartsWith("COALESCE types") AndAlso lit IsNot Nothing AndAlso lit.Success Then
+                Return Pg(sql.Remove(at, lit.Length).Insert(at, "'" & lit.Value & "'"))
+            End If
             Dim num = If(pe.SqlState = "23505", 2627, If(pe.SqlState = "42P01", 208, If(pe.SqlState = "42703", 207, If(pe.SqlState = "23503", 547, 50000))))
             Throw New TdsError(num, pe.MessageText)
         End Try
