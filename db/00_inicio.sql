@@ -107,7 +107,6 @@ INSERT INTO Gob_Perfiles_Accesos (id_perfil, orden_grupo, grupo, orden, tipo, fo
 (1, 3, 'REPORTES', 14, 'FORMA', 'frmCompulsaAlmDiarioDet', 'Compulsa Almacen - Diario', 1, 1, 1, 1),
 (1, 3, 'REPORTES', 15, 'FORMA', 'frmRelCuentasCtbFechas', 'Relacion de Cuentas por Fechas', 1, 1, 1, 1),
 (1, 3, 'REPORTES', 16, 'FORMA', 'conta_gastos', 'Reporte de Gastos', 1, 1, 1, 1),
-(1, 3, 'REPORTES', 17, 'FORMA', 'frmVerPoliza', 'Ver Poliza', 1, 1, 1, 1),
 (1, 4, 'UTILERIAS', 1, 'FORMA', 'FrmCierreProcesos', 'Cierre de Procesos', 1, 1, 1, 1),
 (1, 4, 'UTILERIAS', 2, 'FORMA', 'frmConcentradorCierre', 'Concentrador de Cierre', 1, 1, 1, 1),
 (1, 4, 'UTILERIAS', 3, 'FORMA', 'FrmCtbRegeneraSal', 'Regenerar Saldos', 1, 1, 1, 1),

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 'Answers the modal message boxes that the screens show while a test drives them: a timer on the
-'test's thread finds the open message box, keeps its text in Mensajes and closes it with Respuesta.
+'test's thread finds the open message box, keeps its title and text in Mensajes and closes it with Respuesta.
 Public Module Dialogos
 
     Public Respuesta As MsgBoxResult = MsgBoxResult.Ok
@@ -20,7 +20,7 @@ Public Module Dialogos
         For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Ventana.GetType().Name = "MessageBoxForm" AndAlso Ventana.Visible Then
                 Dim Campo As FieldInfo = Ventana.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                Mensajes.Add(If(Campo Is Nothing, Ventana.Text, CStr(Campo.GetValue(Ventana))))
+                Mensajes.Add(Ventana.Text & ": " & If(Campo Is Nothing, "", CStr(Campo.GetValue(Ventana))))
                 Ventana.DialogResult = CType(Respuesta, DialogResult)
             End If
         Next

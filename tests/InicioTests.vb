@@ -65,6 +65,26 @@ Public Class InicioTests
     End Sub
 
     <Test>
+    Public Sub CadaPantallaDelMenuAbreSinErrores()
+        Entrar("ADMIN", "admin")
+        Dim Fallas As New List(Of String)
+        For Each Fila As DataRow In Glb_dtAccesos_Perfil.Rows
+            Dialogos.Mensajes.Clear()
+            Try
+                lF_oFormulario(Fila("forma"))
+                Application.DoEvents()
+                If Dialogos.Mensajes.Any(Function(m) m.StartsWith("Error")) Then Fallas.Add(Fila("forma") & ": " & String.Join(" / ", Dialogos.Mensajes))
+            Catch ex As Exception
+                Fallas.Add(Fila("forma") & ": " & ex.Message)
+            End Try
+            For Each Hijo As Form In Principal.MdiChildren
+                Hijo.Close()
+            Next
+        Next
+        Assert.That(Fallas, [Is].Empty)
+    End Sub
+
+    <Test>
     Public Sub UnaContraseñaEquivocadaSeRechaza()
         Entrar("ADMIN", "otra")
         Assert.That(Glb_Usuario, [Is].EqualTo(""))
