@@ -677,7 +677,7 @@ L0:
         End If
 
     End Sub
-    Private Sub GridDet_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub GridDet_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridIngresosDet.CellClick
 
         Dim i As Integer
         Dim Ok As Boolean

@@ -264,7 +264,7 @@ L0:
 
 
 
-    Private Sub frmBalanzaFechas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmBalanzaFechas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FormateaGrid()
         ' The list holds "TODAS" followed by the ten years before the current one. The current
         ' year is typed into the box instead of picked from the list.

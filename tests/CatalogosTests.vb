@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports elraVia
 Imports OfficeOpenXml
 
@@ -7,61 +6,22 @@ Imports OfficeOpenXml
 <TestFixture>
 Public Class CatalogosTests
 
-    Private ReadOnly Property Principal As MdiPrincipal
-        Get
-            Return Global.elraVia.My.MyProject.Forms.MdiPrincipal
-        End Get
-    End Property
-
     <SetUp>
     Public Sub Iniciar()
-        Dialogos.Iniciar()
-        ' The screens write and read dates as dd/MM/yyyy text: the program runs in a day-first culture.
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        If Not Principal.Visible Then
-            Dim Login As frmLogin = Global.elraVia.My.MyProject.Forms.frmLogin
-            Login.Show()
-            Login.TxtUsuario.Text = "ADMIN"
-            Login.TxtPassword.Text = "admin"
-            Login.CmdAceptar.PerformClick()
-            Application.DoEvents()
-        End If
-        For Each Sql As String In {"Delete From CuentasCtb Where id_cuentactb Like '9T%'", "Delete From CentrosCostoConta Where id_ccosto Like 'T%'",
-                                   "Delete From AfContable Where afcontable Like 'TPRUEBA%'", "Delete From Series Where serie Like 'T%'",
-                                   "Delete From AfContable_Almacen Where division = 'T1'", "Delete From alm.Familias Where division = 'T1'",
-                                   "Delete From Gob_Usuarios_Permisos Where usuario = 'ADMIN'"}
-            Ejecuta(Sql)
-        Next
+        Sesion()
+        Limpia("Delete From CuentasCtb Where id_cuentactb Like '9T%'", "Delete From CentrosCostoConta Where id_ccosto Like 'T%'",
+              "Delete From AfContable Where afcontable Like 'TPRUEBA%'", "Delete From Series Where serie Like 'T%'",
+              "Delete From AfContable_Almacen Where division = 'T1'", "Delete From alm.Familias Where division = 'T1'",
+              "Delete From Gob_Usuarios_Permisos Where usuario = 'ADMIN'")
     End Sub
 
     <TearDown>
     Public Sub Terminar()
-        For Each Hijo As Form In Principal.MdiChildren
-            Hijo.Dispose()
-        Next
+        CerrarHijos()
         Glb_cnnServer.Dispose()
     End Sub
 
-    '##### Ayudas: abrir del menu, controles por nombre, handlers privados, base de datos #####
-
-    Private Function Abrir(Forma As String) As Form
-        lF_oFormulario(Forma)
-        Application.DoEvents()
-        Return Principal.MdiChildren.First(Function(f) f.Name = Forma)
-    End Function
-
-    Private Shared Function C(Of T As Control)(Forma As Form, Nombre As String) As T
-        Return CType(Forma.Controls.Find(Nombre, True).First(), T)
-    End Function
-
-    Private Shared Sub Clic(Forma As Form, Boton As String)
-        C(Of Button)(Forma, Boton).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Evento(Forma As Form, Handler As String)
-        Forma.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(Forma, {Forma, EventArgs.Empty})
-    End Sub
+    '##### Ayudas: el renglon de la lista #####
 
     'Makes the grid row whose column holds Valor the current one.
     Private Shared Sub Elige(Forma As Form, Columna As String, Valor As String)
@@ -69,19 +29,6 @@ Public Class CatalogosTests
         Dim Renglon = Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells(Columna).Value & "") = Valor)
         Grid.CurrentCell = Renglon.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
     End Sub
-
-    Private Shared Sub Ejecuta(Sql As String)
-        ConsultaAparte(Sql)
-    End Sub
-
-    Private Shared Function Dato(Sql As String) As Object
-        Dim Tabla = ConsultaAparte(Sql)
-        Return If(Tabla.Rows.Count = 0, Nothing, Tabla.Rows(0)(0))
-    End Function
-
-    Private Shared Function Hubo(Texto As String) As Boolean
-        Return Dialogos.Mensajes.Any(Function(m) m.Contains(Texto))
-    End Function
 
     '##### Catalogo de cuentas #####
 
@@ -98,9 +45,9 @@ Public Class CatalogosTests
         Dim F = Abrir("frmAbcCuentasContables")
         AltaCuenta(F, "9T01", "CAJA PRUEBA")
         AltaCuenta(F, "9T01.01", "CAJA CHICA PRUEBA")
-        Assert.That(Dato("Select nivel From CuentasCtb Where id_empresa = '01' And id_cuentactb = '9T01.01'"), [Is].EqualTo(2))
+        Assert.That(Valor("Select nivel From CuentasCtb Where id_empresa = '01' And id_cuentactb = '9T01.01'"), [Is].EqualTo(2))
         ' The parent that gains a subaccount is no longer postable.
-        Assert.That(Dato("Select afectable From CuentasCtb Where id_cuentactb = '9T01'"), [Is].EqualTo("NO"))
+        Assert.That(Valor("Select afectable From CuentasCtb Where id_cuentactb = '9T01'"), [Is].EqualTo("NO"))
 
         C(Of TextBox)(F, "txtFiltroCuenta").Text = "9T01"
         Clic(F, "CmdRefrescar")
@@ -117,12 +64,12 @@ Public Class CatalogosTests
         C(Of TextBox)(F, "txtNombre").Text = "FONDO FIJO PRUEBA"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select nombre From CuentasCtb Where id_cuentactb = '9T01.01'"), [Is].EqualTo("FONDO FIJO PRUEBA"))
+        Assert.That(Valor("Select nombre From CuentasCtb Where id_cuentactb = '9T01.01'"), [Is].EqualTo("FONDO FIJO PRUEBA"))
 
         Elige(F, "ColId_CuentaCtb", "9T01.01")
         Clic(F, "CmdEliminar")
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select Count(*) From CuentasCtb Where id_cuentactb = '9T01.01'"), [Is].EqualTo(0))
+        Assert.That(Valor("Select Count(*) From CuentasCtb Where id_cuentactb = '9T01.01'"), [Is].EqualTo(0))
     End Sub
 
     <Test>
@@ -137,7 +84,7 @@ Public Class CatalogosTests
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdAceptar")
         Assert.That(Hubo("no se puede eliminar"), [Is].True)
-        Assert.That(Dato("Select Count(*) From CuentasCtb Where id_cuentactb = '9T02'"), [Is].EqualTo(1))
+        Assert.That(Valor("Select Count(*) From CuentasCtb Where id_cuentactb = '9T02'"), [Is].EqualTo(1))
     End Sub
 
     <Test>
@@ -155,7 +102,7 @@ Public Class CatalogosTests
         BtnCancelar = True
         Clic(F, "CmdCancela")
         BtnCancelar = False
-        Assert.That(Dato("Select Count(*) From CuentasCtb Where id_cuentactb = '9T03'"), [Is].EqualTo(1))
+        Assert.That(Valor("Select Count(*) From CuentasCtb Where id_cuentactb = '9T03'"), [Is].EqualTo(1))
     End Sub
 
     '##### Centros de costo #####
@@ -168,7 +115,7 @@ Public Class CatalogosTests
         C(Of TextBox)(F, "TxtCentroCosto").Text = "T01"
         C(Of TextBox)(F, "TxtNombre").Text = "VENTAS PRUEBA"
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select nombre From CentrosCostoConta Where id_empresa = '01' And tipo_costo = 'ADMVO' And id_ccosto = 'T01'"), [Is].EqualTo("VENTAS PRUEBA"))
+        Assert.That(Valor("Select nombre From CentrosCostoConta Where id_empresa = '01' And tipo_costo = 'ADMVO' And id_ccosto = 'T01'"), [Is].EqualTo("VENTAS PRUEBA"))
         Assert.That(C(Of DataGridView)(F, "Grid").Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells("ColCentroCosto").Value & "" = "T01"), [Is].True)
 
         Elige(F, "ColCentroCosto", "T01")
@@ -176,12 +123,12 @@ Public Class CatalogosTests
         C(Of TextBox)(F, "TxtNombre").Text = "COMPRAS PRUEBA"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select nombre From CentrosCostoConta Where id_ccosto = 'T01'"), [Is].EqualTo("COMPRAS PRUEBA"))
+        Assert.That(Valor("Select nombre From CentrosCostoConta Where id_ccosto = 'T01'"), [Is].EqualTo("COMPRAS PRUEBA"))
 
         Elige(F, "ColCentroCosto", "T01")
         Clic(F, "CmdEliminar")
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select Count(*) From CentrosCostoConta Where id_ccosto = 'T01'"), [Is].EqualTo(0))
+        Assert.That(Valor("Select Count(*) From CentrosCostoConta Where id_ccosto = 'T01'"), [Is].EqualTo(0))
 
         Clic(F, "cmdNuevo")
         C(Of ComboBox)(F, "CmbTipo").Text = ""
@@ -205,7 +152,7 @@ Public Class CatalogosTests
             Clic(F, "CmdAceptar")
         Next
         Assert.That(Hubo("ya existe"), [Is].True)
-        Assert.That(Dato("Select cuenta From AfContable Where id_empresa = '01' And afcontable = 'TPRUEBA' And tipo = 'VENTA'"), [Is].EqualTo("@ctabanco1"))
+        Assert.That(Valor("Select cuenta From AfContable Where id_empresa = '01' And afcontable = 'TPRUEBA' And tipo = 'VENTA'"), [Is].EqualTo("@ctabanco1"))
         Clic(F, "CmdCancela")
 
         Clic(F, "CmdRefrescar")
@@ -214,17 +161,17 @@ Public Class CatalogosTests
         C(Of TextBox)(F, "Txt_Descripcion").Text = "VENTA A CREDITO"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select descripcion From AfContable Where afcontable = 'TPRUEBA'"), [Is].EqualTo("VENTA A CREDITO"))
+        Assert.That(Valor("Select descripcion From AfContable Where afcontable = 'TPRUEBA'"), [Is].EqualTo("VENTA A CREDITO"))
 
         Elige(F, "ColTipo", "VENTA")
         Clic(F, "CmdEliminar")
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select Count(*) From AfContable Where afcontable = 'TPRUEBA'"), [Is].EqualTo(0))
+        Assert.That(Valor("Select Count(*) From AfContable Where afcontable = 'TPRUEBA'"), [Is].EqualTo(0))
     End Sub
 
     <Test>
     Public Sub CatalogoDeAfectacionesAltaModificaYElimina()
-        Ejecuta("Insert Into AfContable (id_empresa, afcontable, tipo, descripcion) Values ('01', 'TPRUEBA2', 'BASE', 'GRUPO PRUEBA')")
+        ConsultaAparte("Insert Into AfContable (id_empresa, afcontable, tipo, descripcion) Values ('01', 'TPRUEBA2', 'BASE', 'GRUPO PRUEBA')")
         Dim F = Abrir("frmAfcontable")
         Clic(F, "cmdNuevo")
         C(Of ComboBox)(F, "CmbEmpresas").Text = "01"
@@ -234,24 +181,24 @@ Public Class CatalogosTests
         C(Of TextBox)(F, "txtDescripcion").Text = "COMPRA PRUEBA"
         C(Of TextBox)(F, "txtCuenta").Text = "@cta1prov"
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select descripcion From AfContable Where afcontable = 'TPRUEBA2' And tipo = 'COMPRA'"), [Is].EqualTo("COMPRA PRUEBA"))
+        Assert.That(Valor("Select descripcion From AfContable Where afcontable = 'TPRUEBA2' And tipo = 'COMPRA'"), [Is].EqualTo("COMPRA PRUEBA"))
 
         Elige(F, "Tipo", "COMPRA")
         Clic(F, "cmdModificar")
         C(Of TextBox)(F, "txtDescripcion").Text = "COMPRA CAMBIADA"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select descripcion From AfContable Where afcontable = 'TPRUEBA2' And tipo = 'COMPRA'"), [Is].EqualTo("COMPRA CAMBIADA"))
+        Assert.That(Valor("Select descripcion From AfContable Where afcontable = 'TPRUEBA2' And tipo = 'COMPRA'"), [Is].EqualTo("COMPRA CAMBIADA"))
 
         Elige(F, "Tipo", "COMPRA")
         Clic(F, "cmdEliminar")
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select Count(*) From AfContable Where afcontable = 'TPRUEBA2' And tipo = 'COMPRA'"), [Is].EqualTo(0))
+        Assert.That(Valor("Select Count(*) From AfContable Where afcontable = 'TPRUEBA2' And tipo = 'COMPRA'"), [Is].EqualTo(0))
     End Sub
 
     <Test>
     Public Sub AfectacionesDeAlmacenPorFamilia()
-        Ejecuta("Insert Into alm.Familias (division, depto, familia, nombre) Values ('T1', 'T2', 'T3', 'FAMILIA PRUEBA')")
+        ConsultaAparte("Insert Into alm.Familias (division, depto, familia, nombre) Values ('T1', 'T2', 'T3', 'FAMILIA PRUEBA')")
         Dim F = Abrir("frmAbcAfeContableAlmacen")
         Clic(F, "CmdRefrescar")
         Elige(F, "ColFamilia", "T3")
@@ -259,26 +206,26 @@ Public Class CatalogosTests
         C(Of TextBox)(F, "Txt_Almacen").Text = "1150"
         C(Of TextBox)(F, "Txt_Ventas").Text = "4100"
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select ctactb_ventas From AfContable_Almacen Where id_empresa = '01' And familia = 'T3' And articulo = ''"), [Is].EqualTo("4100"))
+        Assert.That(Valor("Select ctactb_ventas From AfContable_Almacen Where id_empresa = '01' And familia = 'T3' And articulo = ''"), [Is].EqualTo("4100"))
 
         Elige(F, "ColFamilia", "T3")
         Clic(F, "CmdModificar")
         C(Of TextBox)(F, "Txt_Ventas").Text = "4200"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select ctactb_ventas From AfContable_Almacen Where familia = 'T3'"), [Is].EqualTo("4200"))
+        Assert.That(Valor("Select ctactb_ventas From AfContable_Almacen Where familia = 'T3'"), [Is].EqualTo("4200"))
 
         Elige(F, "ColFamilia", "T3")
         Clic(F, "CmdEliminar")
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select Count(*) From AfContable_Almacen Where familia = 'T3'"), [Is].EqualTo(0))
+        Assert.That(Valor("Select Count(*) From AfContable_Almacen Where familia = 'T3'"), [Is].EqualTo(0))
     End Sub
 
     '##### Series #####
 
     <Test>
     Public Sub SeriesAltaDuplicadaModificaYElimina()
-        Ejecuta("Insert Into Gob_Usuarios_Permisos (usuario, permiso) Values ('ADMIN', 'MODIFICAR_SERIES_CTB')")
+        ConsultaAparte("Insert Into Gob_Usuarios_Permisos (usuario, permiso) Values ('ADMIN', 'MODIFICAR_SERIES_CTB')")
         Dim F = Abrir("frmAbcSeries")
         For Vez As Integer = 1 To 2
             Clic(F, "cmdNuevo")
@@ -288,7 +235,7 @@ Public Class CatalogosTests
             Clic(F, "CmdAceptar")
         Next
         Assert.That(Hubo("ya Existe"), [Is].True)
-        Assert.That(Dato("Select nombre From Series Where id_empresa = '01' And serie = 'TX'"), [Is].EqualTo("SERIE PRUEBA"))
+        Assert.That(Valor("Select nombre From Series Where id_empresa = '01' And serie = 'TX'"), [Is].EqualTo("SERIE PRUEBA"))
         Clic(F, "CmdCancela")
 
         Clic(F, "CmdRefrescar")
@@ -297,17 +244,17 @@ Public Class CatalogosTests
         C(Of TextBox)(F, "txtNombre").Text = "SERIE CAMBIADA"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select nombre From Series Where serie = 'TX'"), [Is].EqualTo("SERIE CAMBIADA"))
+        Assert.That(Valor("Select nombre From Series Where serie = 'TX'"), [Is].EqualTo("SERIE CAMBIADA"))
 
         Elige(F, "ColSerie", "TX")
         Clic(F, "CmdEliminar")
         Clic(F, "CmdAceptar")
-        Assert.That(Dato("Select Count(*) From Series Where serie = 'TX'"), [Is].EqualTo(0))
+        Assert.That(Valor("Select Count(*) From Series Where serie = 'TX'"), [Is].EqualTo(0))
     End Sub
 
     <Test>
     Public Sub SinPermisoNiSupervisorNoSeModificaUnaSerie()
-        Ejecuta("Insert Into Series (id_empresa, serie, nombre) Values ('01', 'TY', 'SERIE AJENA')")
+        ConsultaAparte("Insert Into Series (id_empresa, serie, nombre) Values ('01', 'TY', 'SERIE AJENA')")
         Dim F = Abrir("frmAbcSeries")
         Clic(F, "CmdRefrescar")
         Elige(F, "ColSerie", "TY")
@@ -348,8 +295,8 @@ Public Class CatalogosTests
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdImportarCuentas")
         F.Dispose()
-        Assert.That(Dato("Select nombre From CuentasCtbSAT Where cuenta = '102'"), [Is].EqualTo("Bancos"))
-        Assert.That(Dato("Select Count(*) From CuentasCtbSAT"), [Is].EqualTo(3))
+        Assert.That(Valor("Select nombre From CuentasCtbSAT Where cuenta = '102'"), [Is].EqualTo("Bancos"))
+        Assert.That(Valor("Select Count(*) From CuentasCtbSAT"), [Is].EqualTo(3))
 
         Dim Lista = Abrir("frmCatalogoCuentasSat")
         Clic(Lista, "CmdRefrescar")
@@ -358,9 +305,9 @@ Public Class CatalogosTests
 
     <Test>
     Public Sub ElCodigoSatSeAsignaALasCuentas()
-        Ejecuta("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel) Values ('01', '9T05', '9T05', 'CAJA SAT PRUEBA', 1)")
-        Ejecuta("Delete From CuentasCtbSAT Where cuenta = '101.01'")
-        Ejecuta("Insert Into CuentasCtbSAT (cuenta, nivel, nombre) Values ('101.01', 2, 'Caja y efectivo')")
+        ConsultaAparte("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel) Values ('01', '9T05', '9T05', 'CAJA SAT PRUEBA', 1)")
+        ConsultaAparte("Delete From CuentasCtbSAT Where cuenta = '101.01'")
+        ConsultaAparte("Insert Into CuentasCtbSAT (cuenta, nivel, nombre) Values ('101.01', 2, 'Caja y efectivo')")
         Dim F = Abrir("frmCuentasCtbCodigoSAT")
         C(Of TextBox)(F, "txtFiltroCuenta").Text = "9T05"
         Clic(F, "cmdRefrescar")
@@ -370,7 +317,7 @@ Public Class CatalogosTests
         Grid.CurrentRow.Cells("ColCodigoSAT").Value = "101.01"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdGuardar")
-        Assert.That(Dato("Select codigosat From CuentasCtb Where id_cuentactb = '9T05'"), [Is].EqualTo("101.01"))
+        Assert.That(Valor("Select codigosat From CuentasCtb Where id_cuentactb = '9T05'"), [Is].EqualTo("101.01"))
         Assert.That(Grid.Rows.Cast(Of DataGridViewRow).First().Cells("ColDescripcion").Value, [Is].EqualTo("Caja y efectivo"))
     End Sub
 

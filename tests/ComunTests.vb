@@ -8,9 +8,8 @@ Public Class ComunTests
     Public Sub Iniciar()
         Dialogos.Iniciar()
         Glb_Id_Empresa = "01"
-        Dim Cmd As New SqlClient.SqlCommand("Delete From CuentasCtb Where id_cuentactb = '9C01'; " &
-            "Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, afectable, baja) Values ('01', '9C01', '9C01', 'CAJA COMUN', 1, 'SI', 'NO')", Glb_cnnServer)
-        Cmd.ExecuteNonQuery()
+        Sql("Delete From CuentasCtb Where id_cuentactb = '9C01'; " &
+            "Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, afectable, baja) Values ('01', '9C01', '9C01', 'CAJA COMUN', 1, 'SI', 'NO')")
     End Sub
 
     <Test>

@@ -15,11 +15,6 @@ Public Class ContaElectronicaTests
     Private Const Uuid2 As String = "9E000000-0000-0000-0000-000000000002"
     Private Const Uuid3 As String = "9E000000-0000-0000-0000-000000000003"
 
-    Private Shared Sub Clic(ByVal Forma As Form, ByVal Boton As String)
-        Control(Of Button)(Forma, Boton).PerformClick()
-        Application.DoEvents()
-    End Sub
-
     <SetUp>
     Public Sub Iniciar()
         Preparar()
@@ -51,8 +46,8 @@ Public Class ContaElectronicaTests
         Dim F As New frmXmlOrganizacionMasiva
         F.Show()
         Assert.AreEqual(Origen, F.TxtDirectorioOrigenRecibidos.Text)
-        Llama(F, "BtnCargarArchivosXml_Click")
-        Llama(F, "BtnValidarArchivosXml_Click_1")
+        Evento(F, "BtnCargarArchivosXml_Click")
+        Evento(F, "BtnValidarArchivosXml_Click_1")
         F.Close()
     End Sub
 
@@ -118,10 +113,10 @@ Public Class ContaElectronicaTests
         F.CboNivelConsulta.SelectedItem = "2"
         F.TxtCuentaInicial.Text = "9B"
         F.TxtCuentaFinal.Text = "9B"
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         F.TxtRutaDestino.Text = Destino
         Dim Tipo As String = Left(Trim(F.CboTipoBalanza.Text), 1)
-        Llama(F, "BtnCatalogoAlSat_Click")
+        Evento(F, "BtnCatalogoAlSat_Click")
         F.Close()
 
         Dim Archivo As String = IO.Path.Combine(Destino, "EDE010101AB1203403B" & Tipo & ".xml")

@@ -9,11 +9,6 @@ Public Class EstadosFinancierosTests
 
     Private Const Layout As String = "ESTADO DE PRUEBA 9E"
 
-    Private Shared Sub Clic(ByVal Forma As Form, ByVal Boton As String)
-        Control(Of Button)(Forma, Boton).PerformClick()
-        Application.DoEvents()
-    End Sub
-
     <SetUp>
     Public Sub Iniciar()
         Preparar()

@@ -4,30 +4,10 @@ Imports elraVia
 <TestFixture>
 Public Class InicioTests
 
-    Private ReadOnly Property Login As frmLogin
-        Get
-            Return Global.elraVia.My.MyProject.Forms.frmLogin
-        End Get
-    End Property
-
-    Private ReadOnly Property Principal As MdiPrincipal
-        Get
-            Return Global.elraVia.My.MyProject.Forms.MdiPrincipal
-        End Get
-    End Property
-
     <SetUp>
     Public Sub Iniciar()
         Dialogos.Iniciar()
         Glb_Usuario = ""
-    End Sub
-
-    Private Sub Entrar(Usuario As String, Password As String)
-        Login.Show()
-        Login.TxtUsuario.Text = Usuario
-        Login.TxtPassword.Text = Password
-        Login.CmdAceptar.PerformClick()
-        Application.DoEvents()
     End Sub
 
     <Test>

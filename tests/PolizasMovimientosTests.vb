@@ -67,11 +67,11 @@ Public Class PolizasMovimientosTests
         Dim Forma As Form = CType(Activator.CreateInstance(GetType(frmLogin).Assembly.GetType("elraVia." & Pantalla)), Form)
         Forma.Show()
         For Each Fecha As String In {"DpFechaIni", "DpFechaFin", "dpFechaPoliza"}
-            Control(Of DateTimePicker)(Forma, Fecha).Value = Dia
+            C(Of DateTimePicker)(Forma, Fecha).Value = Dia
         Next
-        Control(Of Button)(Forma, "cmdRefrescar").PerformClick()
+        C(Of Button)(Forma, "cmdRefrescar").PerformClick()
         Application.DoEvents()
-        Control(Of Button)(Forma, "Cmd_GrabarPoliza").PerformClick()
+        C(Of Button)(Forma, "Cmd_GrabarPoliza").PerformClick()
         Application.DoEvents()
         Return Forma
     End Function
@@ -104,7 +104,7 @@ Public Class PolizasMovimientosTests
     Public Sub UnPeriodoSinMovimientosNoGeneraPoliza()
         Dim Antes As Object = Valor("Select count(*) From PolizasCaptura Where serie = 'PA1'")
         Dim Forma As Form = Genera("FrmPolizasAlmEntradas", #2/28/2032#)
-        Assert.That(Control(Of Button)(Forma, "Cmd_GrabarPoliza").Enabled, [Is].False)
+        Assert.That(C(Of Button)(Forma, "Cmd_GrabarPoliza").Enabled, [Is].False)
         Forma.Close()
         Dim Vacio As New DataTable
         For Each Columna As String In {"Movimiento", "Cuenta", "Agrupar", "Tipo", "Debe", "Haber"}

@@ -1,37 +1,17 @@
 Imports System.Reflection
-Imports System.Data.SqlClient
 Imports elraVia
 
-'What the journal-entry tests share: the session, the database rows they put in and the screens'
-'private buttons and handlers.
+'What the journal-entry tests share: the session and the database rows they put in.
 Public MustInherit Class PolizasBase
 
     Protected Shared Sub Preparar()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
         Dialogos.Iniciar()
         If Glb_Usuario = "" Then
-            Dim Login As frmLogin = Global.elraVia.My.MyProject.Forms.frmLogin
-            Login.Show()
-            Login.TxtUsuario.Text = "ADMIN"
-            Login.TxtPassword.Text = "admin"
-            Login.CmdAceptar.PerformClick()
-            Application.DoEvents()
+            Entrar()
         End If
         Dialogos.Respuesta = MsgBoxResult.Yes
     End Sub
-
-    Protected Shared Sub Sql(ByVal Texto As String, ByVal ParamArray Pares() As Object)
-        Dim Cmd As New SqlCommand(Texto, Glb_cnnServer)
-        For i As Integer = 0 To Pares.Length - 2 Step 2
-            Cmd.Parameters.AddWithValue(Pares(i), Pares(i + 1))
-        Next
-        Cmd.ExecuteNonQuery()
-    End Sub
-
-    Protected Shared Function Valor(ByVal Texto As String, ByVal ParamArray Pares() As Object) As Object
-        Dim Tabla As DataTable = TraeTabla(Texto, Pares)
-        Return If(Tabla.Rows.Count = 0, Nothing, Tabla.Rows(0)(0))
-    End Function
 
     'Accounts (code, name) of company 01, postable except 9911, the parent of 991101.
     Protected Shared Sub Cuentas(ByVal ParamArray Pares() As String)
@@ -49,17 +29,6 @@ Public MustInherit Class PolizasBase
         Sql("Delete From Series Where id_empresa = '01' And serie = @S", "@S", Clave)
         Sql("Insert Into Series (id_empresa, serie, nombre, estatus, folio, fechainicio, fechafin, modulo, concepto) Values ('01', @S, @S, 'ACTIVO', 0, @I, @F, @M, @C)",
             "@S", Clave, "@I", #1/1/2030#, "@F", #12/31/2035#, "@M", Modulo, "@C", Concepto)
-    End Sub
-
-    Protected Shared Function Control(Of T)(ByVal Forma As Object, ByVal Nombre As String) As T
-        Return CType(Forma.GetType().GetProperty(Nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Forma), T)
-    End Function
-
-    'Runs a screen's private handler (sender and EventArgs when it takes them).
-    Protected Shared Sub Llama(ByVal Forma As Object, ByVal Metodo As String)
-        Dim M As MethodInfo = Forma.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).First(Function(x) x.Name = Metodo)
-        M.Invoke(Forma, If(M.GetParameters().Length = 2, New Object() {Forma, EventArgs.Empty}, Nothing))
-        Application.DoEvents()
     End Sub
 
     'A captured entry of series PTA with its lines (account, debit, credit), written through the program.
@@ -100,7 +69,7 @@ Public Class PolizasTests
         Poliza.CmbSerie.Text = "PTA"
         Poliza.DpFecha.Value = #3/10/2031#
         Poliza.TxtConcepto.Text = "PRUEBA DE CAPTURA"
-        Llama(Poliza, "CmdAceptar_Click")
+        Evento(Poliza, "CmdAceptar_Click")
         Dim Clave As String = Poliza.TxtPoliza.Text
         Assert.That(Clave, [Is].EqualTo(FormaPoliza("01", "", "20310310", "PTA", "1", Nothing)))
         For Each Linea In {({"991101", "150", "0"}), ({"9941", "0", "150"})}
@@ -110,7 +79,7 @@ Public Class PolizasTests
             Det.Show()
             Det.TxtCuentaContable.Text = Linea(0) : Det.CboSucursal.Text = "001" : Det.TxtDebe.Text = Linea(1) : Det.txtHaber.Text = Linea(2)
             Det.TxtConcepto.Text = "ASIENTO"
-            Llama(Det, "CmdAceptar_Click")
+            Evento(Det, "CmdAceptar_Click")
             Det.Close()
         Next
         Poliza.Close()
@@ -120,7 +89,7 @@ Public Class PolizasTests
         Pendientes.Show()
         Dim Fila As DataGridViewRow = Pendientes.Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ColPoliza").Value & "" = Clave)
         Pendientes.Grid.CurrentCell = Fila.Cells("ColPoliza")
-        Llama(Pendientes, "BtnActualiza1Poliza")
+        Evento(Pendientes, "BtnActualiza1Poliza")
         Pendientes.Close()
         Assert.That(Valor("Select estatus From Polizas Where poliza = @P", "@P", Clave), [Is].EqualTo("ACTUALIZADA"))
         Assert.That(Valor("Select count(*) From PolizasCaptura Where poliza = @P", "@P", Clave), [Is].EqualTo(0))
@@ -151,20 +120,20 @@ Public Class PolizasTests
         Copiar.Show()
         Dim Origen = Sub()
                          Copiar.CboSerie0.Text = "PTA" : Copiar.TxtNumero0.Text = "000001" : Copiar.DpFecha0.Value = #4/5/2031#
-                         Llama(Copiar, "DpFecha0_LostFocus")
+                         Evento(Copiar, "DpFecha0_LostFocus")
                      End Sub
         Origen()
         Copiar.ChkCopiar.Checked = True
         Copiar.txtConcepto1.Text = "COPIA DE PRUEBA"
         Copiar.DpFecha1.Value = #4/20/2031#
-        Llama(Copiar, "CmdAceptar_Click")
+        Evento(Copiar, "CmdAceptar_Click")
         Dim Copia As String = FormaPoliza("01", "", "20310420", "PTA", "2", Nothing)
         Assert.That(Valor("Select concepto From PolizasCaptura Where poliza = @P", "@P", Copia), [Is].EqualTo("COPIA DE PRUEBA"))
         Assert.That(Valor("Select count(*) From PolizasCapturaDet Where poliza = @P", "@P", Copia), [Is].EqualTo(2))
 
         Copiar.ChkDesactualizar.Checked = True
         Origen()
-        Llama(Copiar, "CmdAceptar_Click")
+        Evento(Copiar, "CmdAceptar_Click")
         Copiar.Close()
         Assert.That(Valor("Select count(*) From Polizas Where poliza = @P", "@P", Clave), [Is].EqualTo(0))
         Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P", "@P", Clave), [Is].EqualTo("AGREGAR"))

@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Reflection
 Imports elraVia
 
@@ -15,15 +14,15 @@ Public Class ReportesTests
     Public Sub Datos()
         Entrar()
         For Each Tabla As String In {"PolizasCapturaDet", "PolizasCaptura", "PolizasDet", "Polizas"}
-            Ejecuta("Delete From " & Tabla & " Where id_empresa = '01' And serie = 'R97'")
+            Sql("Delete From " & Tabla & " Where id_empresa = '01' And serie = 'R97'")
         Next
-        Ejecuta("Delete From CtbSaldos Where id_empresa = '01' And ejercicio = 2033")
-        Ejecuta("Delete From CuentasCtb Where id_empresa = '01' And (id_cuentactb Like '97%' Or id_cuentactb In ('6102.97', '6102.97.01', '6101.02.97'))")
+        Sql("Delete From CtbSaldos Where id_empresa = '01' And ejercicio = 2033")
+        Sql("Delete From CuentasCtb Where id_empresa = '01' And (id_cuentactb Like '97%' Or id_cuentactb In ('6102.97', '6102.97.01', '6101.02.97'))")
         Dim Cuentas(,) As String = {{"9701", "CAJA", "D", "NO"}, {"9701.01", "CAJA GENERAL", "D", "SI"}, {"9721", "PROVEEDORES", "A", "SI"},
             {"9741", "VENTAS", "A", "NO"}, {"9741.01", "VENTAS CONTADO", "A", "SI"}, {"6102.97", "GASTOS DE VENTA R97", "D", "NO"},
             {"6102.97.01", "PUBLICIDAD R97", "D", "SI"}, {"6101.02.97", "INTERESES R97", "D", "SI"}}
         For i As Integer = 0 To Cuentas.GetUpperBound(0)
-            Ejecuta("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, naturaleza, afectable) Values ('01', @C, @M, @N, @Nivel, @Nat, @A)",
+            Sql("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, naturaleza, afectable) Values ('01', @C, @M, @N, @Nivel, @Nat, @A)",
                 "@C", Cuentas(i, 0), "@M", Left(Cuentas(i, 0), 4), "@N", Cuentas(i, 1), "@Nivel", Cuentas(i, 0).Split("."c).Length,
                 "@Nat", If(Cuentas(i, 2) = "D", "DEUDORA", "ACREEDORA"), "@A", Cuentas(i, 3))
         Next
@@ -43,43 +42,23 @@ Public Class ReportesTests
 
     Private Sub Entrar()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        If Glb_Usuario = "" OrElse Global.elraVia.My.MyProject.Forms.MdiPrincipal.CboEmpresas.Text <> "01" Then
+        If Glb_Usuario = "" OrElse Principal.CboEmpresas.Text <> "01" Then
             Dialogos.Iniciar()
-            Dim Login As frmLogin = Global.elraVia.My.MyProject.Forms.frmLogin
-            Login.Show()
-            Login.TxtUsuario.Text = "ADMIN"
-            Login.TxtPassword.Text = "admin"
-            Login.CmdAceptar.PerformClick()
-            Application.DoEvents()
+            Pantallas.Entrar()
         End If
         Glb_Id_Empresa = "01"
     End Sub
 
-    Private Shared Sub Ejecuta(ByVal Sql As String, ByVal ParamArray Pares() As Object)
-        Dim Cmd As New SqlCommand(Sql, Glb_cnnServer)
-        For i As Integer = 0 To Pares.Length - 2 Step 2
-            Cmd.Parameters.AddWithValue(Pares(i), Pares(i + 1))
-        Next
-        Cmd.ExecuteNonQuery()
-    End Sub
-
     'A captured entry of series R97 (lines: account, debit, credit) posted by the program.
     Private Shared Sub Postea(ByVal Poliza As String, ByVal Fecha As Date, ByVal ParamArray Lineas() As Object)
-        Ejecuta("Insert Into PolizasCaptura (id_empresa, id_sucursal, fecha, serie, numero, poliza, periodo, concepto, usuario, estatus) Values ('01', '001', @F, 'R97', @N, @P, @Per, @P, 'ADMIN', 'AGREGAR')",
+        Sql("Insert Into PolizasCaptura (id_empresa, id_sucursal, fecha, serie, numero, poliza, periodo, concepto, usuario, estatus) Values ('01', '001', @F, 'R97', @N, @P, @Per, @P, 'ADMIN', 'AGREGAR')",
             "@F", Fecha, "@N", CInt(Right(Poliza, 2)), "@P", Poliza, "@Per", Format(Fecha, "yyyyMM"))
         For i As Integer = 0 To Lineas.Length - 3 Step 3
-            Ejecuta("Insert Into PolizasCapturaDet (id_empresa, id_sucursal, fecha, serie, numero, poliza, renglon, periodo, id_cuentactb, concepto, debe, haber, referencia) " &
+            Sql("Insert Into PolizasCapturaDet (id_empresa, id_sucursal, fecha, serie, numero, poliza, renglon, periodo, id_cuentactb, concepto, debe, haber, referencia) " &
                 "Values ('01', '001', @F, 'R97', @N, @P, @R, @Per, @C, 'ASIENTO', @D, @H, @Ref)", "@F", Fecha, "@N", CInt(Right(Poliza, 2)), "@P", Poliza,
                 "@R", i \ 3 + 1, "@Per", Format(Fecha, "yyyyMM"), "@C", Lineas(i), "@D", CDec(Lineas(i + 1)), "@H", CDec(Lineas(i + 2)), "@Ref", If(Poliza = "R97-05", "970001", ""))
         Next
         Assert.That(SP_ActualizaPoliza("01", Poliza), [Is].True, "no se actualizó " & Poliza)
-    End Sub
-
-    'Runs a screen's handler (public or private) as its button or menu would.
-    Private Shared Sub Llama(ByVal Forma As Object, ByVal Metodo As String)
-        Dim M As MethodInfo = Forma.GetType().GetMethod(Metodo, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
-        M.Invoke(Forma, If(M.GetParameters().Length = 2, New Object() {Forma, EventArgs.Empty}, Nothing))
-        Application.DoEvents()
     End Sub
 
     'The rows of a grid whose column has the given text, and a cell of one as a number.
@@ -117,13 +96,13 @@ Public Class ReportesTests
         F.CboNivelConsulta.SelectedItem = "2"
         F.TxtCuentaInicial.Text = "97"
         F.TxtCuentaFinal.Text = "97"
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Return F
     End Function
 
     <Test>
     Public Sub LaBalanzaDelMesRegeneraSaldosYCuadra()
-        Ejecuta("Update CtbSaldos Set debe_mar = 0, haber_mar = 0, saldo_mar = 0 Where id_empresa = '01' And ejercicio = 2033")
+        Sql("Update CtbSaldos Set debe_mar = 0, haber_mar = 0, saldo_mar = 0 Where id_empresa = '01' And ejercicio = 2033")
         Dim F As frmBalanzaCom = Balanza()
         Dim Esperado As New Dictionary(Of String, Decimal()) From {
             {"9701", {300, 1200, 0, 1500, 0}}, {"9701.01", {300, 1200, 0, 1500, 0}}, {"9721", {0, 0, 200, 0, 200}},
@@ -150,7 +129,7 @@ Public Class ReportesTests
         IO.File.Delete(Archivo)
         Guardado = New Timer With {.Interval = 100}
         Guardado.Start()
-        Llama(F, "ExportarBalanzaExcel")
+        Evento(F, "ExportarBalanzaExcel")
         Guardado.Stop()
         Using Libro As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(Archivo))
             Dim Hoja = Libro.Workbook.Worksheets("Balanza")
@@ -172,12 +151,12 @@ Public Class ReportesTests
         F.cboSucursal.Text = "TODAS"
         F.dpFechaIni.Value = #3/1/2033#
         F.dpFechaFin.Value = #3/31/2033#
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Dim Renglones = Filas(F.Grid, "ColId_CuentaCtb", "9701.01")
         Assert.That(Renglones.Select(Function(r) r.Cells("ColOrden").Value & "").ToList(), [Is].EqualTo({"0", "1", "1", "2"}))
         Assert.That(Renglones.Select(Function(r) Num(r, "ColSaldoActual")).ToList(), [Is].EqualTo({300D, 1300D, 1500D, 1500D}))
         Assert.That(Num(Renglones(3), "ColDebe"), [Is].EqualTo(1200D))
-        Llama(F, "BtnReporte_Click")
+        Evento(F, "BtnReporte_Click")
         Dim Visor = Application.OpenForms.OfType(Of FrmReporte)().Last().Visor
         Assert.That(Visor.ReportSource.DataSource.Rows.Count, [Is].EqualTo(4))
         Assert.That(Visor.ReportSource.DataDefinition.FormulaFields("Empresa").Value, [Is].EqualTo(GLb_NombreEmpresa))
@@ -188,7 +167,7 @@ Public Class ReportesTests
     Public Sub ElAuxiliarSinConsultarNoImprime()
         Dim F As New frmAuxCuentasCTB
         F.Show()
-        Llama(F, "BtnReporte_Click")
+        Evento(F, "BtnReporte_Click")
         Assert.That(Dialogos.Mensajes, Has.Some.Contains("No hay información para imprimir"))
         F.Close()
     End Sub
@@ -200,7 +179,7 @@ Public Class ReportesTests
         F.CboSerie.Text = "TODAS"
         F.dpFechaIni.Value = #3/1/2033#
         F.dpFechaFin.Value = #3/31/2033#
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Assert.That(F.Grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) (r.Cells("ColPolizadet").Value & "").StartsWith("R97-0")), [Is].EqualTo(4))
         Dim Totales = Filas(F.Grid, "ColNombreCuentaCtb", "Totales de Poliza")
         Assert.That(Totales.Select(Function(r) Num(r, "ColDebe")).ToList(), [Is].EqualTo({1000D, 200D}))
@@ -218,7 +197,7 @@ Public Class ReportesTests
         F.OptDetallada.Checked = True
         F.TxtCuentaInicial.Text = "97"
         F.TxtCuentaFinal.Text = "97"
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Dim Fila = Filas(F.Grid, "ColCuentaCtb", "9701.01").First()
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColDebeDelMes"), Num(Fila, "ColSaldoDeudor")}, [Is].EqualTo({1300D, 200D, 1500D}))
         Assert.That(Num(Filas(F.Grid, "ColCuentaCtb", "9701").First(), "ColDebeDelMes"), [Is].EqualTo(200D))
@@ -231,7 +210,7 @@ Public Class ReportesTests
         F.Show()
         F.dpFechaIni.Value = #3/31/2033#
         F.dpFechaFin.Value = #3/1/2033#
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Assert.That(Dialogos.Mensajes, Has.Some.Contains("La fecha inicial es mayor"))
         Assert.That(F.Grid.Rows.Count, [Is].EqualTo(0))
         F.Close()
@@ -246,7 +225,7 @@ Public Class ReportesTests
         F.OptDetallada.Checked = True
         F.TxtCuentaInicial.Text = "97"
         F.TxtCuentaFinal.Text = "97"
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Assert.That(Num(Filas(F.Grid, "ColCuentaCtb", "9701.01").Single(), "ColSaldoAnterior"), [Is].EqualTo(1500D))
         F.Close()
     End Sub
@@ -257,7 +236,7 @@ Public Class ReportesTests
         F.Show()
         F.dpFechaIni.Value = #3/1/2033#
         F.dpFechaFin.Value = #3/31/2033#
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Assert.That(Filas(F.Grid, "ColCuentaCtb", "9701.01").Count, [Is].EqualTo(2))
         Dim Fila As Integer = Filas(F.Grid, "ColCuentaCtb", "9701.01").Last().Index + 1
         Assert.That(Num(F.Grid.Rows(Fila), "ColDebe"), [Is].EqualTo(1200D))
@@ -271,7 +250,7 @@ Public Class ReportesTests
         F.CboEmpresaConsulta.Text = "01"
         F.CboEjercicioConsulta.Text = "2033"
         F.CboMesConsulta.SelectedItem = "03"
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Dim Fila = Filas(F.Grid, "ColId_CuentaCtb", "9741").Single()
         Assert.That({Num(Fila, "ColSaldoFebrero"), Num(Fila, "ColSaldoMarzo")}, [Is].EqualTo({300D, 1300D}))
         F.Close()
@@ -284,7 +263,7 @@ Public Class ReportesTests
         Mensual.CboEjercicioConsulta.Text = "2033"
         Mensual.CboMesConsulta.SelectedItem = "03"
         Mensual.TxtidMayor.Text = "9701.01"
-        Llama(Mensual, "cmdRefrescar_Click")
+        Evento(Mensual, "cmdRefrescar_Click")
         Dim Fila = Filas(Mensual.Grid, "ColCuenta", "9701.01").Single()
         Assert.That({Num(Fila, "ColSaldoMesAnt"), Num(Fila, "ColMesActual"), Num(Fila, "ColSaldoActual")}, [Is].EqualTo({300D, 1200D, 1500D}))
         Mensual.Close()
@@ -293,7 +272,7 @@ Public Class ReportesTests
         Anual.CboEjercicioConsulta.Text = "2033"
         Anual.CboMesConsulta.SelectedItem = "03"
         Anual.TxtCuenta.Text = "97"
-        Llama(Anual, "cmdRefrescar_Click")
+        Evento(Anual, "cmdRefrescar_Click")
         Fila = Filas(Anual.Grid, "ColCuenta", "9741").Single()
         Assert.That({Num(Fila, "ColSaldoMesAnt"), Num(Fila, "ColPorElMesAnt"), Num(Fila, "ColMesActual"), Num(Fila, "ColSaldoActual")}, [Is].EqualTo({300D, 300D, 1000D, 1300D}))
         Anual.Close()
@@ -333,7 +312,7 @@ Public Class ReportesTests
         F.TxtCuentaInicial.Text = "9741.01"
         F.CboEjercicioConsulta.Text = "2033"
         F.CboMesConsulta.Text = "03"
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Dim Marzo = Filas(F.Grid, "ColPeriodo", "Marzo").Single()
         Assert.That({Num(Marzo, "ColHaber"), Num(Marzo, "ColMovimientoNeto"), Num(Marzo, "ColSaldo")}, [Is].EqualTo({1000D, 1000D, 1300D}))
         F.Close()
@@ -347,7 +326,7 @@ Public Class ReportesTests
         Mes.CboMesConsulta.Text = "03"
         Mes.TxtCuentaInicial.Text = "97"
         Mes.TxtCuentaFinal.Text = "97"
-        Llama(Mes, "cmdRefrescar_Click")
+        Evento(Mes, "cmdRefrescar_Click")
         Assert.That(Num(Filas(Mes.Grid, "ColCuentaCtb", "9721").First(), "ColSaldoAcreedor"), [Is].EqualTo(200D))
         Mes.Close()
         Dim Fechas As New frmRelCuentasCtbFechas
@@ -356,7 +335,7 @@ Public Class ReportesTests
         Fechas.dpFechaFin.Value = #4/30/2033#
         Fechas.TxtCuentaInicial.Text = "97"
         Fechas.TxtCuentaFinal.Text = "97"
-        Llama(Fechas, "cmdRefrescar_Click")
+        Evento(Fechas, "cmdRefrescar_Click")
         Dim Fila = Filas(Fechas.Grid, "ColCuentaCtb", "9721").Single()
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColHaberDelMes"), Num(Fila, "ColSaldoAcreedor")}, [Is].EqualTo({0D, 270D, 270D}))
         Assert.That(Num(Filas(Fechas.Grid, "ColCuentaCtb", "9701").Single(), "ColSaldoDeudor"), [Is].EqualTo(1500D))
@@ -365,14 +344,14 @@ Public Class ReportesTests
 
     <Test>
     Public Sub LasPolizasPendientesSeListan()
-        Ejecuta("Insert Into PolizasCaptura (id_empresa, id_sucursal, fecha, serie, numero, poliza, periodo, concepto, usuario, estatus, debe, haber) " &
+        Sql("Insert Into PolizasCaptura (id_empresa, id_sucursal, fecha, serie, numero, poliza, periodo, concepto, usuario, estatus, debe, haber) " &
                 "Values ('01', '001', '2033-03-15', 'R97', 99, 'R97-99', '203303', 'PENDIENTE R97', 'ADMIN', 'AGREGAR', 10, 0)")
         Dim F As New frmRepPolPend
         F.Show()
         F.CboUsuarioConsulta.Text = "TODAS"
         F.dpFechaIni.Value = #3/1/2033#
         F.dpFechaFin.Value = #3/31/2033#
-        Llama(F, "cmdRefrescar_Click")
+        Evento(F, "cmdRefrescar_Click")
         Assert.That(Num(Filas(F.Grid, "ColPoliza", "R97-99").Single(), "ColDescuadre"), [Is].EqualTo(10D))
         F.Close()
     End Sub
@@ -384,7 +363,7 @@ Public Class ReportesTests
         F.CboEjercicio.Text = "2033"
         F.CboMesInicio.SelectedItem = "04"
         F.CboMesFin.SelectedItem = "04"
-        Llama(F, "cmdConsultar_Click")
+        Evento(F, "cmdConsultar_Click")
         Assert.That(Filas(F.Grid, "ColPoliza", "R97-4").Select(Function(r) r.Cells("ColCuenta").Value).ToList(), [Is].EqualTo({"6102.97.01", "6101.02.97", "9721"}))
         Assert.That(Num(Filas(F.Grid, "ColProveedor", "TOTAL 6101:").Single(), "ColDebe"), [Is].EqualTo(20D))
         F.Close()
@@ -397,7 +376,7 @@ Public Class ReportesTests
         F.cboEmpresa.Text = "01"
         F.nudEjercicio.Value = 2033
         F.cboMes.SelectedIndex = 3
-        Llama(F, "btnBuscar_Click")
+        Evento(F, "btnBuscar_Click")
         Dim Concepto = Filas(F.dgvAnaliticas, "colCuenta", "6102.97").Single()
         Assert.That(Concepto.Cells("colDetalle").Value, [Is].EqualTo("GASTOS DE VENTA R97"))
         Assert.That(Num(Concepto, "colMes4"), [Is].EqualTo(50D))
@@ -406,45 +385,45 @@ Public Class ReportesTests
 
     <Test>
     Public Sub LaRelacionAnaliticaDaElSaldoDelTercero()
-        Ejecuta("Delete From bal.TercerosCuentas Where id_cuentactb = '9701.01'")
-        Ejecuta("Delete From bal.Terceros Where nombre = 'CLIENTE R97'")
-        Ejecuta("Insert Into bal.Terceros (id_empresa, nombre) Values ('01', 'CLIENTE R97')")
-        Ejecuta("Insert Into bal.TercerosCuentas (id_tercero, rubro, id_cuentactb) Select id_tercero, 'CLIENTES', '9701.01' From bal.Terceros Where nombre = 'CLIENTE R97'")
+        Sql("Delete From bal.TercerosCuentas Where id_cuentactb = '9701.01'")
+        Sql("Delete From bal.Terceros Where nombre = 'CLIENTE R97'")
+        Sql("Insert Into bal.Terceros (id_empresa, nombre) Values ('01', 'CLIENTE R97')")
+        Sql("Insert Into bal.TercerosCuentas (id_tercero, rubro, id_cuentactb) Select id_tercero, 'CLIENTES', '9701.01' From bal.Terceros Where nombre = 'CLIENTE R97'")
         Dim F As New FrmRelAnaliticas
         F.Show()
         F.CboRubro.SelectedItem = "CLIENTES"
         Elige(F.CboEjercicio, 2033)
         F.CboMes.SelectedItem = 3
-        Llama(F, "cmdGenerar_Click")
+        Evento(F, "cmdGenerar_Click")
         Assert.That(Num(Filas(F.Grid, "ColTercero", "CLIENTE R97").Single(), "ColSaldoSistema"), [Is].EqualTo(1500D))
         F.Close()
     End Sub
 
     <Test>
     Public Sub LaCompulsaDeAlmacenSeñalaLoQueNoEstaEnLaPoliza()
-        Ejecuta("Delete From MovtosInventDet Where id_empresa = '01' And movimiento In (970001, 970002)")
-        Ejecuta("Delete From MovtosInvent Where id_empresa = '01' And movimiento In (970001, 970002)")
-        Ejecuta("Delete From AfContable_Almacen Where id_empresa = '01' And articulo = '9797'")
-        Ejecuta("Delete From alm.Articulos Where articulo = '9797'")
-        Ejecuta("Insert Into alm.Articulos (articulo, nombre) Values ('9797', 'TORNILLO R97')")
-        Ejecuta("Insert Into AfContable_Almacen (id_empresa, articulo, ctactb_almacen) Values ('01', '9797', '9701.01')")
-        Ejecuta("Insert Into MovtosInvent (id_empresa, id_sucursal, movimiento, tipo, folio, fecha, poliza) Values ('01', '001', 970001, 'ENTRADA', 1, '2033-05-10', 'R97-05'), ('01', '001', 970002, 'SALIDA', 2, '2033-05-11', '')")
-        Ejecuta("Insert Into MovtosInventDet (id_empresa, movimiento, renglon, articulo, cantidad, costo) Values ('01', 970001, 1, '9797', 10, 5), ('01', 970002, 1, '9797', 1, 7)")
+        Sql("Delete From MovtosInventDet Where id_empresa = '01' And movimiento In (970001, 970002)")
+        Sql("Delete From MovtosInvent Where id_empresa = '01' And movimiento In (970001, 970002)")
+        Sql("Delete From AfContable_Almacen Where id_empresa = '01' And articulo = '9797'")
+        Sql("Delete From alm.Articulos Where articulo = '9797'")
+        Sql("Insert Into alm.Articulos (articulo, nombre) Values ('9797', 'TORNILLO R97')")
+        Sql("Insert Into AfContable_Almacen (id_empresa, articulo, ctactb_almacen) Values ('01', '9797', '9701.01')")
+        Sql("Insert Into MovtosInvent (id_empresa, id_sucursal, movimiento, tipo, folio, fecha, poliza) Values ('01', '001', 970001, 'ENTRADA', 1, '2033-05-10', 'R97-05'), ('01', '001', 970002, 'SALIDA', 2, '2033-05-11', '')")
+        Sql("Insert Into MovtosInventDet (id_empresa, movimiento, renglon, articulo, cantidad, costo) Values ('01', 970001, 1, '9797', 10, 5), ('01', 970002, 1, '9797', 1, 7)")
         Dim F As New frmCompulsaAlmDiarioDet
         F.Show()
         F.DpFechaIni.Value = #5/1/2033#
         F.DpFechaFin.Value = #5/31/2033#
         F.txtArticulo.Text = "9797"
-        Llama(F, "TxtCliente_LostFocus")
+        Evento(F, "TxtCliente_LostFocus")
         Assert.That(F.txtNombreArticulo.Text, [Is].EqualTo("TORNILLO R97"))
         F.SSTab.SelectedIndex = F.SSTab.TabPages.IndexOfKey("TabDet")
-        Llama(F, "CmdRefrescar_Click")
+        Evento(F, "CmdRefrescar_Click")
         Dim Movimientos = F.Grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
         Assert.That(Movimientos.Select(Function(r) r.Cells("ColMovimiento").Value & "").ToList(), [Is].EqualTo({"970001", "970002"}))
         Assert.That(Movimientos.Select(Function(r) CDec(r.Cells("ColDif_Debe").Value)).ToList(), [Is].EqualTo({0D, 0D}))
         Assert.That(Movimientos.Select(Function(r) CDec(r.Cells("ColDif_Haber").Value)).ToList(), [Is].EqualTo({0D, 7D}))
         F.SSTab.SelectedIndex = F.SSTab.TabPages.IndexOfKey("TabGral")
-        Llama(F, "CmdRefrescar_Click")
+        Evento(F, "CmdRefrescar_Click")
         Assert.That(Filas(F.GridGral, "ColgSerie", "R97").Select(Function(r) Num(r, "ColgDebeConta")).Single(), [Is].EqualTo(50D))
         F.Close()
     End Sub

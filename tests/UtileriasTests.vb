@@ -1,16 +1,9 @@
-Imports System.Reflection
 Imports elraVia
 
 'The utilities (menu group UTILERIAS) and the VAT refunds, opened from the menu and driven through
 'their buttons; the results are checked in the database.
 <TestFixture>
 Public Class UtileriasTests
-
-    Private ReadOnly Property Principal As MdiPrincipal
-        Get
-            Return Global.elraVia.My.MyProject.Forms.MdiPrincipal
-        End Get
-    End Property
 
     Private Shared ReadOnly Limpieza() As String = {
         "Delete From Cierre_Procesos Where ejercicio = 2031", "Delete From PolizasCaptura Where serie = 'UC'", "Delete From Series Where serie = 'UC'",
@@ -20,59 +13,15 @@ Public Class UtileriasTests
 
     <SetUp>
     Public Sub Iniciar()
-        Dialogos.Iniciar()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        If Not Principal.Visible Then
-            Dim Login As frmLogin = Global.elraVia.My.MyProject.Forms.frmLogin
-            Login.Show()
-            Login.TxtUsuario.Text = "ADMIN"
-            Login.TxtPassword.Text = "admin"
-            Login.CmdAceptar.PerformClick()
-            Application.DoEvents()
-        End If
-        For Each Sql As String In Limpieza
-            ConsultaAparte(Sql)
-        Next
+        Sesion()
+        Limpia(Limpieza)
     End Sub
 
     <TearDown>
     Public Sub Terminar()
-        For Each Hijo As Form In Principal.MdiChildren
-            Hijo.Dispose()
-        Next
-        For Each Sql As String In Limpieza
-            ConsultaAparte(Sql)
-        Next
+        CerrarHijos()
+        Limpia(Limpieza)
     End Sub
-
-    Private Function Abrir(Forma As String) As Form
-        lF_oFormulario(Forma)
-        Application.DoEvents()
-        Return Principal.MdiChildren.First(Function(f) f.Name = Forma)
-    End Function
-
-    Private Shared Function C(Of T As Control)(Forma As Form, Nombre As String) As T
-        Return CType(Forma.Controls.Find(Nombre, True).First(), T)
-    End Function
-
-    Private Shared Sub Clic(Forma As Form, Boton As String)
-        C(Of Button)(Forma, Boton).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Evento(Forma As Form, Handler As String, Optional Args As EventArgs = Nothing)
-        Dim Metodo = Forma.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
-        Metodo.Invoke(Forma, If(Metodo.GetParameters().Length = 0, Nothing, {Forma, If(Args, EventArgs.Empty)}))
-    End Sub
-
-    Private Shared Function Dato(Sql As String) As Object
-        Dim Tabla = ConsultaAparte(Sql)
-        Return If(Tabla.Rows.Count = 0, Nothing, Tabla.Rows(0)(0))
-    End Function
-
-    Private Shared Function Hubo(Texto As String) As Boolean
-        Return Dialogos.Mensajes.Any(Function(m) m.Contains(Texto))
-    End Function
 
     'The supervisor dialog, each time it shows, is answered by ADMIN (a supervisor).
     Private Shared Sub Autoriza(Sender As Object, e As EventArgs)
@@ -103,7 +52,7 @@ Public Class UtileriasTests
             C(Of ComboBox)(F, "CboSucursal").Text = "TODAS"
             C(Of ComboBox)(F, "CboEjercicio").Text = "2031"
             Clic(F, "CmdAceptar")
-            Assert.That(Dato("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And id_empresa = '01' And ejercicio = 2031"), [Is].EqualTo("ABIERTO"))
+            Assert.That(Valor("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And id_empresa = '01' And ejercicio = 2031"), [Is].EqualTo("ABIERTO"))
 
             Dim Grid = C(Of DataGridView)(F, "Grid")
             C(Of ComboBox)(F, "CboEjercicioConsulta").Text = "2031"
@@ -113,7 +62,7 @@ Public Class UtileriasTests
             Dialogos.Respuesta = MsgBoxResult.Yes
             Grid.CurrentCell = Renglon.Cells(Marzo)
             Evento(F, "Grid_CellContentDoubleClick", New DataGridViewCellEventArgs(Marzo, Renglon.Index))
-            Assert.That(Dato("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And ejercicio = 2031"), [Is].EqualTo("CERRADO"))
+            Assert.That(Valor("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And ejercicio = 2031"), [Is].EqualTo("CERRADO"))
             Assert.That(CapturaPoliza("2031/03/15"), [Is].False)
             Assert.That(Hubo("cerrado"), [Is].True)
             Assert.That(CapturaPoliza("2031/04/15"), [Is].True)
@@ -121,7 +70,7 @@ Public Class UtileriasTests
             Renglon = Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ColModulo").Value & "" = "CONTABILIDAD")
             Grid.CurrentCell = Renglon.Cells(Marzo)
             Evento(F, "Grid_CellContentDoubleClick", New DataGridViewCellEventArgs(Marzo, Renglon.Index))
-            Assert.That(Dato("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And ejercicio = 2031"), [Is].EqualTo("ABIERTO"))
+            Assert.That(Valor("Select mes_3 From Cierre_Procesos Where sistema = 'CONTABILIDAD' And ejercicio = 2031"), [Is].EqualTo("ABIERTO"))
             Assert.That(CapturaPoliza("2031/03/15"), [Is].True)
         Finally
             RemoveHandler Supervisor.VisibleChanged, AddressOf Autoriza
@@ -147,8 +96,8 @@ Public Class UtileriasTests
         Evento(F, "Txt_PerFin_LostFocus")
         Clic(F, "Cmd_Aceptar")
         Assert.That(Hubo("Proceso Terminado"), [Is].True)
-        Assert.That(Dato("Select debe_mar - haber_mar From CtbSaldos Where id_cuentactb = '9U01.01' And ejercicio = " & Anio), [Is].EqualTo(380D))
-        Assert.That(Dato("Select saldo_dic From CtbSaldos Where id_cuentactb = '9U01' And ejercicio = " & Anio), [Is].EqualTo(380D))
+        Assert.That(Valor("Select debe_mar - haber_mar From CtbSaldos Where id_cuentactb = '9U01.01' And ejercicio = " & Anio), [Is].EqualTo(380D))
+        Assert.That(Valor("Select saldo_dic From CtbSaldos Where id_cuentactb = '9U01' And ejercicio = " & Anio), [Is].EqualTo(380D))
     End Sub
 
     '##### Reorganizar niveles #####
@@ -163,7 +112,7 @@ Public Class UtileriasTests
         Assert.That(C(Of DataGridView)(F, "Grid").Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells("ColResultado").Value & "" = "DIFIERE"), [Is].EqualTo(2))
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "BtnReorganizarCuentas")
-        Assert.That(Dato("Select string_agg(id_cuentactb || '=' || nivel, ',' Order By id_cuentactb) From CuentasCtb Where id_cuentactb Like '9U02%'"),
+        Assert.That(Valor("Select string_agg(id_cuentactb || '=' || nivel, ',' Order By id_cuentactb) From CuentasCtb Where id_cuentactb Like '9U02%'"),
                     [Is].EqualTo("9U02=1,9U02.01=2,9U02.01.001=3"))
     End Sub
 
@@ -186,7 +135,7 @@ Public Class UtileriasTests
         ConsultaAparte("Insert Into Proveedores (proveedor, nombre, rfc) Values ('9901', 'PROVEEDOR IVA', 'PIV010101AB1')")
         Dim F = Abrir("frmAbcDevoluciones")
         CapturaDevolucion(F, "9901")
-        Assert.That(Dato("Select iva From DevolucionesIVA Where proveedor = '9901' And cheque = '4455' And estatus = 'CAPTURA'"), [Is].EqualTo(160D))
+        Assert.That(Valor("Select iva From DevolucionesIVA Where proveedor = '9901' And cheque = '4455' And estatus = 'CAPTURA'"), [Is].EqualTo(160D))
         Assert.That(C(Of DataGridView)(F, "Grid").Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells("ColCheque").Value & "" = "4455"), [Is].True)
 
         Dialogos.Respuesta = MsgBoxResult.Yes
@@ -202,7 +151,7 @@ Public Class UtileriasTests
         Dim F = Abrir("frmAbcDevoluciones")
         CapturaDevolucion(F, "9902")
         Assert.That(Hubo("No Existe"), [Is].True)
-        Assert.That(Dato("Select Count(*) From DevolucionesIVA Where proveedor = '9902'"), [Is].EqualTo(0))
+        Assert.That(Valor("Select Count(*) From DevolucionesIVA Where proveedor = '9902'"), [Is].EqualTo(0))
     End Sub
 
 End Class
