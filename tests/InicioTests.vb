@@ -65,6 +65,40 @@ Public Class InicioTests
     End Sub
 
     <Test>
+    Public Sub CambiarLaContraseñaTerminaElCicloDeInicio()
+        Sql("Delete From Gob_Usuarios Where usuario = 'NUEVO'")
+        Sql("Insert Into Gob_Usuarios (usuario, nombre, password, id_perfil, id_empresa, id_sucursal, cambiar_password) Values ('NUEVO', 'USUARIO NUEVO', 'temp', 1, '01', '001', 1)")
+        Glb_Usuario = "NUEVO" : Glb_iRaibmac_ssap = 1
+        Dim Cambio As New frmCambiarContraseña
+        Cambio.Show()
+        Cambio.txtPassword.Text = "temp"
+        Cambio.TxtNueva.Text = "nueva1" : Cambio.TxtConfirmar.Text = "otra"
+        Cambio.CmdAceptar.PerformClick()
+        Assert.That(Glb_iRaibmac_ssap, [Is].EqualTo(1))
+        Cambio.TxtConfirmar.Text = "nueva1"
+        Cambio.CmdAceptar.PerformClick()
+        Assert.That(Glb_iRaibmac_ssap, [Is].EqualTo(0))
+        Assert.That(Valor("Select password From Gob_Usuarios Where usuario = 'NUEVO'"), [Is].EqualTo("nueva1"))
+        Assert.That(Valor("Select cambiar_password From Gob_Usuarios Where usuario = 'NUEVO'"), [Is].EqualTo(0))
+        Cambio.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub SincronizarReportesCopiaLosArchivosDelOrigen()
+        Dim Origen As String = Global.elraVia.My.MySettings.Default.RutaReportesOrigen
+        IO.Directory.CreateDirectory(IO.Path.Combine(Origen, "elraVia"))
+        IO.File.WriteAllText(IO.Path.Combine(Origen, "elraVia", "rptPrueba.rpt"), "reporte")
+        Dim Destino As String = IO.Path.Combine(IO.Path.GetTempPath(), "elravia-reportes")
+        Dim Descarga As New frmDescargarReportes
+        Descarga.Show()
+        Descarga.lblopcion.Text = "Reporte" : Descarga.txtDestino.Text = Destino
+        Descarga.CmdDescargar.PerformClick()
+        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Destino, "elraVia", "rptPrueba.rpt")), [Is].EqualTo("reporte"))
+        Descarga.Close()
+        IO.File.Delete(IO.Path.Combine(Origen, "elraVia", "rptPrueba.rpt"))
+    End Sub
+
+    <Test>
     Public Sub UnaContraseñaEquivocadaSeRechaza()
         Entrar("ADMIN", "otra")
         Assert.That(Glb_Usuario, [Is].EqualTo(""))
