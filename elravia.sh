@@ -11,4 +11,5 @@ dotnet build stubs/WebServer/WebServer.vbproj -c Release -nologo -v q
 dotnet build src/elraVia.vbproj -c Release -nologo -v q
 cd src/bin/Release
 export MONO_IOMAP=all
-if [ -n "${DISPLAY:-}" ]; then exec mono elraVia.exe; else exec xvfb-run -a -s "-screen 0 1280x1024x24" mono elraVia.exe; fi
+# Without a display: Xvfb with a window manager (openbox), so the main window can maximize.
+if [ -n "${DISPLAY:-}" ]; then exec mono elraVia.exe; else exec xvfb-run -a -s "-screen 0 1920x1440x24" sh -c 'openbox & exec mono elraVia.exe'; fi

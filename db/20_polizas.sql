@@ -194,6 +194,7 @@ DECLARE
     r record;
     n int; td numeric; th numeric;
 BEGIN
+    IF trim(coalesce(v_pol, '')) = '' THEN RETURN; END IF;  -- the totals row of frmPolizasPendientes
     SELECT * INTO h FROM polizascaptura pc WHERE pc.id_empresa = v_emp AND pc.poliza = v_pol;
     IF NOT FOUND THEN
         RAISE EXCEPTION 'La póliza % no está en captura.', v_pol;

@@ -59,6 +59,7 @@ Public Class MdiPrincipal
 
     Private Sub PanelBarraTitulo_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelBarraTitulo.MouseMove
         '##### Para mover la ventana ####
+        On Error Resume Next 'user32 is missing under Mono
         ReleaseCapture()
         ' Releasing the mouse capture first hands the drag to the system, so dragging the custom
         ' title panel moves the window the way a normal caption would.

@@ -340,7 +340,7 @@ Partial Class frmAbcSeries
         '
         'ColAutomatica
         '
-        Me.ColAutomatica.DataPropertyName = "auto"
+        Me.ColAutomatica.DataPropertyName = "Automatica"
         Me.ColAutomatica.HeaderText = "Auto"
         Me.ColAutomatica.MinimumWidth = 6
         Me.ColAutomatica.Name = "ColAutomatica"

@@ -304,4 +304,7 @@ L0:
     Private Sub frmBalanzaFechas_Load_1(sender As Object, e As EventArgs) Handles MyBase.Load
         VOficina.btnMostrar(Me.cmdRefrescar)
     End Sub
+    Private Sub CmdSalir_Click(sender As Object, e As EventArgs) Handles CmdSalir.Click
+        Me.Close()
+    End Sub
 End Class
