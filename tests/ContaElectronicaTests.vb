@@ -2,8 +2,9 @@ Imports elraVia
 
 'Electronic accounting (CONTA ELECTRONICA) of company 01 (RFC EDE010101AB1): the SAT chart of
 'accounts XML of November, the trial balance XML of March 2034 (entry B9E-01, accounts 9B..), CFDI
-'files made here (folder /tmp/elravia-x-xml) organised, listed and linked to a posted entry of
-'series X9E, and a malformed file that is reported and not stored.
+'files made here (folder /tmp/elravia-x-xml) organised, listed (by issuer, by concept line) and linked
+'to a posted entry of series X9E, entries of series X9R listed with the total of their linked CFDI,
+'and a malformed file that is reported and not stored.
 <TestFixture>
 Public Class ContaElectronicaTests
     Inherits PolizasBase
@@ -14,6 +15,10 @@ Public Class ContaElectronicaTests
     Private Const Uuid1 As String = "9E000000-0000-0000-0000-000000000001"
     Private Const Uuid2 As String = "9E000000-0000-0000-0000-000000000002"
     Private Const Uuid3 As String = "9E000000-0000-0000-0000-000000000003"
+    Private Const Uuid4 As String = "9E000000-0000-0000-0000-000000000004"
+    Private Const Uuid5 As String = "9E000000-0000-0000-0000-000000000005"
+    Private Const Uuid6 As String = "9E000000-0000-0000-0000-000000000006"
+    Private Const Uuid7 As String = "9E000000-0000-0000-0000-000000000007"
 
     <SetUp>
     Public Sub Iniciar()
@@ -179,6 +184,62 @@ Public Class ContaElectronicaTests
         Assert.IsTrue(IO.File.Exists(Malo))
         Assert.IsFalse(Dialogos.Mensajes.Any(Function(m) m.Contains("Se termino Correctamente")))
         Assert.AreEqual(2, Dialogos.Mensajes.Count, String.Join(" | ", Dialogos.Mensajes))
+    End Sub
+
+    <Test>
+    Public Sub LasFacturasEmitidasSeListanPorEmisorYFolio()
+        IO.File.WriteAllText(IO.Path.Combine(Origen, "d.xml"), Cfdi(Uuid4, "104"))
+        IO.File.WriteAllText(IO.Path.Combine(Origen, "e.xml"), Cfdi(Uuid5, "105"))
+        Organiza()
+        Dim F = Abrir("frmFacturasEmitidas")
+        C(Of DateTimePicker)(F, "DpFechaIni").Value = #3/1/2033#
+        C(Of DateTimePicker)(F, "DpFechaFin").Value = #3/31/2033#
+        C(Of ComboBox)(F, "cboRfcEmisorConsulta").Text = "AAA010101AAA"
+        C(Of TextBox)(F, "TxtFolioConsulta").Text = "105"
+        Clic(F, "cmdRefrescar")
+        Dim Filas = C(Of DataGridView)(F, "Grid").Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ColFolioFiscal").Value & "|" & r.Cells("ColConceptos").Value & "|" & r.Cells("ColTotal").Value).ToList()
+        F.Close()
+        CollectionAssert.AreEqual({Uuid5 & "|2|1,160.00"}, Filas, String.Join(" | ", Dialogos.Mensajes))
+    End Sub
+
+    <Test>
+    Public Sub ElDetalleDeLosRecibidosDaUnRenglonPorConceptoYSusTotales()
+        IO.File.WriteAllText(IO.Path.Combine(Origen, "f.xml"), Cfdi(Uuid6, "106"))
+        Organiza()
+        Dim F = Abrir("frmXmlFacturasDet")
+        C(Of DateTimePicker)(F, "DpFechaIni").Value = #3/1/2033#
+        C(Of DateTimePicker)(F, "DpFechaFin").Value = #3/31/2033#
+        C(Of TextBox)(F, "TxtFolioConsulta").Text = "106"
+        Clic(F, "cmdRefrescar")
+        Dim Grid = C(Of DataGridView)(F, "Grid")
+        Dim Filas = Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ColUUID").Value & "|" & r.Cells("ColXml").Value & "|" & r.Cells("ColDescripcion").Value & "|" & r.Cells("ColCantidad").Value & "|" & r.Cells("ColImporte").Value).ToList()
+        Dim Titulo As String = F.Text
+        F.Close()
+        CollectionAssert.AreEqual({Uuid6 & "|Ver Xml|TORNILLO|2.00|500.00", Uuid6 & "|Ver Xml|SERVICIO|1.00|500.00", "|||3.00|1,000.00"}, Filas, String.Join(" | ", Dialogos.Mensajes))
+        StringAssert.EndsWith("RECIBIDAS (2)", Titulo)
+    End Sub
+
+    <Test>
+    Public Sub LasPolizasSeListanConElTotalDeSusComprobantesYSeFiltranLasQueNoCuadran()
+        Sql("Delete From Polizas Where id_empresa = '01' And serie = 'X9R'")
+        Sql("Delete From Series Where id_empresa = '01' And serie = 'X9R'")
+        Sql("Insert Into Series (id_empresa, serie, nombre, rel_comprobante) Values ('01', 'X9R', 'GASTOS 9E', 1)")
+        Sql("Insert Into Polizas (id_empresa, fecha, serie, numero, poliza, concepto, debe, haber) Values ('01', @F, 'X9R', 1, 'X9R-1', 'GASTO 1', 1160, 1160), ('01', @F, 'X9R', 2, 'X9R-2', 'GASTO 2', 500, 500)", "@F", #4/10/2033#)
+        Sql("Insert Into Rel_PolizaComprobantes (id_empresa, poliza, uuid, fecha_comprobante, total) Values ('01', 'X9R-1', @U, @F, 1160)", "@U", Uuid7, "@F", #4/9/2033#)
+        Dim F = Abrir("FrmRelPolizaComprobantes")
+        C(Of ComboBox)(F, "CboSerie").Text = "X9R"
+        C(Of DateTimePicker)(F, "DtpDe").Value = #4/1/2033#
+        C(Of DateTimePicker)(F, "DtpA").Value = #4/30/2033#
+        Dim Grid = C(Of DataGridView)(F, "Grid")
+        Dim Filas = Function() Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ColPoliza").Value & "|" & r.Cells("ColTotalPoliza").Value & "|" & r.Cells("ColTotalComprobante").Value & "|" & r.DefaultCellStyle.BackColor.Name).ToList()
+        Clic(F, "cmdRefrescar")
+        Dim Todas = Filas()
+        C(Of CheckBox)(F, "chkFolio").Checked = True
+        Clic(F, "cmdRefrescar")
+        Dim Descuadradas = Filas()
+        F.Close()
+        CollectionAssert.AreEqual({"X9R-1|1,160.00|1,160.00|LightYellow", "X9R-2|500.00|0.00|LightPink", "|||Yellow"}, Todas, String.Join(" | ", Dialogos.Mensajes))
+        CollectionAssert.AreEqual({"X9R-2|500.00|0.00|LightPink", "|||Yellow"}, Descuadradas)
     End Sub
 
 End Class

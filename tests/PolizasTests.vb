@@ -141,6 +141,42 @@ Public Class PolizasTests
     End Sub
 
     <Test>
+    Public Sub LasPolizasActualizadasSeFiltranSeVenYSeReportan()
+        Dim Primera As String = PolizaCapturada(#6/7/2031#, "991101", 100D, 0D, "9941", 0D, 100D)
+        Dim Segunda As String = PolizaCapturada(#6/9/2031#, "991101", 60D, 0D, "9941", 0D, 60D)
+        Assert.That(SP_ActualizaPoliza("01", Primera) And SP_ActualizaPoliza("01", Segunda), [Is].True)
+        Dim F = Abrir("frmPolizasActCTB")
+        Evento(F, "CboSerie_GotFocus")
+        C(Of ComboBox)(F, "CboSerie").Text = "PTA"
+        C(Of DateTimePicker)(F, "dpFechaIni").Value = #6/1/2031#
+        C(Of DateTimePicker)(F, "dpFechaFin").Value = #6/30/2031#
+        Clic(F, "cmdRefrescar")
+        Dim Grid = C(Of DataGridView)(F, "Grid")
+        Assert.That(F.Text, [Does].Contain("( 4 ) Asientos Contables en : ( 2 )"))
+        Assert.That(Grid.Rows(2).Cells("ColDebe").Value, [Is].EqualTo("100.00"))
+
+        C(Of TextBox)(F, "TxtNumeroInicial").Text = "2"
+        Clic(F, "cmdRefrescar")
+        Assert.That(Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ColPoliza").Value & "").ToArray(), [Is].EqualTo({Segunda, Segunda, ""}))
+        Grid.CurrentCell = Grid.Rows(0).Cells("ColImprimir")
+        Evento(F, "Grid_CellContentDoubleClick", New DataGridViewCellEventArgs(Grid.Columns("ColImprimir").Index, 0))
+        Dim Visor = Application.OpenForms.OfType(Of FrmReporte)().Last()
+        Assert.That(Visor.Text, [Does].Contain(sPoliza(Segunda)))
+        Assert.That(Visor.Visor.ReportSource.DataSource.Rows(0)("Debe"), [Is].EqualTo("60.00"))
+        Visor.Close()
+
+        C(Of TextBox)(F, "TxtNumeroInicial").Text = ""
+        Clic(F, "CmdReporte")
+        Visor = Application.OpenForms.OfType(Of FrmReporte)().Last()
+        Dim Datos As DataTable = Visor.Visor.ReportSource.DataSource
+        Assert.That(Datos.Rows.Cast(Of DataRow).Select(Function(r) r("Poliza") & ":" & r("id_cuentaCtb")).ToArray(),
+                    [Is].EqualTo({Primera & ":991101", Primera & ":9941", Segunda & ":991101", Segunda & ":9941"}))
+        Assert.That(Visor.Visor.ReportSource.DataDefinition.FormulaFields("EstatusPoliza").Text, [Does].Contain("Actualizada"))
+        Visor.Close()
+        F.Close()
+    End Sub
+
+    <Test>
     Public Sub SeImportanLosAsientosDeUnLibroDeExcel()
         Dim Clave As String = PolizaCapturada(#5/6/2031#)
         Dim Libro As String = IO.Path.Combine(IO.Path.GetTempPath(), "poliza_" & Guid.NewGuid().ToString("N") & ".xlsx")

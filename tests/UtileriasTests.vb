@@ -5,11 +5,14 @@ Imports elraVia
 <TestFixture>
 Public Class UtileriasTests
 
-    Private Shared ReadOnly Limpieza() As String = {
+    Private Shared ReadOnly Limpieza() As String = New String() {
         "Delete From Cierre_Procesos Where ejercicio = 2031", "Delete From PolizasCaptura Where serie = 'UC'", "Delete From Series Where serie = 'UC'",
         "Delete From PolizasDet Where id_cuentactb Like '9U%'", "Delete From Polizas Where serie = 'UC'", "Delete From CtbSaldos Where id_cuentactb Like '9U%'",
         "Delete From CuentasCtb Where id_cuentactb Like '9U%'", "Delete From DevolucionesIVA Where proveedor In ('9901', '9902')",
-        "Delete From Proveedores Where proveedor = '9901'"}
+        "Delete From Proveedores Where proveedor = '9901'", "Delete From PolizasDet Where id_cuentactb = '1106.9U'",
+        "Delete From CtbSaldos Where id_cuentactb = '1106.9U'", "Delete From CuentasCtb Where id_cuentactb = '1106.9U'"}.Concat(
+        New String() {"ctbsaldos", "exist", "facturas", "facturasdet", "movtosinvent", "movtosinventdet", "cli_edocta", "cliaplicacion", "arttrans", "cierre_cab"}.Select(
+        Function(t) "Delete From zz_snap_" & t & " Where id_snapshot In (Select id_snapshot From zz_snap_cierre_cab Where ejercicio = 2031)")).ToArray()
 
     <SetUp>
     Public Sub Iniciar()
@@ -114,6 +117,65 @@ Public Class UtileriasTests
         Clic(F, "BtnReorganizarCuentas")
         Assert.That(Valor("Select string_agg(id_cuentactb || '=' || nivel, ',' Order By id_cuentactb) From CuentasCtb Where id_cuentactb Like '9U02%'"),
                     [Is].EqualTo("9U02=1,9U02.01=2,9U02.01.001=3"))
+    End Sub
+
+    '##### Reorganizar afectables #####
+
+    <Test>
+    Public Sub ReorganizarAfectablesCorrigeLasCuentasQueDifieren()
+        ConsultaAparte("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, afectable) Values " &
+                       "('01', '9U03', '9U03', 'GASTOS AFECTA', 1, 'SI'), ('01', '9U03.01', '9U03', 'LUZ', 2, 'NO'), ('01', '9U03.02', '9U03', 'AGUA', 2, 'SI')")
+        Dim F = Abrir("frmCtbReorgAfect")
+        C(Of TextBox)(F, "TxtMayor").Text = "9U03"
+        C(Of CheckBox)(F, "ChkDifiere").Checked = True
+        Clic(F, "cmdRefrescar")
+        Dim Grid = C(Of DataGridView)(F, "Grid")
+        Assert.That(Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ColCuentaCtb").Value & "=" & r.Cells("ColActual").Value).ToArray(),
+                    [Is].EqualTo({"9U03=NO", "9U03.01=SI"}))
+        Dialogos.Respuesta = MsgBoxResult.Yes
+        Clic(F, "BtnReorganizarCuentas")
+        Assert.That(Hubo("Se actualizaron : 2"), [Is].True)
+        Assert.That(Valor("Select string_agg(id_cuentactb || '=' || afectable, ',' Order By id_cuentactb) From CuentasCtb Where id_cuentactb Like '9U03%'"),
+                    [Is].EqualTo("9U03=NO,9U03.01=SI,9U03.02=SI"))
+        Assert.That(Grid.Rows.Count, [Is].EqualTo(0))
+    End Sub
+
+    '##### Concentrador de cierre #####
+
+    <Test>
+    Public Sub UnSnapshotDelCierreSeGeneraYSuBalanzaSeExporta()
+        ConsultaAparte("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel, afectable) Values ('EAGLE', '1106.9U', '1106', 'INVENTARIO CIERRE', 2, 'SI')")
+        ConsultaAparte("Insert Into Polizas (id_empresa, id_sucursal, fecha, serie, numero, poliza, periodo, debe, haber, estatus) Values " &
+                       "('EAGLE', '001', '2031-03-10', 'UC', 1, 'UC-CONCENTRA', '203103', 700, 0, 'ACTUALIZAD')")
+        ConsultaAparte("Insert Into PolizasDet (id_empresa, id_sucursal, fecha, serie, numero, poliza, renglon, periodo, id_cuentactb, debe, haber) Values " &
+                       "('EAGLE', '001', '2031-03-10', 'UC', 1, 'UC-CONCENTRA', 1, '203103', '1106.9U', 700, 0)")
+        ' The two input boxes of the snapshot take the year and the month; the confirmation is answered Yes.
+        Dim Respuestas As New Queue(Of String)({"2031", "3"})
+        Dim Reloj As New Timer With {.Interval = 100}
+        AddHandler Reloj.Tick, Sub()
+                                   Dim Caja = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(v) v.GetType() Is GetType(Form) AndAlso v.Visible AndAlso v.Text = "Generar Snapshot")
+                                   If Caja Is Nothing OrElse Respuestas.Count = 0 Then Exit Sub
+                                   Caja.Controls.OfType(Of TextBox).First().Text = Respuestas.Dequeue()
+                                   Caja.DialogResult = DialogResult.OK
+                               End Sub
+        Reloj.Start()
+        Dim F = Abrir("frmConcentradorCierre")
+        Dialogos.Respuesta = MsgBoxResult.Yes
+        Clic(F, "btnGenerarSnapshot")
+        Reloj.Dispose()
+        Assert.That(Hubo("ejercicio 2031 periodo 3"), [Is].True)
+        Assert.That(Valor("Select tipo From zz_snap_cierre_cab Where id_snapshot = @S", "@S", C(Of ComboBox)(F, "cboSnapshot").SelectedValue), [Is].EqualTo("MANUAL"))
+
+        C(Of ComboBox)(F, "cboHoja").SelectedItem = "BALANZA"
+        Clic(F, "btnConsultar")
+        Dim Renglon As DataRow = CType(C(Of DataGridView)(F, "Grid").DataSource, DataTable).Rows.Cast(Of DataRow).Single()
+        Assert.That({Renglon("Cuenta"), Renglon("Nombre"), CDec(Renglon("Cargos")), CDec(Renglon("Saldo Final"))}, [Is].EqualTo({"1106", "INVENTARIO CIERRE", 700D, 700D}))
+        Clic(F, "btnExportar")
+        Dim Libro = IO.Directory.GetFiles(IO.Path.Combine(IO.Path.GetTempPath(), "elraVia"), "frmConcentradorCierre_*.xlsx").Max()
+        Using Paquete As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(Libro))
+            Dim Hoja = Paquete.Workbook.Worksheets(1)
+            Assert.That({Hoja.Cells(1, 6).Text, Hoja.Cells(2, 4).Text, Hoja.Cells(2, 6).Text}, [Is].EqualTo({"Cargos", "INVENTARIO CIERRE", "700"}))
+        End Using
     End Sub
 
     '##### Devoluciones de IVA #####

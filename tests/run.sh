@@ -16,7 +16,7 @@ python3 - "$RESULT" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
     r = ET.parse(sys.argv[1]).getroot()
-    p, f = int(r.get('passed', 0)), int(r.get('failed', 0)) + int(r.get('inconclusive', 0) or 0) * 0
+    p, f = int(r.get('passed', 0)), int(r.get('failed', 0))
 except Exception:
     p, f = 0, 1
 print(f"{p} passed, {f} failed")
