@@ -1234,8 +1234,8 @@ MError:
 
                         'validamos u modificamos la afectabilidad de la cuentaPadre
 
-                        drdTmp.Close()
                         AfecCtaAnt()
+                        drdTmp.Close()
                         drdTmp = Nothing
 
                         'validamos que no este repetida la cuenta de nivel superior
