@@ -13,27 +13,11 @@ Partial Public Module Conexiones
 
     'Look-ups run on a connection of their own: the screens call them while a reader is still open
     'or a transaction is pending on Glb_cnnServer.
-    Private Function CadenaConexion() As String
-        Dim Cadena As New SqlConnectionStringBuilder
-        Cadena.DataSource = My.Settings.Servidor & "," & My.Settings.Puerto
-        Cadena.InitialCatalog = My.Settings.BaseDatos
-        Cadena.UserID = My.Settings.Usuario
-        Cadena.Password = My.Settings.Password
-        Return Cadena.ConnectionString
-    End Function
-
     Friend Function ConsultaAparte(ByVal Sql As String, ByVal ParamArray Parametros() As Object) As DataTable
-        Dim Tabla As New DataTable
         Using Cnn As New SqlConnection(CadenaConexion())
             Cnn.Open()
-            Dim Cmd As New SqlCommand(Sql, Cnn)
-            For i As Integer = 0 To Parametros.Length - 2 Step 2
-                Cmd.Parameters.AddWithValue(Parametros(i), If(Parametros(i + 1), DBNull.Value))
-            Next
-            Dim Adaptador As New SqlDataAdapter(Cmd)
-            Adaptador.Fill(Tabla)
+            Return LlenaTabla(New SqlCommand(Sql, Cnn), Parametros)
         End Using
-        Return Tabla
     End Function
 
     'First column of the first row, or Nothing when the query returns no row.
@@ -432,13 +416,14 @@ Partial Public Module Conexiones
 
     'Writes the visible columns and rows of the grid to a new workbook in the temp folder and opens
     'it; returns the file.
+    'The grid's visible columns in the order they are shown.
+    Friend Function ColumnasVisibles(ByVal Grid As DataGridView) As List(Of DataGridViewColumn)
+        Return Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
+    End Function
+
     Public Function Exporta_a_Excel(ByVal Grid As DataGridView) As String
         Dim Tabla As New DataTable
-        Dim Columnas As New List(Of DataGridViewColumn)
-        For Each Columna As DataGridViewColumn In Grid.Columns
-            If Columna.Visible Then Columnas.Add(Columna)
-        Next
-        Columnas.Sort(Function(a, b) a.DisplayIndex.CompareTo(b.DisplayIndex))
+        Dim Columnas As List(Of DataGridViewColumn) = ColumnasVisibles(Grid)
         For Each Columna In Columnas
             Tabla.Columns.Add(Tabla.Columns.Count & "", GetType(Object)).Caption = Columna.HeaderText
         Next
@@ -478,8 +463,6 @@ Partial Public Module Conexiones
 
     '##### Caja de espera #####
 
-    'A small "loading" window; the screens run it on a thread of its own and abort the thread when
-    'the work is done.
     'Runs on its own thread while a screen works, until the screen aborts it. The box itself is not drawn
     'from this thread: Mono's Windows Forms has one UI thread, and a second message loop closes the program's forms.
     Public Sub MostrarBoxLoading()

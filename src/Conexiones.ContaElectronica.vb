@@ -9,15 +9,7 @@ Partial Public Module Conexiones
     'Rows that a stored procedure returns, run on the program's connection; each pair in Parametros
     'is a name and its value (Nothing is sent as NULL).
     Friend Function TablaDeProcedimiento(ByVal Nombre As String, ByVal ParamArray Parametros() As Object) As DataTable
-        Dim Cmd As New SqlCommand(Nombre, Glb_cnnServer()) With {.CommandType = CommandType.StoredProcedure}
-        For i As Integer = 0 To Parametros.Length - 2 Step 2
-            Cmd.Parameters.AddWithValue(Parametros(i), If(Parametros(i + 1), DBNull.Value))
-        Next
-        Dim Tabla As New DataTable
-        Using Adaptador As New SqlDataAdapter(Cmd)
-            Adaptador.Fill(Tabla)
-        End Using
-        Return Tabla
+        Return LlenaTabla(New SqlCommand(Nombre, Glb_cnnServer()) With {.CommandType = CommandType.StoredProcedure}, Parametros)
     End Function
 
     '##### Carpetas de los XML #####

@@ -61,9 +61,7 @@ Partial Module Conexiones
                     Dim Valores() As Object = {"@Sucursal", Trim(Fila("Sucursal") & ""), "@Renglon", Renglon, "@Cuenta", Trim(Fila("Cuenta")),
                         "@NomCuenta", Trim(Fila("NombreCta") & ""), "@Concepto", Trim(Fila("Concepto") & ""), "@Debe", Num(Fila("Debe")),
                         "@Haber", Num(Fila("Haber")), "@Referencia", Trim(Fila("Movimiento") & ""), "@Poliza", Poliza}
-                    For i As Integer = 0 To Valores.Length - 2 Step 2
-                        Cmd.Parameters.AddWithValue(Valores(i), Valores(i + 1))
-                    Next
+                    AgregaParametros(Cmd, Valores)
                     Cmd.ExecuteNonQuery()
                 Next
                 For Each Mov In Grupos(g).Select(Function(f) New With {Key .Numero = CLng(Val(f("Movimiento") & "")), Key .Sucursal = Trim(f("Sucursal") & "")}).Distinct()

@@ -10,9 +10,7 @@ Partial Module Conexiones
     'Runs a stored procedure of the database inside Transa (or none); errors reach the caller.
     Private Sub LlamaSP(ByVal Nombre As String, ByVal Transa As SqlTransaction, ByVal ParamArray Pares() As Object)
         Dim Cmd As New SqlCommand(Nombre, Glb_cnnServer, Transa) With {.CommandType = CommandType.StoredProcedure}
-        For i As Integer = 0 To Pares.Length - 2 Step 2
-            Cmd.Parameters.AddWithValue(Pares(i), If(Pares(i + 1), DBNull.Value))
-        Next
+        AgregaParametros(Cmd, Pares)
         Cmd.ExecuteNonQuery()
     End Sub
 

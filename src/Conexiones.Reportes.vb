@@ -7,12 +7,7 @@ Partial Module Conexiones
     'A connection of its own for each report reader: the screens keep reading (or never close) the
     'reader while they send other commands through Glb_cnnServer, which allows one open reader.
     Private Function ConexionReporte() As SqlConnection
-        Dim Cadena As New SqlConnectionStringBuilder
-        Cadena.DataSource = My.Settings.Servidor & "," & My.Settings.Puerto
-        Cadena.InitialCatalog = My.Settings.BaseDatos
-        Cadena.UserID = My.Settings.Usuario
-        Cadena.Password = My.Settings.Password
-        Dim Cnn As New SqlConnection(Cadena.ConnectionString)
+        Dim Cnn As New SqlConnection(CadenaConexion())
         Cnn.Open()
         Return Cnn
     End Function
@@ -22,9 +17,7 @@ Partial Module Conexiones
         Dim Cmd As New SqlCommand(Nombre, ConexionReporte())
         Cmd.CommandType = CommandType.StoredProcedure
         Cmd.CommandTimeout = 600
-        For i As Integer = 0 To Parametros.Length - 2 Step 2
-            Cmd.Parameters.AddWithValue(Parametros(i), If(Parametros(i + 1), DBNull.Value))
-        Next
+        AgregaParametros(Cmd, Parametros)
         Return Cmd.ExecuteReader(CommandBehavior.CloseConnection)
     End Function
 

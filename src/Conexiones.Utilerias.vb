@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 'The utilities' look-ups and procedures: the period closing by module (FrmCierreProcesos) and the
 'level of an account (frmCtbReorganizarNiveles).
 Partial Module Conexiones
@@ -22,12 +20,7 @@ Partial Module Conexiones
     'Runs a closing procedure; False after showing the database's message.
     Private Function EjecutaCierreProcesos(ByVal Procedimiento As String, ByVal ParamArray Parametros() As Object) As Boolean
         Try
-            Dim Cmd As New SqlCommand(Procedimiento, Glb_cnnServer)
-            Cmd.CommandType = CommandType.StoredProcedure
-            For i As Integer = 0 To Parametros.Length - 2 Step 2
-                Cmd.Parameters.AddWithValue(Parametros(i), Parametros(i + 1))
-            Next
-            Cmd.ExecuteNonQuery()
+            LlamaSP(Procedimiento, Nothing, Parametros)
             Return True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error ( " & Procedimiento & " )")

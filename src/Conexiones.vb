@@ -5,31 +5,46 @@ Public Module Conexiones
 
     Private cnnServer As SqlConnection
 
+    'The database named in My.Settings.
+    Private Function CadenaConexion() As String
+        Dim Cadena As New SqlConnectionStringBuilder
+        Cadena.DataSource = My.Settings.Servidor & "," & My.Settings.Puerto
+        Cadena.InitialCatalog = My.Settings.BaseDatos
+        Cadena.UserID = My.Settings.Usuario
+        Cadena.Password = My.Settings.Password
+        Cadena.MultipleActiveResultSets = True
+        Return Cadena.ConnectionString
+    End Function
+
     'The open connection of the program, made from My.Settings. A caller that disposed it gets a new one.
     Public Function Glb_cnnServer() As SqlConnection
         If cnnServer Is Nothing OrElse cnnServer.State <> ConnectionState.Open Then
-            Dim Cadena As New SqlConnectionStringBuilder
-            Cadena.DataSource = My.Settings.Servidor & "," & My.Settings.Puerto
-            Cadena.InitialCatalog = My.Settings.BaseDatos
-            Cadena.UserID = My.Settings.Usuario
-            Cadena.Password = My.Settings.Password
-            Cadena.MultipleActiveResultSets = True
-            cnnServer = New SqlConnection(Cadena.ConnectionString)
+            cnnServer = New SqlConnection(CadenaConexion())
             cnnServer.Open()
         End If
         Return cnnServer
     End Function
 
+    'Adds each pair of Pares to the command, a name and its value (Nothing goes as NULL).
+    Private Sub AgregaParametros(ByVal Cmd As SqlCommand, ByVal Pares() As Object)
+        For i As Integer = 0 To Pares.Length - 2 Step 2
+            Cmd.Parameters.AddWithValue(Pares(i), If(Pares(i + 1), DBNull.Value))
+        Next
+    End Sub
+
+    'The rows the command returns, with its parameters from Pares.
+    Private Function LlenaTabla(ByVal Cmd As SqlCommand, ByVal Pares() As Object) As DataTable
+        Dim Tabla As New DataTable
+        AgregaParametros(Cmd, Pares)
+        Using Adaptador As New SqlDataAdapter(Cmd)
+            Adaptador.Fill(Tabla)
+        End Using
+        Return Tabla
+    End Function
+
     'Fills a DataTable with the rows of a query; each pair in Parametros is a name and its value.
     Public Function TraeTabla(ByVal Sql As String, ByVal ParamArray Parametros() As Object) As DataTable
-        Dim Tabla As New DataTable
-        Dim Cmd As New SqlCommand(Sql, Glb_cnnServer)
-        For i As Integer = 0 To Parametros.Length - 2 Step 2
-            Cmd.Parameters.AddWithValue(Parametros(i), If(Parametros(i + 1), DBNull.Value))
-        Next
-        Dim Adaptador As New SqlDataAdapter(Cmd)
-        Adaptador.Fill(Tabla)
-        Return Tabla
+        Return LlenaTabla(New SqlCommand(Sql, Glb_cnnServer), Parametros)
     End Function
 
     Public Sub Carga_dtEmpresas()

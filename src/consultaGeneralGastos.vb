@@ -26,7 +26,7 @@ Public Class consultaGeneralGastos
     'Saves the grid's visible columns to a workbook the user names, as an Excel table; numbers are
     'written as numbers with two decimals.
     Public Sub ExportarGridAExcelConFormaTablaFixDecimales(ByVal Grid As DataGridView)
-        Dim Columnas As List(Of DataGridViewColumn) = Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
+        Dim Columnas As List(Of DataGridViewColumn) = ColumnasVisibles(Grid)
         If Columnas.Count = 0 OrElse Grid.Rows.Count = 0 Then
             MsgBox("No hay informacion para exportar", MsgBoxStyle.Information, "Exportar a Excel")
             Exit Sub
