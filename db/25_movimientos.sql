@@ -247,3 +247,25 @@ CREATE OR REPLACE FUNCTION sp_generapre_polizacancelagarantiasnoree(id_empresa v
     RETURNS SETOF pre_poliza_fila LANGUAGE sql AS $$ SELECT * FROM pre_poliza_almacen($1, $2, $3, $4, 'CANCGARANTIA', 'ctactb_almacen', 'ctactb_gtianoreem', 1) $$;
 CREATE OR REPLACE FUNCTION sp_generapre_polizadevpro(id_empresa varchar, id_sucursal varchar, fechaini timestamp, fechafin timestamp)
     RETURNS SETOF pre_poliza_fila LANGUAGE sql AS $$ SELECT * FROM pre_poliza_almacen($1, $2, $3, $4, 'DEVPRO', 'ctactb_almremision', 'ctactb_almacen', 1) $$;
+
+-- The series of each module and movement type the generating screens take their entries in
+-- (pubTraerSeriePoliza: Series.modulo / Series.concepto), any branch, valid for any date, with
+-- automatic folio; FrmPolizasAlmTraspasos lists transfers under series DAT.
+INSERT INTO Series (id_empresa, serie, nombre, automatica, fechainicio, fechafin, modulo, concepto)
+SELECT '01', s.serie, s.nombre, 'SI', '1900-01-01', '2099-12-31 23:59:59', s.modulo, s.concepto FROM (VALUES
+    ('CVT', 'VENTAS A CLIENTES', 'CLIENTES', 'FACTURA'),
+    ('CDV', 'DEVOLUCIONES DE CLIENTES', 'CLIENTES', 'DEVOLUCION'),
+    ('CRF', 'REFACTURACIONES', 'CLIENTES', 'REFACTURA'),
+    ('CNC', 'NOTAS DE CREDITO A CLIENTES', 'CLIENTES', 'NCR'),
+    ('CCN', 'CANCELACIONES DE CLIENTES', 'CLIENTES', 'CANCELACION'),
+    ('DAE', 'ENTRADAS DE ALMACEN', 'ALMACEN', 'ENTRADA'),
+    ('DAS', 'SALIDAS DE ALMACEN', 'ALMACEN', 'SALIDA'),
+    ('DAD', 'DEVOLUCIONES DE ALMACEN', 'ALMACEN', 'DEVOLUCION'),
+    ('DAC', 'CANCELACIONES DE ALMACEN', 'ALMACEN', 'CANCELACION'),
+    ('DAT', 'TRASPASOS DE ALMACEN', 'ALMACEN', 'TRASPASOS'),
+    ('DAA', 'ACONDICIONAMIENTOS', 'ALMACEN', 'ACONDICIONAMIENTO'),
+    ('DAG', 'GARANTIAS', 'ALMACEN', 'GARANTIA'),
+    ('DAN', 'CANCELACIONES DE GARANTIAS', 'ALMACEN', 'CANCGARANTIA'),
+    ('DAP', 'DEVOLUCIONES A PROVEEDORES', 'ALMACEN', 'DEVPRO')
+) s(serie, nombre, modulo, concepto)
+ON CONFLICT DO NOTHING;

@@ -6,11 +6,6 @@ Imports elraVia
 Public Class PolizasMovimientosTests
     Inherits PolizasBase
 
-    Private Shared ReadOnly SeriesPrueba(,) As String = {{"PC1", "CLIENTES", "FACTURA"}, {"PC2", "CLIENTES", "DEVOLUCION"}, {"PC3", "CLIENTES", "REFACTURA"},
-        {"PC4", "CLIENTES", "NCR"}, {"PC5", "CLIENTES", "CANCELACION"}, {"PA1", "ALMACEN", "ENTRADA"}, {"PA2", "ALMACEN", "SALIDA"},
-        {"PA3", "ALMACEN", "DEVOLUCION"}, {"PA4", "ALMACEN", "CANCELACION"}, {"PA6", "ALMACEN", "ACONDICIONAMIENTO"}, {"PA7", "ALMACEN", "GARANTIA"},
-        {"PA8", "ALMACEN", "CANCGARANTIA"}, {"PA9", "ALMACEN", "DEVPRO"}, {"DAT", "ALMACEN", "TRASPASOS"}}
-
     <OneTimeSetUp>
     Public Sub Catalogos()
         Preparar()
@@ -30,9 +25,6 @@ Public Class PolizasMovimientosTests
             Sql("Delete From AfContable Where id_empresa = '01' And afcontable = @A And tipo = @T", "@A", P(0), "@T", P(1))
             Sql("Insert Into AfContable (id_empresa, afcontable, tipo, orden, cuenta, debeohaber) Values ('01', @A, @T, @O, @C, @D)",
                 "@A", P(0), "@T", P(1), "@O", If(P(1) = "TOTAL", "1", "2"), "@C", P(2), "@D", P(3))
-        Next
-        For i As Integer = 0 To SeriesPrueba.GetUpperBound(0)
-            Serie(SeriesPrueba(i, 0), SeriesPrueba(i, 1), SeriesPrueba(i, 2))
         Next
         For Each Tabla As String In {"Facturas", "FacturasDet", "Cli_EdoCta", "MovtosInvent", "MovtosInventDet"}
             Sql("Delete From " & Tabla & " Where id_empresa = '01' And movimiento >= 990000")
@@ -62,10 +54,11 @@ Public Class PolizasMovimientosTests
         End Select
     End Sub
 
-    'Opens the screen, lists the day's movements and generates the entry.
+    'Opens the screen from the menu, lists the day's movements and generates the entry.
     Private Function Genera(ByVal Pantalla As String, ByVal Dia As Date) As Form
-        Dim Forma As Form = CType(Activator.CreateInstance(GetType(frmLogin).Assembly.GetType("elraVia." & Pantalla)), Form)
-        Forma.Show()
+        lF_oFormulario(Pantalla)
+        Application.DoEvents()
+        Dim Forma As Form = Principal.MdiChildren.First(Function(f) f.GetType().Name = Pantalla)
         For Each Fecha As String In {"DpFechaIni", "DpFechaFin", "dpFechaPoliza"}
             C(Of DateTimePicker)(Forma, Fecha).Value = Dia
         Next
@@ -87,7 +80,7 @@ Public Class PolizasMovimientosTests
         Genera("FrmPolizaCliVentas", #1/5/2032#).Close()
         Dim Poliza As Object = Valor("Select poliza From Facturas Where id_empresa = '01' And movimiento = 990001")
         Assert.That(Lineas(Poliza), [Is].EqualTo({"9915 232.00 0.00", "9925 0.00 32.00", "9941 0.00 200.00"}))
-        Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P And serie = 'PC1'", "@P", Poliza), [Is].EqualTo("AGREGAR"))
+        Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P And serie = 'CVT'", "@P", Poliza), [Is].EqualTo("AGREGAR"))
         Assert.That(Valor("Select poliza From FacturasDet Where id_empresa = '01' And movimiento = 990001"), [Is].EqualTo(Poliza))
     End Sub
 
@@ -102,7 +95,7 @@ Public Class PolizasMovimientosTests
 
     <Test>
     Public Sub UnPeriodoSinMovimientosNoGeneraPoliza()
-        Dim Antes As Object = Valor("Select count(*) From PolizasCaptura Where serie = 'PA1'")
+        Dim Antes As Object = Valor("Select count(*) From PolizasCaptura Where serie = 'DAE'")
         Dim Forma As Form = Genera("FrmPolizasAlmEntradas", #2/28/2032#)
         Assert.That(C(Of Button)(Forma, "Cmd_GrabarPoliza").Enabled, [Is].False)
         Forma.Close()
@@ -112,7 +105,7 @@ Public Class PolizasMovimientosTests
         Next
         Dim Res() As String = SP_Genera_PolizaxMovto(Vacio, "01", "", #2/28/2032#, "", "MOVTOSINVENTDET", 1)
         Assert.That(Res(1), [Is].EqualTo("1"))
-        Assert.That(Valor("Select count(*) From PolizasCaptura Where serie = 'PA1'"), [Is].EqualTo(Antes))
+        Assert.That(Valor("Select count(*) From PolizasCaptura Where serie = 'DAE'"), [Is].EqualTo(Antes))
     End Sub
 
     <TestCase("FrmPolizaCliDevo", "F", "DEVOLUCION", False, 1)>
