@@ -94,7 +94,7 @@ Public Module Conexiones
     'Opens, as a child of the main window, the screen whose Name the menu button carries.
     Public Sub lF_oFormulario(ByVal Forma As String)
         For Each Hijo As Form In MdiPrincipal.MdiChildren
-            If Hijo.Name = Forma Then
+            If String.Equals(Hijo.GetType().Name, Forma, StringComparison.OrdinalIgnoreCase) Then
                 Hijo.Activate()
                 Exit Sub
             End If
