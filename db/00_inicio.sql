@@ -89,7 +89,6 @@ INSERT INTO Gob_Perfiles_Accesos (id_perfil, orden_grupo, grupo, orden, tipo, fo
 (1, 2, 'OPERACIONES', 21, 'FORMA', 'frmPresupuestosGastos', 'Presupuestos de Gastos', 1, 1, 1, 1),
 (1, 2, 'OPERACIONES', 22, 'FORMA', 'frmCargarProrrateosGts', 'Prorrateos de Gastos', 1, 1, 1, 1),
 (1, 2, 'OPERACIONES', 23, 'FORMA', 'FrmProrrateoConfiguracion', 'Configuracion de Prorrateos', 1, 1, 1, 1),
-(1, 2, 'OPERACIONES', 24, 'FORMA', 'FrmLitrosPrespuestosGts', 'Litros por Presupuesto', 1, 1, 1, 1),
 (1, 2, 'OPERACIONES', 25, 'FORMA', 'FrmRelacionarActivosGastos', 'Relacion Activos - Gastos', 1, 1, 1, 1),
 (1, 3, 'REPORTES', 1, 'FORMA', 'frmBalanzaCom', 'Balanza de Comprobacion', 1, 1, 1, 1),
 (1, 3, 'REPORTES', 2, 'FORMA', 'frmBalanzaComFechas', 'Balanza por Fechas', 1, 1, 1, 1),

@@ -36,14 +36,15 @@ CREATE TABLE IF NOT EXISTS PresupuestosGastosDet (
 -- dbo.spr_consultaCargaPresupuestosGastos. opc 1: the budgets of the year and type with their
 -- total; 2: a budget's detail (account, its group and name, the branch or employee and its name,
 -- the months); 3 (branches) / 4 (employees): the workbook template to fill and import: the
--- subaccounts and branches or employees of the latest budget of the type, or else one row per
--- branch or employee of the user's company, at zero.
+-- subaccounts and branches or employees of the latest budget of the type that has detail, or else
+-- one row per active branch or employee of the user's company, at zero.
 CREATE OR REPLACE FUNCTION spr_consultacargapresupuestosgastos(ejercicio int, tipo varchar, idpresupuesto int DEFAULT 0,
     opc int DEFAULT 1, usuario varchar DEFAULT '') RETURNS refcursor LANGUAGE plpgsql AS $$
 DECLARE
     c refcursor;
     emp varchar := coalesce((SELECT u.id_empresa FROM Gob_Usuarios u WHERE u.usuario = trim($5)), '');
     ultimo int := (SELECT p.id_presupuesto FROM PresupuestosGastos p WHERE p.tipo = upper(trim($2))
+                   AND EXISTS (SELECT 1 FROM PresupuestosGastosDet d WHERE d.id_presupuesto = p.id_presupuesto)
                    ORDER BY p.ejercicio DESC LIMIT 1);
 BEGIN
     IF $4 = 1 THEN

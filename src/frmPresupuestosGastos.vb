@@ -111,6 +111,16 @@ Public Class frmPresupuestosGastos
         End If
     End Sub
 
+    Private Sub dgvDetalle_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvDetalle.CellDoubleClick
+        ' An employee line of an EMPLEADO budget opens the litres of that employee in the budget's year.
+        If e.RowIndex >= 0 AndAlso rdb_Empleado.Checked Then
+            Dim frm As New FrmLitrosPrespuestosGts
+            frm.EmpleadoSelLtr = dgvDetalle.Rows(e.RowIndex).Cells("Suc_Emp").Value.ToString
+            frm.Ejercicio = Convert.ToInt32(nupd.Value)
+            frm.ShowDialog()
+        End If
+    End Sub
+
     Private Sub CmdCancela_Click(sender As Object, e As EventArgs) Handles CmdCancela.Click
         ' Going to tab 0 already clears the detail and the id through SStab_SelectedIndexChanged.
         ' The lines below repeat that, then reload the list.
