@@ -116,8 +116,8 @@ ErrorRellenaGrid:
 
     Private Sub Grid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellContentClick
         If Grid.Rows.Count >= 1 Then
-            NumCuentaContableSAT = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCuenta").Value.ToString)
-            Me.Text = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCuenta").Value.ToString) + " - " + Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNombreCuenta").Value.ToString)
+            NumCuentaContableSAT = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCuenta").Value & "")
+            Me.Text = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColCuenta").Value & "") + " - " + Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColNombreCuenta").Value & "")
         Else
             NumCuentaContableSAT = ""
         End If

@@ -323,7 +323,7 @@ L0:
         Me.CmdActivarEdicion.Enabled = True
         Me.Grid.EditMode = DataGridViewEditMode.EditProgrammatically
         Me.Grid.Columns("ColDescripcion").DefaultCellStyle.BackColor = Color.White
-        Me.Grid.Columns("ColCodigoSat").DefaultCellStyle.BackColor = Color.White
+        Me.Grid.Columns("ColCodigoSAT").DefaultCellStyle.BackColor = Color.White
 
         Me.CmdGuardar.Enabled = False
         Me.CmdCancelar.Enabled = False

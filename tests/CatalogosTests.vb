@@ -271,54 +271,103 @@ Public Class CatalogosTests
     '##### Catalogo SAT #####
 
     <Test>
-    Public Sub ElCatalogoSatSeImportaDeUnLibroYSeLista()
-        Dim Libro As String = IO.Path.Combine(IO.Path.GetTempPath(), "CatalogoSatPrueba.xlsx")
-        Using Paquete As New ExcelPackage()
-            Dim Hoja = Paquete.Workbook.Worksheets.Add("SAT")
-            Dim Filas = {{"NIVEL", "CODIGO", "NOMBRE"}, {"1", "100", "Activo"}, {"2", "101", "Caja"}, {"2", "102", "Bancos"}}
-            For r As Integer = 0 To 3
-                For c As Integer = 0 To 2
-                    Hoja.Cells(r + 1, c + 1).Value = Filas(r, c)
-                Next
-            Next
-            Paquete.SaveAs(New IO.FileInfo(Libro))
-        End Using
-        Dim F As New frmImpCuentasCtbSAT
-        F.Show()
-        ' What picking the file leaves (BtnBuscarArchivoExcel asks for it in an open-file dialog).
-        C(Of TextBox)(F, "TxtDirectorio").Text = Libro
-        C(Of ComboBox)(F, "CmbNombreHoja").Items.Add("SAT")
-        C(Of ComboBox)(F, "CmbNombreHoja").SelectedIndex = 0
-        C(Of Button)(F, "CmdCargarCuentas").Enabled = True
-        Clic(F, "CmdCargarCuentas")
-        Assert.That(C(Of DataGridView)(F, "Grid").Rows.Count, [Is].EqualTo(3))
-        Dialogos.Respuesta = MsgBoxResult.Yes
-        Clic(F, "CmdImportarCuentas")
-        F.Dispose()
-        Assert.That(Valor("Select nombre From CuentasCtbSAT Where cuenta = '102'"), [Is].EqualTo("Bancos"))
-        Assert.That(Valor("Select Count(*) From CuentasCtbSAT"), [Is].EqualTo(3))
+    Public Sub ElCatalogoSatListaLosCodigosDeInicioYSeReemplazaDesdeUnLibro()
+        Dim Inicio As DataTable = ConsultaAparte("Select cuenta, nivel, nombre From CuentasCtbSAT")
+        Try
+            Dim Lista = Abrir("frmCatalogoCuentasSat")
+            Clic(Lista, "CmdRefrescar")
+            Dim Codigos = C(Of DataGridView)(Lista, "Grid").Rows.Cast(Of DataGridViewRow).Select(Function(r) Trim(r.Cells("ColCuenta").Value & "")).ToList()
+            Assert.That(Codigos, [Is].SupersetOf({"100", "200", "300", "400", "500", "600", "700", "800"}))
 
-        Dim Lista = Abrir("frmCatalogoCuentasSat")
-        Clic(Lista, "CmdRefrescar")
-        Assert.That(C(Of DataGridView)(Lista, "Grid").Rows.Count, [Is].EqualTo(4))
+            Dim Libro As String = IO.Path.Combine(IO.Path.GetTempPath(), "CatalogoSatPrueba.xlsx")
+            Using Paquete As New ExcelPackage()
+                Dim Hoja = Paquete.Workbook.Worksheets.Add("SAT")
+                Dim Filas = {{"NIVEL", "CODIGO", "NOMBRE"}, {"1", "100", "Activo"}, {"2", "101", "Caja"}, {"2", "102", "Bancos"}}
+                For r As Integer = 0 To 3
+                    For c As Integer = 0 To 2
+                        Hoja.Cells(r + 1, c + 1).Value = Filas(r, c)
+                    Next
+                Next
+                Paquete.SaveAs(New IO.FileInfo(Libro))
+            End Using
+            ' Imp Cuentas asks to replace the codes the catalog holds and opens the import.
+            Dialogos.Respuesta = MsgBoxResult.Yes
+            Clic(Lista, "CmdImportarCuentas")
+            Dim F As Form = Principal.MdiChildren.First(Function(h) h.Name = "frmImpCuentasCtbSAT")
+            ' What picking the file leaves (BtnBuscarArchivoExcel asks for it in an open-file dialog).
+            C(Of TextBox)(F, "TxtDirectorio").Text = Libro
+            C(Of ComboBox)(F, "CmbNombreHoja").Items.Add("SAT")
+            C(Of ComboBox)(F, "CmbNombreHoja").SelectedIndex = 0
+            C(Of Button)(F, "CmdCargarCuentas").Enabled = True
+            Clic(F, "CmdCargarCuentas")
+            Assert.That(C(Of DataGridView)(F, "Grid").Rows.Count, [Is].EqualTo(3))
+            Clic(F, "CmdImportarCuentas")
+            Assert.That(Valor("Select nombre From CuentasCtbSAT Where cuenta = '102'"), [Is].EqualTo("Bancos"))
+            Assert.That(Valor("Select Count(*) From CuentasCtbSAT"), [Is].EqualTo(3))
+        Finally
+            ConsultaAparte("Delete From CuentasCtbSAT")
+            For Each Fila As DataRow In Inicio.Rows
+                ConsultaAparte("Insert Into CuentasCtbSAT (cuenta, nivel, nombre) Values (@Cuenta, @Nivel, @Nombre)", "@Cuenta", Fila(0), "@Nivel", Fila(1), "@Nombre", Fila(2))
+            Next
+        End Try
     End Sub
 
-    <Test>
-    Public Sub ElCodigoSatSeAsignaALasCuentas()
+    'Lists the account 9T05 in the code-assignment screen with editing on, its row the current one.
+    Private Function EditaCodigosSat() As Form
         ConsultaAparte("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel) Values ('01', '9T05', '9T05', 'CAJA SAT PRUEBA', 1)")
-        ConsultaAparte("Delete From CuentasCtbSAT Where cuenta = '101.01'")
-        ConsultaAparte("Insert Into CuentasCtbSAT (cuenta, nivel, nombre) Values ('101.01', 2, 'Caja y efectivo')")
         Dim F = Abrir("frmCuentasCtbCodigoSAT")
         C(Of TextBox)(F, "txtFiltroCuenta").Text = "9T05"
         Clic(F, "cmdRefrescar")
         Clic(F, "CmdActivarEdicion")
         Elige(F, "ColId_CuentaCtb", "9T05")
+        Return F
+    End Function
+
+    <Test>
+    Public Sub ElCodigoSatSeAsignaALasCuentas()
+        Dim F = EditaCodigosSat()
         Dim Grid = C(Of DataGridView)(F, "Grid")
-        Grid.CurrentRow.Cells("ColCodigoSAT").Value = "101.01"
+        Grid.CurrentRow.Cells("ColCodigoSAT").Value = "100"
         Dialogos.Respuesta = MsgBoxResult.Yes
         Clic(F, "CmdGuardar")
-        Assert.That(Valor("Select codigosat From CuentasCtb Where id_cuentactb = '9T05'"), [Is].EqualTo("101.01"))
-        Assert.That(Grid.Rows.Cast(Of DataGridViewRow).First().Cells("ColDescripcion").Value, [Is].EqualTo("Caja y efectivo"))
+        Assert.That(Valor("Select codigosat From CuentasCtb Where id_cuentactb = '9T05'"), [Is].EqualTo("100"))
+        Assert.That(Grid.Rows.Cast(Of DataGridViewRow).First().Cells("ColDescripcion").Value, [Is].EqualTo("Activo"))
+    End Sub
+
+    <Test>
+    Public Sub ElCodigoSatSeBuscaYUnDobleClicLoPoneEnLaCuenta()
+        Dim F = EditaCodigosSat()
+        Dim Grid = C(Of DataGridView)(F, "Grid")
+        Grid.CurrentCell = Grid.CurrentRow.Cells("ColBuscar")
+        ' The lookup is modal: once it shows, a search and a click and double-click on the code's row.
+        Dim Sel As FrmSelCuentaContableSAT = Global.elraVia.My.MyProject.Forms.FrmSelCuentaContableSAT
+        Dim Busca As EventHandler = Sub() If Sel.Visible Then Sel.BeginInvoke(New MethodInvoker(
+            Sub()
+                Sel.txtFiltro.Text = "PASIVO"
+                Clic(Sel, "cmdRefrescar")
+                Dim Renglon = Sel.Grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells("ColCuenta").Value & "" = "200")
+                If Renglon Is Nothing Then Sel.Close() : Return
+                Sel.Grid.CurrentCell = Renglon.Cells(0)
+                Evento(Sel, "Grid_CellContentClick", New DataGridViewCellEventArgs(0, Renglon.Index))
+                Evento(Sel, "Grid_CellContentDoubleClick", New DataGridViewCellEventArgs(0, Renglon.Index))
+            End Sub))
+        AddHandler Sel.VisibleChanged, Busca
+        Evento(F, "Grid_CellContentClick", New DataGridViewCellEventArgs(5, Grid.CurrentCell.RowIndex))
+        RemoveHandler Sel.VisibleChanged, Busca
+        Assert.That(Hubo("RellenaGrid"), [Is].False)
+        Assert.That(Grid.CurrentRow.Cells("ColCodigoSAT").Value, [Is].EqualTo("200"))
+        Assert.That(Grid.CurrentRow.Cells("ColDescripcion").Value, [Is].EqualTo("Pasivo"))
+    End Sub
+
+    <Test>
+    Public Sub CancelarDejaLaEdicionSinGuardarElCodigo()
+        Dim F = EditaCodigosSat()
+        C(Of DataGridView)(F, "Grid").CurrentRow.Cells("ColCodigoSAT").Value = "100"
+        Clic(F, "CmdCancelar")
+        Assert.That(C(Of Button)(F, "CmdActivarEdicion").Enabled, [Is].True)
+        Assert.That(C(Of Button)(F, "CmdGuardar").Enabled, [Is].False)
+        Assert.That(Valor("Select codigosat From CuentasCtb Where id_cuentactb = '9T05'"), [Is].EqualTo(""))
+        Assert.That(C(Of DataGridView)(F, "Grid").Rows(0).Cells("ColCodigoSAT").Value, [Is].EqualTo(""))
     End Sub
 
 End Class

@@ -1,6 +1,6 @@
 ' SQL Server stand-in: T-SQL tokens, statement splitting and the rewrites PostgreSQL needs for
 ' the SQL the program sends (TOP, [names], DELETE without FROM, CONVERT, CAST types, date parts,
-' CROSS APPLY, dbo., N'' literals, variables). Functions and operators live in compat.sql.
+' CROSS APPLY, LIKE case-insensitive as under the default collation, dbo., N'' literals, variables). Functions and operators live in compat.sql.
 Public Enum TK
     Word
     Ident
@@ -269,6 +269,8 @@ Public Module Rewriter
                 o.Add(k) : o.Add(nx) : o.Add(New Tok(TK.Str, t(i + 2).Text.ToLowerInvariant())) : i += 2
             ElseIf k.IsW("CROSS") AndAlso nx.IsW("APPLY") Then
                 o.Add(New Tok(TK.Raw, "CROSS JOIN LATERAL")) : i += 1
+            ElseIf k.IsW("LIKE") Then
+                o.Add(New Tok(TK.Raw, "ILIKE"))
             Else
                 o.Add(k)
             End If
