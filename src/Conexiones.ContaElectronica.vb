@@ -16,12 +16,13 @@ Partial Public Module Conexiones
 
     'Loads the download and organisation folders from NetParametros; a folder not stored yet gets
     'one under the user's documents, which is stored for the next time (and for SP_InsertaXML_Recibidos).
+    'Their names are lower-case: frmXmlOrganizacionMasiva reads its origin folder through LCase.
     Public Sub GlbNetParametros()
-        Dim Base As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), My.Application.Info.ProductName, "XML")
-        RUTA_DESCARGARXML_EMITIDOS = ParametroRed("RUTA_DESCARGARXML_EMITIDOS", IO.Path.Combine(Base, "Descarga", "Emitidos"))
-        RUTA_DESCARGARXML_RECIBIDOS = ParametroRed("RUTA_DESCARGARXML_RECIBIDOS", IO.Path.Combine(Base, "Descarga", "Recibidos"))
-        RUTA_ORGANIZARXML_EMITIDOS = ParametroRed("RUTA_ORGANIZARXML_EMITIDOS", IO.Path.Combine(Base, "Emitidos"))
-        RUTA_ORGANIZARXML_RECIBIDOS = ParametroRed("RUTA_ORGANIZARXML_RECIBIDOS", IO.Path.Combine(Base, "Recibidos"))
+        Dim Base As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), LCase(My.Application.Info.ProductName), "xml")
+        RUTA_DESCARGARXML_EMITIDOS = ParametroRed("RUTA_DESCARGARXML_EMITIDOS", IO.Path.Combine(Base, "descarga", "emitidos"))
+        RUTA_DESCARGARXML_RECIBIDOS = ParametroRed("RUTA_DESCARGARXML_RECIBIDOS", IO.Path.Combine(Base, "descarga", "recibidos"))
+        RUTA_ORGANIZARXML_EMITIDOS = ParametroRed("RUTA_ORGANIZARXML_EMITIDOS", IO.Path.Combine(Base, "emitidos"))
+        RUTA_ORGANIZARXML_RECIBIDOS = ParametroRed("RUTA_ORGANIZARXML_RECIBIDOS", IO.Path.Combine(Base, "recibidos"))
     End Sub
 
     Private Function ParametroRed(ByVal Parametro As String, ByVal Omision As String) As String

@@ -57,6 +57,9 @@ Partial Class frmComprobantesRecibidos
         Me.ColFechaTimbrado = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ColFechaFact = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Colid_Usuario = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColRfcReceptor = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColRutaXml = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColRutaPdf = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Reporte = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
         Me.FrameAcciones = New System.Windows.Forms.GroupBox()
         Me.txtRfcEmisor = New System.Windows.Forms.TextBox()
@@ -115,7 +118,7 @@ Partial Class frmComprobantesRecibidos
         Me.Grid.BackgroundColor = System.Drawing.Color.White
         Me.Grid.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Grid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColImpresion, Me.ColXml, Me.ColPdf, Me.ColFecha, Me.ColSerie, Me.ColFolio, Me.ColRfcEmisor, Me.ColNombreEmisor, Me.ColSubTotal, Me.ColDescuento, Me.ColImpuestos, Me.ColRetenciones, Me.ColTotal, Me.ColTotalDet, Me.ColVersion, Me.ColTipoDeComprobante, Me.ColUUID, Me.ColLugarExpedicion, Me.ColMetodoDePago, Me.ColNumCtaPago, Me.ColFormaDePago, Me.ColCondicionesDePago, Me.ColMoneda, Me.ColTipoCambio, Me.ColnoCertificado, Me.ColnoCertificadoSat, Me.ColFechaTimbrado, Me.ColFechaFact, Me.Colid_Usuario})
+        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColImpresion, Me.ColXml, Me.ColPdf, Me.ColFecha, Me.ColSerie, Me.ColFolio, Me.ColRfcEmisor, Me.ColNombreEmisor, Me.ColSubTotal, Me.ColDescuento, Me.ColImpuestos, Me.ColRetenciones, Me.ColTotal, Me.ColTotalDet, Me.ColVersion, Me.ColTipoDeComprobante, Me.ColUUID, Me.ColLugarExpedicion, Me.ColMetodoDePago, Me.ColNumCtaPago, Me.ColFormaDePago, Me.ColCondicionesDePago, Me.ColMoneda, Me.ColTipoCambio, Me.ColnoCertificado, Me.ColnoCertificadoSat, Me.ColFechaTimbrado, Me.ColFechaFact, Me.Colid_Usuario, Me.ColRfcReceptor, Me.ColRutaXml, Me.ColRutaPdf})
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -348,6 +351,24 @@ Partial Class frmComprobantesRecibidos
         Me.Colid_Usuario.HeaderText = "id_Usuario"
         Me.Colid_Usuario.Name = "Colid_Usuario"
         Me.Colid_Usuario.Width = 82
+        '
+        'ColRfcReceptor
+        '
+        Me.ColRfcReceptor.HeaderText = "RfcReceptor"
+        Me.ColRfcReceptor.Name = "ColRfcReceptor"
+        Me.ColRfcReceptor.Visible = False
+        '
+        'ColRutaXml
+        '
+        Me.ColRutaXml.HeaderText = "RutaXml"
+        Me.ColRutaXml.Name = "ColRutaXml"
+        Me.ColRutaXml.Visible = False
+        '
+        'ColRutaPdf
+        '
+        Me.ColRutaPdf.HeaderText = "RutaPdf"
+        Me.ColRutaPdf.Name = "ColRutaPdf"
+        Me.ColRutaPdf.Visible = False
         '
         'FrameAcciones
         '
@@ -702,4 +723,7 @@ Partial Class frmComprobantesRecibidos
     Friend WithEvents ColFechaTimbrado As DataGridViewTextBoxColumn
     Friend WithEvents ColFechaFact As DataGridViewTextBoxColumn
     Friend WithEvents Colid_Usuario As DataGridViewTextBoxColumn
+    Friend WithEvents ColRfcReceptor As DataGridViewTextBoxColumn
+    Friend WithEvents ColRutaXml As DataGridViewTextBoxColumn
+    Friend WithEvents ColRutaPdf As DataGridViewTextBoxColumn
 End Class

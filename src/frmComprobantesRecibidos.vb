@@ -194,7 +194,10 @@ L0:
                               Trim(RsConsulta!NoCertificadoSAT),
                               Trim(RsConsulta!FechaTimbrado),
                               Trim(RsConsulta!FechaCargaXML),
-                              Trim(RsConsulta!id_Usuario))
+                              Trim(RsConsulta!id_Usuario),
+                              Trim(RsConsulta!RfcReceptor),
+                              Trim(RsConsulta!RutaXml),
+                              Trim(RsConsulta!RutaPdf))
 
                 Cont += 1
                 ' Maximum is always kept one above Cont, so setting Value to Cont never goes past

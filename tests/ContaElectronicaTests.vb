@@ -175,6 +175,49 @@ Public Class ContaElectronicaTests
         Assert.IsTrue(Dialogos.Mensajes.Any(Function(m) m.Contains("ya esta relacionado con la poliza X9E-1")))
     End Sub
 
+    'With no folders stored, the screen proposes its own under the user's documents: the files left in
+    'the proposed origin are stored and moved into the proposed organised folder.
+    <Test>
+    Public Sub LosCfdiDeLaCarpetaPropuestaSeGuardanYSeOrganizan()
+        Sql("Delete From NetParametros Where parametro Like 'RUTA_%XML_RECIBIDOS'")
+        Dim F = Abrir("frmXmlOrganizacionMasiva")
+        Dim Propuesta As String = C(Of TextBox)(F, "TxtDirectorioOrigenRecibidos").Text
+        Dim Organizada As String = C(Of TextBox)(F, "TxtDirectorioDestinoRecibidos").Text
+        Assert.AreEqual(LCase(Propuesta), Propuesta)
+        IO.File.WriteAllText(IO.Path.Combine(Propuesta, "a.xml"), Cfdi(Uuid1, "101"))
+        IO.File.WriteAllText(IO.Path.Combine(Propuesta, "b.xml"), Cfdi(Uuid2, "102"))
+        Evento(F, "BtnCargarArchivosXml_Click")
+        Evento(F, "BtnValidarArchivosXml_Click_1")
+        F.Close()
+        Assert.AreEqual(2, CInt(Valor("Select Count(*) From XmlRecibidos Where uuid In (@A, @B)", "@A", Uuid1, "@B", Uuid2)), String.Join(" | ", Dialogos.Mensajes))
+        Assert.IsEmpty(IO.Directory.GetFiles(Propuesta))
+        For Each Uuid As String In {Uuid1, Uuid2}
+            Assert.IsTrue(IO.File.Exists(IO.Path.Combine(Organizada, "20333", "EDE010101AB1", "AAA010101AAA", Uuid & ".xml")), Organizada)
+        Next
+    End Sub
+
+    'A double-click on a received invoice's Xml cell checks the file stored for it: no message while the
+    'file is there, its path reported once it is gone.
+    <Test>
+    Public Sub ElXmlDeUnRecibidoSeBuscaEnSuRutaGuardada()
+        IO.File.WriteAllText(IO.Path.Combine(Origen, "a.xml"), Cfdi(Uuid1, "101"))
+        Organiza()
+        Dim F = Abrir("frmComprobantesRecibidos")
+        C(Of DateTimePicker)(F, "DpFechaIni").Value = #3/1/2033#
+        C(Of DateTimePicker)(F, "DpFechaFin").Value = #3/31/2033#
+        C(Of TextBox)(F, "TxtFolioFiscal").Text = Uuid1
+        Clic(F, "cmdRefrescar")
+        Dim Xml As New DataGridViewCellEventArgs(C(Of DataGridView)(F, "Grid").Columns("ColXml").Index, 0)
+        Dialogos.Mensajes.Clear()
+        Evento(F, "Grid_CellContentDoubleClick", Xml)
+        Assert.IsFalse(Hubo("no existe"), String.Join(" | ", Dialogos.Mensajes))
+        Dim Guardado As String = CStr(Valor("Select rutaxml From XmlRecibidos Where uuid = @U", "@U", Uuid1))
+        IO.File.Delete(Guardado)
+        Evento(F, "Grid_CellContentDoubleClick", Xml)
+        F.Close()
+        Assert.IsTrue(Hubo("no existe en la ruta especificada inicialmente." & vbCr & Guardado), String.Join(" | ", Dialogos.Mensajes))
+    End Sub
+
     <Test>
     Public Sub UnXmlMalFormadoSeReportaYNoSeGuarda()
         Dim Malo As String = IO.Path.Combine(Origen, "malo.xml")

@@ -178,6 +178,21 @@ Public Class UtileriasTests
         End Using
     End Sub
 
+    '##### Base de datos temporal #####
+
+    'The button downloads Temporal.accdb from the updates host (the web stand-in, reached through the
+    'proxy of the settings) into C:\NetVOficina\, which Mono reads as C:/NetVOficina of the current folder.
+    <Test>
+    Public Sub LaBaseTemporalSeDescargaEnSuCarpeta()
+        Dim Archivo As String = "C:/NetVOficina/Temporal.accdb"
+        If IO.File.Exists(Archivo) Then IO.File.Delete(Archivo)
+        Dim F = Abrir("frmNetControl")
+        Clic(F, "BtnCopiarBaseTempo")
+        Assert.IsTrue(Hubo("la base de datos temporal se creo correctamente"), String.Join(" | ", Dialogos.Mensajes))
+        StringAssert.StartsWith("Placeholder for Temporal.accdb", IO.File.ReadAllText(Archivo))
+        IO.File.Delete(Archivo)
+    End Sub
+
     '##### Devoluciones de IVA #####
 
     Private Sub CapturaDevolucion(F As Form, Proveedor As String)
