@@ -7,7 +7,7 @@ Public Class miBackWorker
     Public Sub IniciarModal(ByVal Tipo As Integer)
         CancelarModal()
         Ventana = New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.CenterScreen,
-                                 .Size = New Size(260, 90), .TopMost = True, .ShowInTaskbar = False}
+                                 .Size = New Size(260, 90), .ShowInTaskbar = False}
         Dim Imagen As New PictureBox With {.Dock = DockStyle.Left, .Width = 60, .SizeMode = PictureBoxSizeMode.Zoom,
                                            .Image = My.Resources.cargando_001}
         Dim Mensaje As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter,

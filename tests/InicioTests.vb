@@ -84,18 +84,45 @@ Public Class InicioTests
     End Sub
 
     <Test>
+    Public Sub ElDialogoDeCambioDeContraseñaQuedaSobreLaVentanaDeInicio()
+        Sql("Delete From Gob_Usuarios Where usuario = 'NUEVO'")
+        Sql("Insert Into Gob_Usuarios (usuario, nombre, password, id_perfil, id_empresa, id_sucursal, cambiar_password) Values ('NUEVO', 'USUARIO NUEVO', 'temp', 1, '01', '001', 1)")
+        Dim Encima As New List(Of Form)
+        Dim Reloj As New Timer With {.Interval = 50}
+        AddHandler Reloj.Tick, Sub()
+                                   Dim Cambio As frmCambiarContraseña = Application.OpenForms.OfType(Of frmCambiarContraseña).FirstOrDefault()
+                                   If Cambio Is Nothing OrElse Not Cambio.Visible Then Exit Sub
+                                   Reloj.Stop()
+                                   Encima.AddRange(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.TopMost AndAlso f IsNot Cambio))
+                                   Cambio.TxtNueva.Text = "nueva1" : Cambio.TxtConfirmar.Text = "nueva1"
+                                   Cambio.CmdAceptar.PerformClick()
+                               End Sub
+        Global.elraVia.My.MyProject.Forms.MdiPrincipal = Nothing
+        Reloj.Start()
+        Entrar("NUEVO", "temp")
+        Reloj.Dispose()
+        Assert.That(Encima, [Is].Empty)
+        Assert.That(Valor("Select cambiar_password From Gob_Usuarios Where usuario = 'NUEVO'"), [Is].EqualTo(0))
+        Global.elraVia.My.MyProject.Forms.MdiPrincipal = Nothing
+    End Sub
+
+    <Test>
     Public Sub SincronizarReportesCopiaLosArchivosDelOrigen()
         Dim Origen As String = Global.elraVia.My.MySettings.Default.RutaReportesOrigen
         IO.Directory.CreateDirectory(IO.Path.Combine(Origen, "elraVia"))
         IO.File.WriteAllText(IO.Path.Combine(Origen, "elraVia", "rptPrueba.rpt"), "reporte")
+        IO.File.WriteAllText(IO.Path.Combine(Origen, "rptOtro.rpt"), "otro")
         Dim Destino As String = IO.Path.Combine(IO.Path.GetTempPath(), "elravia-reportes")
         Dim Descarga As New frmDescargarReportes
         Descarga.Show()
         Descarga.lblopcion.Text = "Reporte" : Descarga.txtDestino.Text = Destino
         Descarga.CmdDescargar.PerformClick()
         Assert.That(IO.File.ReadAllText(IO.Path.Combine(Destino, "elraVia", "rptPrueba.rpt")), [Is].EqualTo("reporte"))
+        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Destino, "rptOtro.rpt")), [Is].EqualTo("otro"))
+        Assert.That(Dialogos.Mensajes, Has.Some.Contains(IO.Directory.GetFiles(Origen, "*", IO.SearchOption.AllDirectories).Length & " archivo(s) de Reporte copiados"))
         Descarga.Close()
         IO.File.Delete(IO.Path.Combine(Origen, "elraVia", "rptPrueba.rpt"))
+        IO.File.Delete(IO.Path.Combine(Origen, "rptOtro.rpt"))
     End Sub
 
     <Test>
