@@ -377,7 +377,7 @@ Public Class frmBalanzaComFechas
                     SaldoAcreedor = 0
                     Movtoneto = Movtoneto
                 Else
-                    SaldoAnt = (Rs("saldo_ant1") + Movtoneto) * -1
+                    SaldoAnt = Rs("saldo_ant1") * -1
                     SaldoDeudor = 0
                     SaldoAcreedor = (Rs("saldo_ant1") + Movtoneto) * -1
                     Movtoneto = Movtoneto * -1
@@ -415,8 +415,8 @@ Public Class frmBalanzaComFechas
                 End If
 
                 ' With zero balances excluded, a row is kept when it has debe, haber or an opening
-                ' balance. For credit-natured accounts the opening value tested already includes
-                ' the period's movement.
+                ' balance. For credit-natured accounts the opening value tested has its sign
+                ' reversed.
                 If Chk_SaldoCero.Checked = True Then
                     Grid.Rows.Add(
                         Trim(CuentaMovi),
@@ -1140,7 +1140,7 @@ Public Class frmBalanzaComFechas
                     SaldoAcreedor = 0
                     Movtoneto = Movtoneto
                 Else
-                    SaldoAnt = (Rs("saldo_ant1") + Movtoneto) * -1
+                    SaldoAnt = Rs("saldo_ant1") * -1
                     SaldoDeudor = 0
                     SaldoAcreedor = (Rs("saldo_ant1") + Movtoneto) * -1
                     Movtoneto = Movtoneto * -1
@@ -1164,8 +1164,8 @@ Public Class frmBalanzaComFechas
                     rowTemp("Nombre") = Trim(Rs("Nombre"))
 
                     rowTemp("SaldoAnterior") = FormatNumber(SaldoAnt, 2)
-                    rowTemp("DebeDelMes") = FormatNumber(Rs("Debe"), 2)
-                    rowTemp("HaberDelMes") = FormatNumber(Rs("Haber"), 2)
+                    rowTemp("DebeDelMes") = FormatNumber(SaldoDebe, 2)
+                    rowTemp("HaberDelMes") = FormatNumber(SaldoHaber, 2)
                     rowTemp("MovimientoNeto") = FormatNumber(Movtoneto, 2)
                     rowTemp("SaldoDeudor") = FormatNumber(SaldoDeudor, 2)
                     rowTemp("SaldoAcreedor") = FormatNumber(SaldoAcreedor, 2)
@@ -1179,8 +1179,8 @@ Public Class frmBalanzaComFechas
                         rowTemp("Nombre") = Trim(Rs("Nombre"))
 
                         rowTemp("SaldoAnterior") = FormatNumber(SaldoAnt, 2)
-                        rowTemp("DebeDelMes") = FormatNumber(Rs("Debe"), 2)
-                        rowTemp("HaberDelMes") = FormatNumber(Rs("Haber"), 2)
+                        rowTemp("DebeDelMes") = FormatNumber(SaldoDebe, 2)
+                        rowTemp("HaberDelMes") = FormatNumber(SaldoHaber, 2)
                         rowTemp("MovimientoNeto") = FormatNumber(Movtoneto, 2)
                         rowTemp("SaldoDeudor") = FormatNumber(SaldoDeudor, 2)
                         rowTemp("SaldoAcreedor") = FormatNumber(SaldoAcreedor, 2)

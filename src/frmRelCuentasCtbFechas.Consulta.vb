@@ -77,6 +77,24 @@ Partial Public Class frmRelCuentasCtbFechas
         Nombre.Text = TraeNomCuentaCtb(Trim(CboEmpresaConsulta.Text), Trim(Cuenta.Text))
     End Sub
 
+    'The report of frmRelCuentasCtb, from the rows on screen, with the dates as its period.
+    Private Sub BtnReporte_Click(sender As Object, e As EventArgs) Handles BtnReporte.Click
+        If Grid.Rows.Count = 0 Then Exit Sub
+        Dim DtRelCuentasCtb As New dsContabilidad.rptRelCuentasCtbDataTable
+        For Each Fila As DataGridViewRow In Grid.Rows
+            DtRelCuentasCtb.Rows.Add(Fila.Cells("ColCuentaCtb").Value, Fila.Cells("ColNombreCuentaCtb").Value, Fila.Cells("ColSaldoAnterior").Value, Fila.Cells("ColDebeDelMes").Value,
+                Fila.Cells("ColHaberDelMes").Value, Fila.Cells("ColMovimientoNeto").Value, Fila.Cells("ColSaldoDeudor").Value, Fila.Cells("ColSaldoAcreedor").Value)
+        Next
+        Dim Reporte As New CrystalDecisions.CrystalReports.Engine.ReportDocument, FrmR As New FrmReporte
+        NombreReporteCrystal = "rptRelCuentasCtb.rpt"
+        Reporte.Load(GlbRutaAccesoReportes & "\" & My.Application.Info.Title & "\" & NombreReporteCrystal)
+        Reporte.SetDataSource(DtRelCuentasCtb)
+        Reporte.DataDefinition.FormulaFields("Periodo").Text = "'Del " & Format(dpFechaIni.Value, "dd/MM/yyyy") & " al " & Format(dpFechaFin.Value, "dd/MM/yyyy") & "'"
+        FrmR.Visor.ReportSource = Reporte
+        FrmR.WindowState = FormWindowState.Maximized
+        FrmR.Show()
+    End Sub
+
     Private Sub CmdSalir_Click(sender As Object, e As EventArgs) Handles CmdSalir.Click
         Me.Close()
     End Sub

@@ -14,6 +14,7 @@ Public Class frmVerPoliza
     Private NumAsientos As Integer
 
     Private rowTemp As DataRow
+    Private DtPoliza As New dsContabilidad.rptPolizasDataTable
 
     Private Sub FormateaGrid()
         Grid.Columns("ColRen").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -195,6 +196,7 @@ L0:
             Dim Frm As New FrmReporte
             NombreReporteCrystal = "rptPolizaContable.rpt"
             Reporte.Load(GlbRutaAccesoReportes & "\" & Glb_Modulo & "\" & NombreReporteCrystal)
+            Reporte.SetDataSource(DtPoliza)
             Frm.Text = "'Reporte de Poliza Contable (" & Conexiones.sPoliza(Txt_Poliza.Text) & ")'"
             Frm.Visor.ReportSource = Reporte
             Frm.WindowState = FormWindowState.Maximized
@@ -220,8 +222,10 @@ L0:
         Dim cmd As New SqlCommand(sSql, Conexiones.Glb_cnnServer)
         Rs = cmd.ExecuteReader()
 
+        DtPoliza.Rows.Clear()
         If Rs.HasRows Then
             Do While Rs.Read
+                rowTemp = DtPoliza.NewRow()
                 rowTemp("Empresa") = Trim(Rs!Id_Empresa)
                 rowTemp("Sucursal") = Trim(Rs!id_Sucursal)
                 ' The date is written as yyyy/MM/dd text, not the dd/MM/yyyy used on screen.
@@ -238,6 +242,7 @@ L0:
                 rowTemp("ConceptoDet") = Trim(Rs("Concepto"))
                 rowTemp("Debe") = FormatNumber(Rs("Debe"), 2)
                 rowTemp("Haber") = FormatNumber(Rs("Haber"), 2)
+                DtPoliza.Rows.Add(rowTemp)
             Loop
             GeneraReportePoliza = True
         End If

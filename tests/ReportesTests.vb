@@ -70,6 +70,15 @@ Public Class ReportesTests
         Return CDec(Fila.Cells(Columna).Value)
     End Function
 
+    'The rows of the report last opened in the viewer, and one of them by account.
+    Private Shared Function Impreso() As DataTable
+        Return Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataSource
+    End Function
+
+    Private Shared Function Impreso(ByVal Cuenta As String) As DataRow
+        Return Impreso().Select("id_cuentaCtb = '" & Cuenta & "'").Single()
+    End Function
+
     Private Shared Sub Elige(ByVal Combo As ComboBox, ByVal Valor As Object)
         If Not Combo.Items.Contains(Valor) Then Combo.Items.Add(Valor)
         Combo.SelectedItem = Valor
@@ -201,6 +210,26 @@ Public Class ReportesTests
         Dim Fila = Filas(F.Grid, "ColCuentaCtb", "9701.01").First()
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColDebeDelMes"), Num(Fila, "ColSaldoDeudor")}, [Is].EqualTo({1300D, 200D, 1500D}))
         Assert.That(Num(Filas(F.Grid, "ColCuentaCtb", "9701").First(), "ColDebeDelMes"), [Is].EqualTo(200D))
+        Evento(F, "BtnReporte_Click")
+        Assert.That(Impreso("9701")("DebeDelMes"), [Is].EqualTo("200.00"))
+        F.Close()
+    End Sub
+
+    'A credit account's opening balance is the one before the period, on screen and in print.
+    <Test>
+    Public Sub LaBalanzaPorFechasDaElSaldoAnteriorDeUnaAcreedora()
+        Dim F As New frmBalanzaComFechas
+        F.Show()
+        F.dpFechaIni.Value = #4/1/2033#
+        F.dpFechaFin.Value = #4/30/2033#
+        F.OptDetallada.Checked = True
+        F.TxtCuentaInicial.Text = "97"
+        F.TxtCuentaFinal.Text = "97"
+        Evento(F, "cmdRefrescar_Click")
+        Dim Fila = Filas(F.Grid, "ColCuentaCtb", "9721").First()
+        Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColHaberDelMes"), Num(Fila, "ColSaldoAcreedor")}, [Is].EqualTo({200D, 70D, 270D}))
+        Evento(F, "BtnReporte_Click")
+        Assert.That(Impreso("9721")("SaldoAnterior"), [Is].EqualTo("200.00"))
         F.Close()
     End Sub
 
@@ -340,6 +369,34 @@ Public Class ReportesTests
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColHaberDelMes"), Num(Fila, "ColSaldoAcreedor")}, [Is].EqualTo({0D, 270D, 270D}))
         Assert.That(Num(Filas(Fechas.Grid, "ColCuentaCtb", "9701").Single(), "ColSaldoDeudor"), [Is].EqualTo(1500D))
         Fechas.Close()
+    End Sub
+
+    <Test>
+    Public Sub LaRelacionDeCuentasPorFechasImprimeLoQueMuestra()
+        Dim F As New frmRelCuentasCtbFechas
+        F.Show()
+        F.dpFechaIni.Value = #4/1/2033#
+        F.dpFechaFin.Value = #4/30/2033#
+        F.TxtCuentaInicial.Text = "97"
+        F.TxtCuentaFinal.Text = "97"
+        Evento(F, "cmdRefrescar_Click")
+        Evento(F, "BtnReporte_Click")
+        Assert.That(Impreso().Rows.Count, [Is].EqualTo(F.Grid.Rows.Count))
+        Assert.That(Impreso("9721").ItemArray, [Is].EqualTo({"9721", "PROVEEDORES", "200.00", "0.00", "70.00", "70.00", "0.00", "270.00"}))
+        Dim Periodo = Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields("Periodo")
+        Assert.That(Periodo.Value, [Is].EqualTo("Del 01/04/2033 al 30/04/2033"))
+        F.Close()
+    End Sub
+
+    <Test>
+    Public Sub ElReporteDeUnaPolizaLlevaSusRenglones()
+        Dim Ver As New frmVerPoliza
+        Ver.Txt_Poliza.Text = "R97-04"
+        Ver.Show()
+        Evento(Ver, "BtnReporte_Click")
+        Assert.That(Impreso().Rows.Cast(Of DataRow).Select(Function(r) r("id_cuentaCtb") & " " & r("Debe") & " " & r("Haber")).ToList(),
+                    [Is].EqualTo({"6102.97.01 50.00 0.00", "6101.02.97 20.00 0.00", "9721 0.00 70.00"}))
+        Ver.Close()
     End Sub
 
     <Test>
