@@ -3,30 +3,36 @@ Namespace My
     'Under Mono, DataGridView never raises CellContentDoubleClick, the event that several screens act on
     '(closing a period, printing an invoice, viewing an entry): there, a double-click on a grid's cell is
     'handed on to it.
+    'Under Mono, too, a message box shown from a field's LostFocus takes the focus from the field the user went
+    'to, raising that field's LostFocus, and when it closes the main window hands the focus back through the
+    'screen itself, raising the first field's LostFocus again (its check and message then come back without end).
+    'Neither is a move of the user's: there, such a LostFocus is not handed to the screen's handlers.
     Partial Friend Class MyApplication
 
-        Private ReadOnly Enlazadas As New HashSet(Of DataGridView)
+        Private ReadOnly Enlazados As New HashSet(Of Control)
+        Private ReadOnly Foco As Reflection.MethodInfo = Type.GetType("System.Windows.Forms.XplatUI, System.Windows.Forms").GetMethod("GetFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
 
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
-            If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler System.Windows.Forms.Application.Idle, AddressOf EnlazaRejillas
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler System.Windows.Forms.Application.Idle, AddressOf EnlazaControles
         End Sub
 
-        Private Sub EnlazaRejillas(sender As Object, e As EventArgs)
+        Private Sub EnlazaControles(sender As Object, e As EventArgs)
             For Each Forma As Form In System.Windows.Forms.Application.OpenForms
-                For Each Rejilla As DataGridView In Rejillas(Forma)
-                    If Enlazadas.Add(Rejilla) Then
-                        AddHandler Rejilla.CellDoubleClick, AddressOf PasaDobleClic
-                        AddHandler Rejilla.Disposed, Sub() Enlazadas.Remove(Rejilla)
+                For Each Hijo As Control In Controles(Forma)
+                    If Enlazados.Add(Hijo) Then
+                        If TypeOf Hijo Is DataGridView Then AddHandler CType(Hijo, DataGridView).CellDoubleClick, AddressOf PasaDobleClic
+                        GuardaLostFocus(Hijo)
+                        AddHandler Hijo.Disposed, Sub() Enlazados.Remove(Hijo)
                     End If
                 Next
             Next
         End Sub
 
-        Private Iterator Function Rejillas(Padre As Control) As IEnumerable(Of DataGridView)
+        Private Iterator Function Controles(Padre As Control) As IEnumerable(Of Control)
             For Each Hijo As Control In Padre.Controls
-                If TypeOf Hijo Is DataGridView Then Yield CType(Hijo, DataGridView)
-                For Each Rejilla In Rejillas(Hijo)
-                    Yield Rejilla
+                Yield Hijo
+                For Each Nieto In Controles(Hijo)
+                    Yield Nieto
                 Next
             Next
         End Function
@@ -35,6 +41,19 @@ Namespace My
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 GetType(DataGridView).GetMethod("OnCellContentDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sender, {e})
             End If
+        End Sub
+
+        'The field's LostFocus handlers run only when the focus has gone neither to its own screen nor into a message box.
+        Private Sub GuardaLostFocus(Campo As Control)
+            Dim Eventos = CType(GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Campo), System.ComponentModel.EventHandlerList)
+            Dim Clave As Object = GetType(Control).GetField("LostFocusEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+            Dim Manejadores = CType(Eventos(Clave), EventHandler)
+            If Manejadores Is Nothing Then Return
+            Eventos.RemoveHandler(Clave, Manejadores)
+            Eventos.AddHandler(Clave, New EventHandler(Sub(s, e)
+                                                           Dim Nuevo As Control = Control.FromChildHandle(CType(Foco.Invoke(Nothing, Nothing), IntPtr))
+                                                           If Nuevo Is Nothing OrElse Nuevo IsNot Campo.FindForm() AndAlso Nuevo.FindForm()?.GetType().Name <> "MessageBoxForm" Then Manejadores(s, e)
+                                                       End Sub))
         End Sub
 
     End Class
