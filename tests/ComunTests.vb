@@ -135,4 +135,39 @@ Public Class ComunTests
         End Try
     End Sub
 
+    'Under Mono a form finalized while still in its owner's windows does window work on the finalizer thread.
+    <Test>
+    Public Sub LosDialogosCerradosSinDisponerNoTerminanElPrograma()
+        Sesion()
+        Dim Hilo As Object = ComoElPrograma()
+        Dim Reloj As New Timer With {.Interval = 100}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each Dialogo As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.GetType().Name <> "MessageBoxForm").ToList()
+                                       If TypeOf Dialogo Is frmCrearCatalogoXml Then C(Of TextBox)(Dialogo, "TxtRutaDestino").Text = "/no/existe" : Clic(Dialogo, "CmdAceptar")
+                                       Dialogo.Close()
+                                   Next
+                               End Sub
+        Try
+            Reloj.Start()
+            Dim F = Abrir("frmAbcCuentasContables")
+            For Vez As Integer = 1 To 3
+                Clic(F, "BtnCatalogoAlSat")
+                Call New frmSupervisor().ShowDialog()
+                Call New FrmSelCuentaContable().ShowDialog()
+            Next
+            Reloj.Stop()
+            Assert.That(Hubo("El directorio especificado no existe"), [Is].True)
+            For Vez As Integer = 1 To 2
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+                Application.DoEvents()
+            Next
+            Assert.That(Principal.Visible AndAlso F.Visible, [Is].True)
+        Finally
+            Reloj.Dispose()
+            Hilo.GetType().GetProperty("Context").SetValue(Hilo, Nothing)
+            CerrarHijos()
+        End Try
+    End Sub
+
 End Class

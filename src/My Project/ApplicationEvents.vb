@@ -10,7 +10,7 @@ Namespace My
     Partial Friend Class MyApplication
 
         Private ReadOnly Enlazados As New HashSet(Of Control)
-        Private ReadOnly Foco As Reflection.MethodInfo = Type.GetType("System.Windows.Forms.XplatUI, System.Windows.Forms").GetMethod("GetFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Private ReadOnly Foco As Reflection.MethodInfo = Type.GetType("System.Windows.Forms.XplatUI, System.Windows.Forms")?.GetMethod("GetFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
 
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
             If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler System.Windows.Forms.Application.Idle, AddressOf EnlazaControles
