@@ -7,6 +7,8 @@ Namespace My
     'to, raising that field's LostFocus, and when it closes the main window hands the focus back through the
     'screen itself, raising the first field's LostFocus again (its check and message then come back without end).
     'Neither is a move of the user's: there, such a LostFocus is not handed to the screen's handlers.
+    'A modal dialog left undisposed holds the message boxes it showed as owned windows, and Mono's Form.Dispose(False)
+    'removes them with a layout on the finalizer thread: dialogs are not finalized there.
     Partial Friend Class MyApplication
 
         Private ReadOnly Enlazados As New HashSet(Of Control)
@@ -18,6 +20,7 @@ Namespace My
 
         Private Sub EnlazaControles(sender As Object, e As EventArgs)
             For Each Forma As Form In System.Windows.Forms.Application.OpenForms
+                If Forma.Modal Then GC.SuppressFinalize(Forma)
                 For Each Hijo As Control In Controles(Forma)
                     If Enlazados.Add(Hijo) Then
                         If TypeOf Hijo Is DataGridView Then AddHandler CType(Hijo, DataGridView).CellDoubleClick, AddressOf PasaDobleClic
