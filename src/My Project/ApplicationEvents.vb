@@ -46,17 +46,19 @@ Namespace My
             End If
         End Sub
 
-        'The field's LostFocus handlers run only when the focus has gone neither to its own screen nor into a message box.
+        'The field's LostFocus handlers run once the focus has settled, and only when it has gone neither back to the field,
+        'nor to its own screen, nor into a message box.
         Private Sub GuardaLostFocus(Campo As Control)
             Dim Eventos = CType(GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Campo), System.ComponentModel.EventHandlerList)
             Dim Clave As Object = GetType(Control).GetField("LostFocusEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
             Dim Manejadores = CType(Eventos(Clave), EventHandler)
             If Manejadores Is Nothing Then Return
             Eventos.RemoveHandler(Clave, Manejadores)
-            Eventos.AddHandler(Clave, New EventHandler(Sub(s, e)
-                                                           Dim Nuevo As Control = Control.FromChildHandle(CType(Foco.Invoke(Nothing, Nothing), IntPtr))
-                                                           If Nuevo Is Nothing OrElse Nuevo IsNot Campo.FindForm() AndAlso Nuevo.FindForm()?.GetType().Name <> "MessageBoxForm" Then Manejadores(s, e)
-                                                       End Sub))
+            Eventos.AddHandler(Clave, New EventHandler(Sub(s, e) Campo.BeginInvoke(New Action(Sub()
+                                                                                                  If Campo.IsDisposed Then Return
+                                                                                                  Dim Nuevo As Control = Control.FromChildHandle(CType(Foco.Invoke(Nothing, Nothing), IntPtr))
+                                                                                                  If Nuevo Is Nothing OrElse Nuevo IsNot Campo AndAlso Nuevo IsNot Campo.FindForm() AndAlso Nuevo.FindForm()?.GetType().Name <> "MessageBoxForm" Then Manejadores(s, e)
+                                                                                              End Sub))))
         End Sub
 
     End Class
