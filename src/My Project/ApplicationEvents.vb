@@ -13,6 +13,8 @@ Namespace My
 
         Private ReadOnly Enlazados As New HashSet(Of Control)
         Private ReadOnly Foco As Reflection.MethodInfo = Type.GetType("System.Windows.Forms.XplatUI, System.Windows.Forms")?.GetMethod("GetFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Private ReadOnly ListaEventos As Reflection.PropertyInfo = GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Private ReadOnly Clave As Object = GetType(Control).GetField("LostFocusEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing)
 
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
             If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler System.Windows.Forms.Application.Idle, AddressOf EnlazaControles
@@ -49,8 +51,7 @@ Namespace My
         'The field's LostFocus handlers run once the focus has settled, and only when it has gone neither back to the field,
         'nor to its own screen, nor into a message box.
         Private Sub GuardaLostFocus(Campo As Control)
-            Dim Eventos = CType(GetType(System.ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Campo), System.ComponentModel.EventHandlerList)
-            Dim Clave As Object = GetType(Control).GetField("LostFocusEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+            Dim Eventos = CType(ListaEventos.GetValue(Campo), System.ComponentModel.EventHandlerList)
             Dim Manejadores = CType(Eventos(Clave), EventHandler)
             If Manejadores Is Nothing Then Return
             Eventos.RemoveHandler(Clave, Manejadores)
