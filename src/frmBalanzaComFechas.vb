@@ -147,19 +147,19 @@ Public Class frmBalanzaComFechas
         ' The opening balance is the stored balance of the previous month plus the movements of
         ' the start month that fall before the start date. For example, with a start on the 10th,
         ' entries dated the 1st to the 9th are added. Debit-natured afectable accounts add debe
-        ' minus haber; the Else branch adds haber minus debe.
+        ' minus haber; the Else branch adds the same, over the account and the accounts under it.
         Sql += " Saldo_" & MesAntN & " +  (Select CoalEsce(Sum(Pdd.Debe),0) - CoalEsce(Sum(Pdd.Haber),0) "
         Sql += " From PolizasDet pdd "
         Sql += " Where pdd.Fecha < '" + Conexiones.Pub_FechayHora_Str(dpFechaIni.Value, 1) + "' "
         Sql += " And month(pdd.Fecha) = " + Format(dpFechaIni.Value, "MM") + " "
         Sql += " And year(pdd.Fecha) = " + Format(dpFechaIni.Value, "yyyy") + " And pdd.id_sucursal=S.id_sucursal "
         Sql += " And pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  "
-        Sql += " Else  Saldo_" & MesAntN & " +  (Select CoalEsce(Sum(Pdd.Haber),0) - CoalEsce(Sum(Pdd.Debe),0) "
+        Sql += " Else  Saldo_" & MesAntN & " +  (Select CoalEsce(Sum(Pdd.Debe),0) - CoalEsce(Sum(Pdd.Haber),0) "
         Sql += " From PolizasDet pdd"
         Sql += " Where pdd.Fecha < '" + Conexiones.Pub_FechayHora_Str(dpFechaIni.Value, 1) + "' "
         Sql += " And month(pdd.Fecha) = " + Format(dpFechaIni.Value, "MM") + ""
         Sql += "  And year(pdd.Fecha) = " + Format(dpFechaIni.Value, "yyyy") + " And pdd.id_sucursal = S.id_sucursal "
-        Sql += " And pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
+        Sql += " And pdd.id_CuentaCtb Like C.id_cuentactb + '%' And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
         Sql += " From CuentasCtb C, CtbSaldos S "
         Sql += " Where S.id_cuentactb = C.id_cuentactb And S.id_empresa = '" & Trim(NetVariables.Glb_Id_Empresa) & "' "
         Sql += " And C.id_empresa = '" & Trim(NetVariables.Glb_Id_Empresa) & "'"
@@ -222,12 +222,12 @@ Public Class frmBalanzaComFechas
             Sql += " And month(pdd.Fecha) = " + Format(dpFechaIni.Value, "MM") + " "
             Sql += " And year(pdd.Fecha) = " + Format(dpFechaIni.Value, "yyyy") + " And pdd.id_sucursal = S.id_sucursal "
             Sql += " And pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  "
-            Sql += " Else  Saldo_" & MesAntN & " +  (Select CoalEsce(Sum(Pdd.Haber),0) - CoalEsce(Sum(Pdd.Debe),0) "
+            Sql += " Else  Saldo_" & MesAntN & " +  (Select CoalEsce(Sum(Pdd.Debe),0) - CoalEsce(Sum(Pdd.Haber),0) "
             Sql += " From PolizasDet pdd"
             Sql += " Where pdd.Fecha < '" + Conexiones.Pub_FechayHora_Str(dpFechaIni.Value, 1) + "'"
             Sql += "  And month(pdd.Fecha) = " + Format(dpFechaIni.Value, "MM") + " "
             Sql += " And year(pdd.Fecha) = " + Format(dpFechaIni.Value, "yyyy") + " And pdd.id_sucursal=S.id_sucursal "
-            Sql += " And Pdd.id_CuentaCtb = C.id_cuentactb And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
+            Sql += " And Pdd.id_CuentaCtb Like C.id_cuentactb + '%' And C.id_empresa = pdd.id_empresa)  End As Saldo_Ant1  "
             Sql += " From CuentasCtb C, CtbSaldos S "
             Sql += " Where S.id_cuentactb = C.id_cuentactb And S.id_empresa = '" & Trim(NetVariables.Glb_Id_Empresa) & "' "
             Sql += " And C.id_empresa = '" & Trim(NetVariables.Glb_Id_Empresa) & "'"

@@ -196,20 +196,28 @@ Public Class ReportesTests
         F.Close()
     End Sub
 
-    <Test>
-    Public Sub LaBalanzaPorFechasSumaLasSubcuentas()
+    'The detailed trial balance by dates of the accounts under Cuenta, to level 2.
+    Private Shared Function BalanzaPorFechas(ByVal Ini As Date, ByVal Fin As Date, ByVal Cuenta As String, Optional ByVal Sucursales As Boolean = False) As frmBalanzaComFechas
         Dim F As New frmBalanzaComFechas
         F.Show()
-        F.dpFechaIni.Value = #3/6/2033#
-        F.dpFechaFin.Value = #3/31/2033#
+        F.dpFechaIni.Value = Ini
+        F.dpFechaFin.Value = Fin
         F.CboNivelConsulta.SelectedItem = "2"
         F.OptDetallada.Checked = True
-        F.TxtCuentaInicial.Text = "97"
-        F.TxtCuentaFinal.Text = "97"
+        F.TxtCuentaInicial.Text = Cuenta
+        F.TxtCuentaFinal.Text = Cuenta
+        F.ChkIncluirSucursal.Checked = Sucursales
         Evento(F, "cmdRefrescar_Click")
+        Return F
+    End Function
+
+    <Test>
+    Public Sub LaBalanzaPorFechasSumaLasSubcuentas()
+        Dim F = BalanzaPorFechas(#3/6/2033#, #3/31/2033#, "97")
         Dim Fila = Filas(F.Grid, "ColCuentaCtb", "9701.01").First()
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColDebeDelMes"), Num(Fila, "ColSaldoDeudor")}, [Is].EqualTo({1300D, 200D, 1500D}))
-        Assert.That(Num(Filas(F.Grid, "ColCuentaCtb", "9701").First(), "ColDebeDelMes"), [Is].EqualTo(200D))
+        Dim Mayor = Filas(F.Grid, "ColCuentaCtb", "9701").First()
+        Assert.That({Num(Mayor, "ColSaldoAnterior"), Num(Mayor, "ColDebeDelMes"), Num(Mayor, "ColSaldoDeudor")}, [Is].EqualTo({1300D, 200D, 1500D}))
         Evento(F, "BtnReporte_Click")
         Assert.That(Impreso("9701")("DebeDelMes"), [Is].EqualTo("200.00"))
         F.Close()
@@ -218,18 +226,25 @@ Public Class ReportesTests
     'A credit account's opening balance is the one before the period, on screen and in print.
     <Test>
     Public Sub LaBalanzaPorFechasDaElSaldoAnteriorDeUnaAcreedora()
-        Dim F As New frmBalanzaComFechas
-        F.Show()
-        F.dpFechaIni.Value = #4/1/2033#
-        F.dpFechaFin.Value = #4/30/2033#
-        F.OptDetallada.Checked = True
-        F.TxtCuentaInicial.Text = "97"
-        F.TxtCuentaFinal.Text = "97"
-        Evento(F, "cmdRefrescar_Click")
+        Dim F = BalanzaPorFechas(#4/1/2033#, #4/30/2033#, "97")
         Dim Fila = Filas(F.Grid, "ColCuentaCtb", "9721").First()
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColHaberDelMes"), Num(Fila, "ColSaldoAcreedor")}, [Is].EqualTo({200D, 70D, 270D}))
         Evento(F, "BtnReporte_Click")
         Assert.That(Impreso("9721")("SaldoAnterior"), [Is].EqualTo("200.00"))
+        F.Close()
+    End Sub
+
+    'From mid-month, a credit account's opening adds the earlier days of the month as debe - haber.
+    <Test>
+    Public Sub LaBalanzaPorFechasDesdeMedioMesDaElSaldoAnteriorDeUnaAcreedora()
+        Dim F = BalanzaPorFechas(#3/6/2033#, #3/31/2033#, "9741", True)
+        Dim Renglones = Filas(F.Grid, "ColCuentaCtb", "9741.01")
+        Assert.That(Renglones.Select(Function(r) r.Cells("ColSucursal").Value & "").ToList(), [Is].EqualTo({"", "001"}))
+        For Each Renglon As DataGridViewRow In Renglones
+            Assert.That({Num(Renglon, "ColSaldoAnterior"), Num(Renglon, "ColSaldoAcreedor")}, [Is].EqualTo({1300D, 1300D}))
+        Next
+        Evento(F, "BtnReporte_Click")
+        Assert.That(Impreso().Select("id_cuentaCtb = '9741.01'").Select(Function(r) r("SaldoAnterior")), [Is].EqualTo({"1,300.00", "1,300.00"}))
         F.Close()
     End Sub
 
