@@ -373,28 +373,28 @@ Public Class ReportesTests
         Evento(Mes, "cmdRefrescar_Click")
         Assert.That(Num(Filas(Mes.Grid, "ColCuentaCtb", "9721").First(), "ColSaldoAcreedor"), [Is].EqualTo(200D))
         Mes.Close()
-        Dim Fechas As New frmRelCuentasCtbFechas
-        Fechas.Show()
-        Fechas.dpFechaIni.Value = #3/6/2033#
-        Fechas.dpFechaFin.Value = #4/30/2033#
-        Fechas.TxtCuentaInicial.Text = "97"
-        Fechas.TxtCuentaFinal.Text = "97"
-        Evento(Fechas, "cmdRefrescar_Click")
+        Dim Fechas = RelacionPorFechas(#3/6/2033#, #4/30/2033#)
         Dim Fila = Filas(Fechas.Grid, "ColCuentaCtb", "9721").Single()
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColHaberDelMes"), Num(Fila, "ColSaldoAcreedor")}, [Is].EqualTo({0D, 270D, 270D}))
         Assert.That(Num(Filas(Fechas.Grid, "ColCuentaCtb", "9701").Single(), "ColSaldoDeudor"), [Is].EqualTo(1500D))
         Fechas.Close()
     End Sub
 
-    <Test>
-    Public Sub LaRelacionDeCuentasPorFechasImprimeLoQueMuestra()
+    'The relation of accounts by dates of the accounts under 97.
+    Private Shared Function RelacionPorFechas(ByVal Ini As Date, ByVal Fin As Date) As frmRelCuentasCtbFechas
         Dim F As New frmRelCuentasCtbFechas
         F.Show()
-        F.dpFechaIni.Value = #4/1/2033#
-        F.dpFechaFin.Value = #4/30/2033#
+        F.dpFechaIni.Value = Ini
+        F.dpFechaFin.Value = Fin
         F.TxtCuentaInicial.Text = "97"
         F.TxtCuentaFinal.Text = "97"
         Evento(F, "cmdRefrescar_Click")
+        Return F
+    End Function
+
+    <Test>
+    Public Sub LaRelacionDeCuentasPorFechasImprimeLoQueMuestra()
+        Dim F = RelacionPorFechas(#4/1/2033#, #4/30/2033#)
         Evento(F, "BtnReporte_Click")
         Assert.That(Impreso().Rows.Count, [Is].EqualTo(F.Grid.Rows.Count))
         Assert.That(Impreso("9721").ItemArray, [Is].EqualTo({"9721", "PROVEEDORES", "200.00", "0.00", "70.00", "70.00", "0.00", "270.00"}))
