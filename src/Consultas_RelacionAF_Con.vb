@@ -61,15 +61,19 @@ ErrorHandler:
             Dim colCount As Integer = dataTable.Columns.Count 'Obtengo el número de columnas del DataTable
             Dim data(rowCount, colCount) As Object 'tabla de dos dimensiones rowCount + 1, colCount + 1
 
+            For j = 0 To colCount - 1
+                data(0, j) = dataTable.Columns(j).ColumnName
+            Next
+
             For i = 0 To rowCount - 1
                 For j = 0 To colCount - 1
-                    data(i, j) = dataTable.Rows(i)(j)
+                    data(i + 1, j) = dataTable.Rows(i)(j)
                 Next
             Next
 
             ' Creamos los rangos de las celdas que vamos a exportar.
             Dim r1 As Excel.Range = CType(ws.Cells(1, 1), Excel.Range) ' Celda A1
-            Dim r2 As Excel.Range = CType(ws.Cells(rowCount, colCount), Excel.Range) ' Última celda
+            Dim r2 As Excel.Range = CType(ws.Cells(rowCount + 1, colCount), Excel.Range) ' Última celda
 
             ' Pasamos el array de datos al objeto rango para que se
             ' exporten los datos con las dimensiones deseadas.
@@ -95,6 +99,11 @@ ErrorHandler:
             xlApp = Nothing
         Catch ex As Exception
             MsgBox(ex.Message, vbOKOnly + MsgBoxStyle.Critical, "Error al exportar a Excel")
+            If xlApp IsNot Nothing AndAlso Not xlApp.Visible Then
+                xlApp.Quit()
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+                xlApp = Nothing
+            End If
         End Try
     End Sub
 
