@@ -91,6 +91,7 @@ Public Class FrmAbcEdosFinConceptos
         End If
         Dim Dta_Datos As SqlDataReader
         Dta_Datos = Cmb1.ExecuteReader
+        Try
         Me.Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
         Dim Reg As Integer
@@ -113,9 +114,11 @@ Public Class FrmAbcEdosFinConceptos
         Me.Text = My.Application.Info.ProductName & " ( " & Reg & " Usuarios Encontrados)"
 
         Me.Cursor = Cursors.Default
+        Finally
         ' Closing the reader frees Glb_cnnServer for the next command.
         Dta_Datos.Close()
         Dta_Datos = Nothing
+        End Try
 
     End Sub
 
@@ -140,7 +143,7 @@ Public Class FrmAbcEdosFinConceptos
 
         If Rs.HasRows = True Then
             Do While Rs.Read
-                Me.CboOrden.Text = Rs("Orden")
+                If Not IsDBNull(Rs("Orden")) Then Me.CboOrden.Text = Rs("Orden")
             Loop
             TraerDatos = True
         End If
@@ -148,6 +151,7 @@ Public Class FrmAbcEdosFinConceptos
         Rs = Nothing
         Exit Function
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         TraerDatos = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatos )")
@@ -163,6 +167,11 @@ L0:
         ' TxtReporteID is hidden, so it must be filled by whoever opens this form before adding.
         If Len(Trim(Me.TxtReporteID.Text)) <= 0 Then
             MsgBox("El Id del Reporte no ha sido especificado " & titulo, MsgBoxStyle.Information, "Agregar " & titulo)
+            Exit Sub
+        End If
+
+        If Me.CboOperacion.Text.Trim = "" Then
+            MsgBox("Por favor seleccione la operacion del " & titulo, MsgBoxStyle.Information, "Agregar " & titulo)
             Exit Sub
         End If
 
