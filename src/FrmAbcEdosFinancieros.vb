@@ -40,7 +40,7 @@ Public Class FrmAbcEdosFinancieros
         cmdConsultar.Enabled = True
         cmdRefrescar.Enabled = True
         cmdEliminar.Enabled = True
-        TxtFiltro.Enabled = False
+        TxtFiltro.Enabled = True
     End Sub
 
     Private Sub ActivaOpciones()
@@ -235,6 +235,8 @@ Public Class FrmAbcEdosFinancieros
         Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
         Dim cuenta As Integer
 
+        Try
+
         Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
 
@@ -251,8 +253,10 @@ Public Class FrmAbcEdosFinancieros
 
         Cursor = Cursors.Default
 
+        Finally
         dr.Close()
         dr = Nothing
+        End Try
     End Sub
 
     ''' <summary>
@@ -296,6 +300,7 @@ Public Class FrmAbcEdosFinancieros
         dr = Nothing
         Exit Function ' Esto sirve para que NO pase a ejecutar lo del "L0:" forzadamente, solo cuando ocurre un error (vea en la parte de abajo)
 L0: ' Etiqueta usada para saber en que parte del codigo es donde marca el error, y como ayuda al programador para corregir.
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         TraerDatos = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosReporte )")
@@ -308,7 +313,7 @@ L0: ' Etiqueta usada para saber en que parte del codigo es donde marca el error,
         Dim getString(4) As String
 
 
-        If TxtRepCont.Text = "" Then
+        If TxtRepCont.Text = "" AndAlso (AccionRepEdoFin = 1 OrElse AccionRepEdoFin = 2) Then
             MsgBox("Por favor agregue el nombre del Reporte", MsgBoxStyle.Information, "Agregar " & titulo)
             Exit Sub
         End If
@@ -458,6 +463,9 @@ L0: ' Etiqueta usada para saber en que parte del codigo es donde marca el error,
             End If
             ' The concepts tab is reused, so the form of a previously opened report is removed
             ' first and only one report's concepts are shown.
+            Do While tbp1.Controls.Count > 0
+                tbp1.Controls(0).Dispose()
+            Loop
             tbp1.Controls.Clear()
 
             Dim x As New FrmAbcEdosFinConceptos()
@@ -496,6 +504,9 @@ L0: ' Etiqueta usada para saber en que parte del codigo es donde marca el error,
         Else
             iSelectTab = 1
             If (SSTab.TabPages("TabConceptos") IsNot Nothing) Then
+                Do While SSTab.TabPages("TabConceptos").Controls.Count > 0
+                    SSTab.TabPages("TabConceptos").Controls(0).Dispose()
+                Loop
                 SSTab.TabPages("TabConceptos").Controls.Clear()
                 SSTab.TabPages.Remove(SSTab.TabPages("TabConceptos"))
             End If
