@@ -162,6 +162,7 @@ Public Class FrmAbcEdosFinancierosCtas
         Cmd1 = New SqlCommand(Sql, Glb_cnnServer)
         Cmd1.Parameters.AddRange(Parametros.ToArray())
         rs = Cmd1.ExecuteReader
+        Try
         Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
 
@@ -177,10 +178,12 @@ Public Class FrmAbcEdosFinancierosCtas
         Me.Text = My.Application.Info.ProductName + " ( " + CStr(I) + " Usuarios Encontrados)"
 
         Cursor = Cursors.Default
+        Finally
         rs.Close()
 
 
         rs = Nothing
+        End Try
     End Sub
     Private Sub CmdSalir_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSalir.MouseEnter
         BtnCancelar = True
