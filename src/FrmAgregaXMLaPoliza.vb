@@ -126,7 +126,13 @@ Public Class FrmAgregaXMLaPoliza
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         Else
-            Dim iidrelXML As Integer = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColID").Value.ToString()
+            Dim sIdRel As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColID").Value.ToString()
+            If sIdRel = "" Then
+                MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
+                iAccionMovMaq = 0
+                Exit Sub
+            End If
+            Dim iidrelXML As Integer = sIdRel
             Dim sXML As String = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColXML").Value.ToString()
             ' Removal passes an empty path, flag 0 and the relation ID. Adding in CmdAceptar_Click
             ' passes the file path, flag 1 and ID 0.
@@ -170,6 +176,7 @@ Public Class FrmAgregaXMLaPoliza
         ' The reader holds Glb_cnnServer until dr.Close below. Another command on that connection
         ' cannot run meanwhile unless it allows multiple active result sets.
         dr = cmd.ExecuteReader
+        Try
         Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
         If dr.HasRows Then
@@ -188,7 +195,9 @@ Public Class FrmAgregaXMLaPoliza
         ' holding only this row as empty.
         Grid.Rows.Add("", "", "", "", "", "")
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
-        dr.Close()
+        Finally
+            dr.Close()
+        End Try
         dr = Nothing
     End Sub
 
@@ -228,6 +237,7 @@ Public Class FrmAgregaXMLaPoliza
         dr = Nothing
         Exit Function
 L0:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         TraerDatosUsuario = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosUsuario )")
