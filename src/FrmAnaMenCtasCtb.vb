@@ -198,6 +198,7 @@ Public Class FrmAnaMenCtasCtb
         Movtoneto = 0
         SaldoAnt = 0
         SaldoAct = 0
+        Mayor = 0
 
         Grid.Rows.Clear()
 
@@ -274,6 +275,7 @@ Public Class FrmAnaMenCtasCtb
 
 L0:
         If Not Reg Is Nothing Then
+            Reg.Close()
             Reg = Nothing
         End If
         Me.Cursor = Cursors.Default
@@ -328,6 +330,7 @@ L0:
 
 L0:
         If Not Reg Is Nothing Then
+            Reg.Close()
             Reg = Nothing
         End If
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Busqueda de Niveles )")
