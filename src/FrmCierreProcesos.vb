@@ -149,6 +149,10 @@ L0:
 
         sEmpresa = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value.ToString
         sSucursal = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColSucursal").Value.ToString
+        If Not IsNumeric(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEjercicio").Value) Then
+            MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
+            Exit Sub
+        End If
         iEjercicio = CInt(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEjercicio").Value.ToString)
         sModulo = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColModulo").Value.ToString
 
@@ -355,6 +359,7 @@ Exit Sub
 L0:
         Barra.Value = Barra.Maximum
         Me.Cursor = Cursors.Default
+        If dtrAbc_Series IsNot Nothing Then dtrAbc_Series.Close()
         dtrAbc_Series = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
@@ -377,6 +382,8 @@ L0:
         sSql = ""
         sSql = sSql + " Select id_empresa,    "
         sSql = sSql + " id_sucursal,          "
+        sSql = sSql + " sistema ,             "
+        sSql = sSql + " Ejercicio ,           "
         sSql = sSql + " Serie ,               "
         sSql = sSql + " Nombre ,              "
         sSql = sSql + " Automatica,           "
@@ -392,7 +399,7 @@ L0:
         sSql = sSql + " From CIERRE_PROCESOS           "
         sSql = sSql + " Where id_Empresa  = @id_Empresa  "
         sSql = sSql + " And id_Sucursal = @id_Sucursal "
-        sSql = sSql + " And Sistena = @Sistema "
+        sSql = sSql + " And Sistema = @Sistema "
         sSql = sSql + " And Ejercicio = " & iEjercicio
         sSql = sSql + " And Mes = " & iMes
 
@@ -422,6 +429,7 @@ L0:
 
         Exit Function
 L0:
+        If dtrAbc_Series IsNot Nothing Then dtrAbc_Series.Close()
         dtrAbc_Series = Nothing
         TraerDatosSerie = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosSerie )")
@@ -438,7 +446,7 @@ L0:
             MsgBox("El Modulo es Obligatorio , Verifica la informcacion", MsgBoxStyle.Critical, "Modulo No Valido")
             Exit Sub
         End If
-        If Len(Trim(CboEjercicio.Text.Trim)) <= 0 Then
+        If Len(Trim(CboEjercicio.Text.Trim)) <= 0 Or Not IsNumeric(CboEjercicio.Text) Then
             MsgBox("Debe seleccionar un Ejericio , Verifica la informcacion", MsgBoxStyle.Critical, "Ejercicio No Valido")
             Exit Sub
         End If
@@ -533,7 +541,7 @@ L0:
 
         sEmpresa = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value)
         sSucursal = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColSucursal").Value)
-        iEjercicio = CInt(Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEjercicio").Value))
+        iEjercicio = Val(Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEjercicio").Value))
         sModulo = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColModulo").Value)
 
         Dim sEstatusMeses As String
