@@ -91,12 +91,14 @@ ErrFun:
         PBar1.Maximum = Txt_Polizas.Text
         ' Se cierra la conexion al servidor antes de ejecutar el reproceso
         Glb_cnnServer.Dispose()
-        Resultado = SP_Reproceso_ra_SALDOSCTB(MdiPrincipal.CboEmpresas.Text, Txt_Ejercicio.Text, CInt(Txt_PerIni.Text), CInt(Txt_PerFin.Text))
+        Resultado = SP_Reproceso_ra_SALDOSCTB(If(Trim(Cbo_Empresas.Text) = "TODAS", MdiPrincipal.CboEmpresas.Text, Trim(Cbo_Empresas.Text)), Txt_Ejercicio.Text, CInt(Txt_PerIni.Text), CInt(Txt_PerFin.Text))
         If Resultado = True Then
             PBar1.Value = Txt_Polizas.Text
             MsgBox("Proceso Terminado", MsgBoxStyle.Information, "Regenera Saldos Contables")
             Cmd_Aceptar.Enabled = False
             Cbo_Empresas.Focus()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+        Else
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End If
 
