@@ -152,7 +152,11 @@ Public Class FrmDiarioGenCtaCtb
         ' The last account's subtotal is written after the loop; with no rows it shows 0.00 in
         ' both columns.
         Grid.Rows.Add("", "", "", "Total Por Cuenta Contable :", FormatNumber(TotalDebe, 2), FormatNumber(TotalHaber, 2))
-        Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Cyan
+        If TotalDebe = TotalHaber Then
+            Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Cyan
+        Else
+            Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightPink
+        End If
 
         Barra.Value = Barra.Maximum
 
@@ -166,6 +170,7 @@ Public Class FrmDiarioGenCtaCtb
         Exit Sub
 
 L0:
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
 
         Me.Cursor = Cursors.Default
