@@ -64,6 +64,7 @@ Public Class frmImpCuentasCtbSAT
         Control = 0
         ' Lists every sheet so one can be picked. Control stays 0 only when the workbook has no
         ' sheets.
+        CmbNombreHoja.Items.Clear()
         For Each hoja In bookExcel.Sheets
             CmbNombreHoja.Items.Add(hoja.name)
             Control = 1
@@ -175,6 +176,7 @@ Public Class frmImpCuentasCtbSAT
             VarCondicion = UCase(bookExcel2.Worksheets(NombreHoja).Cells(Contador, 1).Value)
             ' Import stays off while loading and is enabled again only after rows are read.
             CmdImportarCuentas.Enabled = False
+            Correcto = False
             Cursor = Cursors.WaitCursor
             Barra.Value = 0
             ' Seeded from row 2 above, so a sheet with a blank A2 loads nothing and leaves the
@@ -274,7 +276,7 @@ Public Class frmImpCuentasCtbSAT
                     InsertaCatalogoSATTodos = False : Exit Do
                 End If
 
-                lblProgreso.Text = (My.Application.Info.ProductName & " ( Importando Cuentas Contables : " & CStr(Contador) & " ) ")
+                lblProgreso.Text = (My.Application.Info.ProductName & " ( Importando Cuentas Contables : " & CStr(Fila + 1) & " ) ")
                 lblProgreso.Refresh()
                 Fila = Fila + 1
             Loop
@@ -300,6 +302,10 @@ Public Class frmImpCuentasCtbSAT
             Exit Sub
 xVio:
             Cursor = Cursors.Default
+            If Not Transa Is Nothing Then
+                Transa.Rollback()
+                Transa = Nothing
+            End If
             MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( ActualizarColumnas )")
         End If
     End Sub
