@@ -50,10 +50,10 @@ L0:
         pubRellenarCboSucursales(Cbo_id_Sucursal, False, Glb_TipoSucursales_Contabilidad)
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
-        ' CDate parses with the current culture, so this string assumes day/month/year order.
-        DpFechaIni.Value = CDate("01/" & Now.Month & "/" & Now.Year)
-        ' Last day of the current month, e.g. February 2024 gives 29 and the string "29/2/2024".
-        DpFechaFin.Value = CDate(Date.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year)
+        ' The dates are built from their parts, so they do not depend on the current culture.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        ' Last day of the current month, e.g. February 2024 gives 29.
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, Date.DaysInMonth(Now.Year, Now.Month))
         ' The poliza date defaults to the range end and follows it again when DpFechaFin loses
         ' focus.
         dpFechaPoliza.Value = DpFechaFin.Value
@@ -127,17 +127,16 @@ L0:
             drPoliza.Item("Sucursal") = Rs("Sucursal").ToString()
             drPoliza.Item("Fecha") = Rs("Fecha")
             drPoliza.Item("Tipo") = Rs("Tipo").ToString()
-            ' A NULL in a numeric column becomes an empty string here. The Decimal column cannot
-            ' convert it, and control jumps to L0 before the grid is rebound.
-            drPoliza.Item("Folio") = Rs("Folio").ToString()
+            ' A NULL in a numeric column is stored as DBNull, which the Decimal columns allow.
+            drPoliza.Item("Folio") = Rs("Folio")
             drPoliza.Item("Cuenta") = Rs("Cuenta").ToString()
             drPoliza.Item("NombreCta") = Rs("NombreCta").ToString()
-            drPoliza.Item("Debe") = Rs("Debe").ToString()
-            drPoliza.Item("Haber") = Rs("Haber").ToString()
+            drPoliza.Item("Debe") = Rs("Debe")
+            drPoliza.Item("Haber") = Rs("Haber")
             drPoliza.Item("Articulo") = Rs("Articulo").ToString()
-            drPoliza.Item("Gastos") = Rs("Gastos").ToString()
-            drPoliza.Item("Costo") = Rs("Costo").ToString()
-            drPoliza.Item("Cantidad") = Rs("Cantidad").ToString()
+            drPoliza.Item("Gastos") = Rs("Gastos")
+            drPoliza.Item("Costo") = Rs("Costo")
+            drPoliza.Item("Cantidad") = Rs("Cantidad")
             drPoliza.Item("Descripcion") = Rs("Descripcion").ToString()
             drPoliza.Item("Agrupar") = Rs("Agrupar").ToString()
             drPoliza.Item("Orden") = Rs("Orden").ToString()
@@ -193,6 +192,8 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, vbCritical, "Error ( RellenaGrid )")
 
     End Sub
@@ -283,15 +284,15 @@ L0:
         End If
 
         Rs.Read()
+        ValidaCuenta = True
         If Trim(UCase(Rs("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
-        If Trim(UCase(Rs("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
         Rs.Close()
         Rs = Nothing
-        ValidaCuenta = True
         Exit Function
 ' Any error also returns False after the message.
 L0:
@@ -330,9 +331,9 @@ L0:
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
             Else
-                ' Relies on grid row N being table row N. Any sort or filter on the grid would
-                ' colour rows from the wrong data.
-                If dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+                ' Debe is read from the row bound to this grid row, so sorting does not affect it.
+                Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")
+                If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
                 Else
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
