@@ -62,11 +62,11 @@ L0:
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
 
-        ' These strings are parsed with the current culture and assume day-first order. The range
+        ' These dates are built from their year, month and day parts. The range
         ' is the first through the last day of the current month, for example 1 to 30 in a 30-day
         ' month.
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
 
     End Sub
 
@@ -141,17 +141,17 @@ L0:
             drow("Sucursal") = Rs("Sucursal").ToString
             drow("Fecha") = Rs("Fecha")
             drow("Tipo") = Rs("Tipo").ToString
-            ' A NULL from the reader becomes an empty string here, and the Decimal columns reject
-            ' it, which sends the load to the error handler.
-            drow("Folio") = Rs("Folio").ToString
+            ' Numeric values are stored as read, so a NULL from the reader stays a null in the
+            ' Decimal columns.
+            drow("Folio") = Rs("Folio")
             drow("Cuenta") = Rs("Cuenta").ToString
             drow("NombreCta") = Rs("NombreCta").ToString
-            drow("Debe") = Rs("Debe").ToString
-            drow("Haber") = Rs("Haber").ToString
+            drow("Debe") = Rs("Debe")
+            drow("Haber") = Rs("Haber")
             drow("Articulo") = Rs("Articulo").ToString
-            drow("Gastos") = Rs("Gastos").ToString
-            drow("Costo") = Rs("Costo").ToString
-            drow("Cantidad") = Rs("Cantidad").ToString
+            drow("Gastos") = Rs("Gastos")
+            drow("Costo") = Rs("Costo")
+            drow("Cantidad") = Rs("Cantidad")
             drow("Descripcion") = Rs("Descripcion").ToString
             drow("Agrupar") = Rs("Agrupar").ToString
             drow("Orden") = Rs("Orden").ToString
@@ -202,6 +202,8 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, vbCritical, "Error ( RellenaGrid )")
     End Sub
 
@@ -279,16 +281,18 @@ L0:
             Return False
         End If
         Rs.Read()
+        ValidaCuenta = True
         If Trim(UCase(Rs("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
-        If Trim(UCase(Rs("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
         Rs.Close()
         Rs = Nothing
-        Return True
+        Return ValidaCuenta
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         MsgBox(Err.Description, vbCritical, "Error ( ValidaCuenta )")
     End Function
 
@@ -359,9 +363,10 @@ L0:
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
             Else
-                ' The table row is read by grid index, so this relies on the grid showing table
-                ' rows in their original order.
-                If dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+                ' The table row is read through the grid row's bound item, so sorting the grid
+                ' keeps each row matched to its own data.
+                Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")
+                If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
                 Else
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
