@@ -78,10 +78,10 @@ L0:
 
 
         Cmd_GrabarPoliza.Enabled = False
-        ' The dates are built as day/month/year text and converted with the current culture, so a
-        ' day-first culture is assumed. For month 6 the end date is "30/6/" followed by the year.
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' The dates are built from their parts, so they do not depend on the current culture. For
+        ' month 6 the end date is day 30.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
 
     End Sub
     Public Sub CrearDtDetallePoliza()
@@ -160,15 +160,15 @@ L0:
             Renglon("Sucursal") = Rs("Sucursal").ToString
             Renglon("Fecha") = Rs("Fecha")
             Renglon("Tipo") = Rs("Tipo").ToString
-            Renglon("Folio") = Rs("Folio").ToString
+            Renglon("Folio") = Rs("Folio")
             Renglon("Cuenta") = Rs("Cuenta").ToString
             Renglon("NombreCta") = Rs("NombreCta").ToString
-            Renglon("Debe") = Rs("Debe").ToString
-            Renglon("Haber") = Rs("Haber").ToString
+            Renglon("Debe") = Rs("Debe")
+            Renglon("Haber") = Rs("Haber")
             Renglon("Articulo") = Rs("Articulo").ToString
-            Renglon("Gastos") = Rs("Gastos").ToString
-            Renglon("Costo") = Rs("Costo").ToString
-            Renglon("Cantidad") = Rs("Cantidad").ToString
+            Renglon("Gastos") = Rs("Gastos")
+            Renglon("Costo") = Rs("Costo")
+            Renglon("Cantidad") = Rs("Cantidad")
             Renglon("Descripcion") = Rs("Descripcion").ToString
             Renglon("Agrupar") = Rs("Agrupar").ToString
             Renglon("Orden") = Rs("Orden").ToString
@@ -228,6 +228,8 @@ L0:
 
         Exit Sub
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
 
@@ -331,6 +333,8 @@ L0:
 
         Exit Function
 L0:
+        If OfiTrans IsNot Nothing AndAlso OfiTrans.Connection IsNot Nothing Then OfiTrans.Rollback()
+        If OfiTrans IsNot Nothing Then OfiTrans.Dispose()
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error al actualizar la caratula de la poliza")
         Exit Function
 
@@ -362,18 +366,19 @@ L0:
 
         Rs.Read()
 
+        ValidaCuenta = True
+
         If Trim(UCase(Rs("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
 
-        If Trim(UCase(Rs("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
         Rs.Close()
         Rs = Nothing
 
-        ValidaCuenta = True
         Exit Function
 
 L0:
@@ -459,10 +464,10 @@ L0:
         If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
             Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
         Else
-            ' Reads the table row with the grid row's index, so grid rows must stay in table
-            ' order; sorting the grid would colour rows from the wrong data. The TOTALES row never
-            ' reaches this line.
-            If dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+            ' Reads Debe from the row bound to this grid row, so sorting the grid does not affect
+            ' it. The TOTALES row never reaches this line.
+            Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")
+            If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
             Else
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
