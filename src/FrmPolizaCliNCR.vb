@@ -46,10 +46,10 @@ L0:
         Call pubRellenarCboSucursales(Cbo_id_Sucursal, False, Glb_TipoSucursales_Contabilidad)
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
-        ' The range defaults to the first and last day of the current month. The text is built day
-        ' first and converted using the current culture.
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' The range defaults to the first and last day of the current month. The dates are built
+        ' from their parts, so they do not depend on the current culture.
+        DpFechaIni.Value = New DateTime(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New DateTime(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
         ' The entry date starts at the end of the range, and DpFechaFin_LostFocus keeps it in
         ' step.
         dpFechaPoliza.Value = DpFechaFin.Value
@@ -128,17 +128,16 @@ L0:
             ' Fecha is copied as is, because the column accepts DBNull.
             dRow("Fecha") = Reg("Fecha")
             dRow("Tipo") = Reg("Tipo").ToString()
-            ' ToString turns a NULL into an empty string, which the Decimal columns cannot store.
-            ' A NULL amount therefore ends the load through L0.
-            dRow("Folio") = Reg("Folio").ToString()
+            ' Numeric values are copied as read, so a NULL stays a null in the Decimal columns.
+            dRow("Folio") = Reg("Folio")
             dRow("Cuenta") = Reg("Cuenta").ToString()
             dRow("NombreCta") = Reg("NombreCta").ToString()
-            dRow("Debe") = Reg("Debe").ToString()
-            dRow("Haber") = Reg("Haber").ToString()
+            dRow("Debe") = Reg("Debe")
+            dRow("Haber") = Reg("Haber")
             dRow("Articulo") = Reg("Articulo").ToString()
-            dRow("Gastos") = Reg("Gastos").ToString()
-            dRow("Costo") = Reg("Costo").ToString()
-            dRow("Cantidad") = Reg("Cantidad").ToString()
+            dRow("Gastos") = Reg("Gastos")
+            dRow("Costo") = Reg("Costo")
+            dRow("Cantidad") = Reg("Cantidad")
             dRow("Descripcion") = Reg("Descripcion").ToString()
             dRow("Agrupar") = Reg("Agrupar").ToString()
             dRow("Orden") = Reg("Orden").ToString()
@@ -193,6 +192,8 @@ L0:
         Exit Sub
 
 L0:     Me.Cursor = Cursors.Default
+        If Reg IsNot Nothing AndAlso Not Reg.IsClosed Then Reg.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
 
@@ -265,12 +266,12 @@ L0:
             ValidaCuenta = False : Exit Function
         Else
             Reg.Read()
+            ValidaCuenta = True
             If Trim(UCase(Reg("Afectable"))) = "NO" Then ValidaCuenta = False
-            If Trim(UCase(Reg("BAJA"))) = "NO" Then ValidaCuenta = False
+            If Trim(UCase(Reg("BAJA"))) <> "NO" Then ValidaCuenta = False
         End If
         Reg.Close()
         Reg = Nothing
-        ValidaCuenta = True
         Exit Function
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( ValidaCuenta )")
@@ -308,9 +309,9 @@ L0:
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
             Else
-                ' Debe is read from the table using the grid row index, so this holds only while
-                ' the grid rows stay in table order.
-                If dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+                ' Debe is read from the row bound to this grid row, so sorting does not affect it.
+                Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")
+                If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
                 Else
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
@@ -344,8 +345,8 @@ L0:
             Exit Sub
         End If
         Dim NomPoliza(4) As String
-        ' Only lines whose NombreCta is exactly NOEXISTE block the save here.
-        If dtDetallePoliza.Compute("count(cuenta)", "NombreCta='NOEXISTE'") > 0 Then
+        ' Only lines whose trimmed NombreCta is NO EXISTE block the save here.
+        If dtDetallePoliza.Compute("count(cuenta)", "TRIM(NombreCta)='NO EXISTE'") > 0 Then
             MsgBox("Imposible generar la Poliza cuando hay cuentas No Existentes, revice su informacion", MsgBoxStyle.Exclamation, "Informacion Incorrecta")
             Exit Sub
         Else
