@@ -56,10 +56,9 @@ L0:
         pubRellenarCboSucursales(Cbo_id_Sucursal, False, Glb_TipoSucursales_Contabilidad)
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
-        ' These strings are day/month/year, so CDate reads them correctly only under a culture
-        ' that puts the day first.
-        DpFechaIni.Value = CDate("01" + "/" + Now.Month.ToString + "/" + Now.Year.ToString)
-        DpFechaFin.Value = CDate(DateTime.DaysInMonth(Now.Year, Now.Month).ToString + "/" + Now.Month.ToString + "/" + Now.Year.ToString)
+        ' The dates are built from their parts, so they do not depend on the current culture.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
 
     End Sub
 
@@ -141,17 +140,17 @@ L0:
             dtrNueva.Item("Sucursal") = rs("Sucursal").ToString
             dtrNueva.Item("Fecha") = rs("Fecha")
             dtrNueva.Item("Tipo") = rs("Tipo").ToString
-            ' Values are copied as text. A NULL in Folio, Debe, Haber, Gastos, Costo or Cantidad
-            ' becomes "", which these Decimal columns reject, so the load stops at L0.
-            dtrNueva.Item("Folio") = rs("Folio").ToString
+            ' Text values are copied as text. Folio, Debe, Haber, Gastos, Costo and Cantidad are
+            ' copied as they come, so a NULL stays null in these Decimal columns.
+            dtrNueva.Item("Folio") = rs("Folio")
             dtrNueva.Item("Cuenta") = rs("Cuenta").ToString
             dtrNueva.Item("NombreCta") = rs("NombreCta").ToString
-            dtrNueva.Item("Debe") = rs("Debe").ToString
-            dtrNueva.Item("Haber") = rs("Haber").ToString
+            dtrNueva.Item("Debe") = rs("Debe")
+            dtrNueva.Item("Haber") = rs("Haber")
             dtrNueva.Item("Articulo") = rs("Articulo").ToString
-            dtrNueva.Item("Gastos") = rs("Gastos").ToString
-            dtrNueva.Item("Costo") = rs("Costo").ToString
-            dtrNueva.Item("Cantidad") = rs("Cantidad").ToString
+            dtrNueva.Item("Gastos") = rs("Gastos")
+            dtrNueva.Item("Costo") = rs("Costo")
+            dtrNueva.Item("Cantidad") = rs("Cantidad")
             dtrNueva.Item("Descripcion") = rs("Descripcion").ToString
             dtrNueva.Item("Agrupar") = rs("Agrupar").ToString
             dtrNueva.Item("Orden") = rs("Orden").ToString
@@ -204,6 +203,8 @@ L0:
         Exit Sub
 L0:
         Cursor = Cursors.Default
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, vbCritical + vbOKOnly, "Error ( RellenaGrid )")
     End Sub
 
@@ -296,6 +297,7 @@ L0:
 
         Return True
 L0:
+        If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
         MsgBox(Err.Description, vbCritical + vbOKOnly, "Error al actualizar la caratula de la poliza")
         Exit Function
 
@@ -326,6 +328,7 @@ L0:
         End If
 
         Rs.Read()
+        ValidaCuenta = True
 
         If Trim(UCase(Rs.Item("Afectable"))) = "NO" Then
 
@@ -333,7 +336,7 @@ L0:
 
         End If
 
-        If Trim(UCase(Rs.Item("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs.Item("BAJA"))) <> "NO" Then
 
             ValidaCuenta = False
 
@@ -342,9 +345,10 @@ L0:
         Rs.Close()
         Rs = Nothing
 
-        Return True
+        Return ValidaCuenta
 
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         MsgBox(Err.Description, vbCritical + vbOKOnly, "Error ( ValidaCuenta )")
     End Function
 
@@ -415,7 +419,7 @@ L0:
             ' cuando se indiquen totales los converto a amarillo
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
-            ElseIf dtDetallePoliza.Rows(e.RowIndex).Item("Debe") > 0 Then
+            ElseIf Not IsDBNull(CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Item("Debe")) AndAlso CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Item("Debe") > 0 Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
             Else
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
