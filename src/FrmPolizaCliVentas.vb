@@ -62,10 +62,10 @@ Err_FormateaGrid:
         Conexiones.pubRellenarCboSucursales(Cbo_id_Sucursal, False, NetVariables.Glb_TipoSucursales_Contabilidad)
         CrearDtDetallePoliza()      'Crear Estrucura del DataTable
         Cmd_GrabarPoliza.Enabled = False
-        ' These date strings are built day first (day/month/year), so they rely on a day-first
-        ' culture for CDate. In a 30-day month the range is day 01 to day 30.
-        DpFechaIni.Value = CDate("01/" & Now.Month & "/" & Now.Year)
-        DpFechaFin.Value = CDate(DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year)
+        ' These dates are built from their parts, so they do not depend on the current culture.
+        ' In a 30-day month the range is day 01 to day 30.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
     End Sub
 
     ''' <summary>
@@ -143,23 +143,24 @@ Err_FormateaGrid:
         While Rs.Read()
             rowDetP = dtDetallePoliza.NewRow()
 
-            ' Values go in as text, and the DataTable converts them to each column's type. A value
-            ' that does not convert raises an error that ends in Err_RellenaGrid.
+            ' Text values go in as text. Numeric values go in as read, so a NULL stays a null in
+            ' the Decimal columns. A value that does not convert raises an error that ends in
+            ' Err_RellenaGrid.
             rowDetP("Movimiento") = Rs("Movimiento").ToString()
             rowDetP("Poliza") = Rs("Poliza").ToString()
             rowDetP("Empresa") = Rs("Empresa").ToString()
             rowDetP("Sucursal") = Rs("Sucursal").ToString()
             rowDetP("Fecha") = Rs("Fecha")
             rowDetP("Tipo") = Rs("Tipo").ToString()
-            rowDetP("Folio") = Rs("Folio").ToString()
+            rowDetP("Folio") = Rs("Folio")
             rowDetP("Cuenta") = Rs("Cuenta").ToString()
             rowDetP("NombreCta") = Rs("NombreCta").ToString()
-            rowDetP("Debe") = Rs("Debe").ToString()
-            rowDetP("Haber") = Rs("Haber").ToString()
+            rowDetP("Debe") = Rs("Debe")
+            rowDetP("Haber") = Rs("Haber")
             rowDetP("Articulo") = Rs("Articulo").ToString()
-            rowDetP("Gastos") = Rs("Gastos").ToString()
-            rowDetP("Costo") = Rs("Costo").ToString()
-            rowDetP("Cantidad") = Rs("Cantidad").ToString()
+            rowDetP("Gastos") = Rs("Gastos")
+            rowDetP("Costo") = Rs("Costo")
+            rowDetP("Cantidad") = Rs("Cantidad")
             rowDetP("Descripcion") = Rs("Descripcion").ToString()
             rowDetP("Agrupar") = Rs("Agrupar").ToString()
             rowDetP("Orden") = Rs("Orden").ToString()
@@ -221,6 +222,8 @@ Err_FormateaGrid:
 
 Err_RellenaGrid:
 
+        If Not Rs Is Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         Cursor = Cursors.Default
         MsgBox(Err.Description, vbCritical, "Error ( RellenaGrid )")
     End Sub
@@ -306,6 +309,7 @@ Err_RellenaGrid:
 
 Err_Total_Poliza:
         ' On an error the function returns False without a commit.
+        If Not Trans Is Nothing AndAlso Not Trans.Connection Is Nothing Then Trans.Rollback()
         MsgBox(Err.Description, vbCritical, "Error al actualizar la caratula de la poliza")
     End Function
 
@@ -431,9 +435,9 @@ Err_ValidaCuenta:
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString().Trim().ToUpper() = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = System.Drawing.Color.Yellow
             Else
-                ' Debe is read from the table by the grid row index, so this relies on the grid
-                ' rows staying in table order.
-                If (dtDetallePoliza.Rows(e.RowIndex)("Debe")) > 0 Then
+                ' Debe is read from the row bound to this grid row, so sorting does not affect it.
+                Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")
+                If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = System.Drawing.Color.Khaki
                 Else
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = System.Drawing.Color.White
