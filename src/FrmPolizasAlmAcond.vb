@@ -63,10 +63,10 @@ L0:
         Call CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
 
-        ' These strings are parsed with the day first, in the current culture. For a 30-day month
-        ' the end value becomes "30/<month>/<year>".
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' These dates are built from their parts, so they do not depend on the current culture.
+        ' For a 30-day month the end date is day 30.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
 
     End Sub
 
@@ -147,15 +147,15 @@ L0:
             dtFila("Sucursal") = rs("Sucursal").ToString
             dtFila("Fecha") = rs("Fecha")
             dtFila("Tipo") = rs("Tipo").ToString
-            dtFila("Folio") = rs("Folio").ToString
+            dtFila("Folio") = rs("Folio")
             dtFila("Cuenta") = rs("Cuenta").ToString
             dtFila("NombreCta") = rs("NombreCta").ToString
-            dtFila("Debe") = rs("Debe").ToString
-            dtFila("Haber") = rs("Haber").ToString
+            dtFila("Debe") = rs("Debe")
+            dtFila("Haber") = rs("Haber")
             dtFila("Articulo") = rs("Articulo").ToString
-            dtFila("Gastos") = rs("Gastos").ToString
-            dtFila("Costo") = rs("Costo").ToString
-            dtFila("Cantidad") = rs("Cantidad").ToString
+            dtFila("Gastos") = rs("Gastos")
+            dtFila("Costo") = rs("Costo")
+            dtFila("Cantidad") = rs("Cantidad")
             dtFila("Descripcion") = rs("Descripcion").ToString
             dtFila("Agrupar") = rs("Agrupar").ToString
             dtFila("Orden") = rs("Orden").ToString
@@ -210,6 +210,8 @@ L0:
 L0:
         Me.Cursor = Cursors.Default
 
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, vbCritical, "Error ( RellenaGrid )")
 
     End Sub
@@ -302,15 +304,16 @@ L0:
             Return False
         End If
         rs.Read()
+        ValidaCuenta = True
         If Trim(UCase(rs("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
-        If Trim(UCase(rs("BAJA"))) = "NO" Then
+        If Trim(UCase(rs("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
         rs.Close()
         rs = Nothing
-        Return True
+        Return ValidaCuenta
 L0:
         MsgBox(Err.Description(), vbCritical, "Error ( ValidaCuenta )")
         Exit Function
@@ -391,7 +394,8 @@ L0:
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
             Else
                 'Sino pinta de blanco
-                If dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+                Dim filaDebe As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")
+                If Not IsDBNull(filaDebe) AndAlso filaDebe > 0 Then
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
                 Else
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
