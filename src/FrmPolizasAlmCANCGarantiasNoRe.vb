@@ -89,11 +89,11 @@ L0:
 
         Cmd_GrabarPoliza.Enabled = False
 
-        ' The string is parsed with the current culture, so this relies on day/month/year order.
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
+        ' The date is built from its parts, so it does not depend on the current culture.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
 
-        ' Last day of the current month, e.g. February 2024 gives "29/2/2024".
-        DpFechaFin.Value = System.DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' Last day of the current month, e.g. February 2024 gives 29.
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, System.DateTime.DaysInMonth(Now.Year, Now.Month))
 
     End Sub
 #End Region
@@ -205,22 +205,21 @@ L0:
             dtRow("Fecha") = Rs("Fecha")
             dtRow("Tipo") = Rs("Tipo").ToString()
 
-            ' Numeric fields go through ToString and are converted back by the Decimal column. A
-            ' NULL from the reader becomes an empty string, which the column rejects, and control
-            ' jumps to L0.
-            dtRow("Folio") = Rs("Folio").ToString()
+            ' Numeric fields are assigned as read, so a NULL stays DBNull, which the Decimal
+            ' columns allow.
+            dtRow("Folio") = Rs("Folio")
 
             dtRow("Cuenta") = Rs("Cuenta").ToString()
             dtRow("NombreCta") = Rs("NombreCta").ToString()
 
-            dtRow("Debe") = Rs("Debe").ToString()
-            dtRow("Haber") = Rs("Haber").ToString()
+            dtRow("Debe") = Rs("Debe")
+            dtRow("Haber") = Rs("Haber")
 
             dtRow("Articulo") = Rs("Articulo").ToString()
 
-            dtRow("Gastos") = Rs("Gastos").ToString()
-            dtRow("Costo") = Rs("Costo").ToString()
-            dtRow("Cantidad") = Rs("Cantidad").ToString()
+            dtRow("Gastos") = Rs("Gastos")
+            dtRow("Costo") = Rs("Costo")
+            dtRow("Cantidad") = Rs("Cantidad")
 
             dtRow("Descripcion") = Rs("Descripcion").ToString()
             dtRow("Agrupar") = Rs("Agrupar").ToString()
@@ -288,6 +287,8 @@ L0:
         Exit Sub
 
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
 
@@ -411,18 +412,19 @@ L0:
 
         rs.Read()
 
+        ValidaCuenta = True
+
         If Trim(UCase(rs!Afectable)) = "NO" Then
             ValidaCuenta = False
         End If
 
-        If Trim(UCase(rs!BAJA)) = "NO" Then
+        If Trim(UCase(rs!BAJA)) <> "NO" Then
             ValidaCuenta = False
         End If
 
         rs.Close()
         rs = Nothing
 
-        ValidaCuenta = True
         Exit Function
 
 L0:
@@ -525,9 +527,9 @@ L0:
 
             Else
 
-                ' Reads the table by grid index, which matches only while the grid shows rows in
-                ' table order.
-                If dtDetallePoliza.Rows(e.RowIndex).Item("Debe") > 0 Then
+                ' Reads Debe from the row bound to this grid row, so sorting does not affect it.
+                Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Item("Debe")
+                If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
 
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
 
