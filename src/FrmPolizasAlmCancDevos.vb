@@ -66,11 +66,10 @@ HayError:
 
     Cmd_GrabarPoliza.Enabled = False
 
-    ' CDate reads these strings with the current culture. They only land on the first and last day
-    ' of the month when it reads day before month.
-    DpFechaIni.Value = CDate("01" + "/" + CStr(Now.Month) + "/" + CStr(Now.Year))
+    ' The range runs from the first to the last day of the current month.
+    DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
     ' DaysInMonth gives the real last day, for example 29 for February in a leap year.
-    DpFechaFin.Value = CDate(CStr(Date.DaysInMonth(Now.Year, Now.Month)) + "/" + CStr(Now.Month) + "/" + CStr(Now.Year))
+    DpFechaFin.Value = New Date(Now.Year, Now.Month, Date.DaysInMonth(Now.Year, Now.Month))
 
   End Sub
 
@@ -166,7 +165,7 @@ HayError:
       renglonDetallePoliza("Sucursal") = dtrAsientos("Sucursal").ToString
       renglonDetallePoliza("Fecha") = dtrAsientos("Fecha")
       renglonDetallePoliza("Tipo") = dtrAsientos("Tipo").ToString
-      renglonDetallePoliza("Folio") = dtrAsientos("Folio").ToString
+      renglonDetallePoliza("Folio") = dtrAsientos("Folio")
       renglonDetallePoliza("Cuenta") = dtrAsientos("Cuenta").ToString
       renglonDetallePoliza("NombreCta") = dtrAsientos("NombreCta").ToString
       renglonDetallePoliza("Debe") = dtrAsientos("Debe")
@@ -234,6 +233,8 @@ HayError:
 
 HayError:
     Me.Cursor = Cursors.Default
+    If dtrAsientos IsNot Nothing AndAlso Not dtrAsientos.IsClosed Then dtrAsientos.Close()
+    Cmd_GrabarPoliza.Enabled = False
     MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
 
   End Sub
@@ -352,16 +353,16 @@ HayError:
       Exit Function
     Else
       Rs.Read()
+      ValidaCuenta = True
       If Trim(UCase(Rs("Afectable"))) = "NO" Then
         ValidaCuenta = False
       End If
-      If Trim(UCase(Rs("BAJA"))) = "NO" Then
+      If Trim(UCase(Rs("BAJA"))) <> "NO" Then
         ValidaCuenta = False
       End If
     End If
     Rs.Close()
     Rs = Nothing
-    ValidaCuenta = True
     Exit Function
 
 HayError:
@@ -442,7 +443,7 @@ HayError:
         Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
 
 
-      ElseIf dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+      ElseIf Not IsDBNull(DirectCast(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")) AndAlso DirectCast(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe") > 0 Then
         Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
       Else
         Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
