@@ -63,10 +63,9 @@ L0:
 
         Cmd_GrabarPoliza.Enabled = False
 
-        ' These strings become Dates through the current culture. They give the first and last day
-        ' of the current month only where dates read day first. DaysInMonth returns 28 to 31.
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = System.DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' These give the first and last day of the current month. DaysInMonth returns 28 to 31.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, System.DateTime.DaysInMonth(Now.Year, Now.Month))
     End Sub
     ''' <summary>
     ''' Column names must match the grid's DataPropertyName values and the fields read in
@@ -143,15 +142,15 @@ L0:
             RowDtDetalle("Sucursal") = dtCancelaciones("Sucursal").ToString
             RowDtDetalle("Fecha") = dtCancelaciones("Fecha")
             RowDtDetalle("Tipo") = dtCancelaciones("Tipo").ToString
-            RowDtDetalle("Folio") = dtCancelaciones("Folio").ToString
+            RowDtDetalle("Folio") = dtCancelaciones("Folio")
             RowDtDetalle("Cuenta") = dtCancelaciones("Cuenta").ToString
             RowDtDetalle("NombreCta") = dtCancelaciones("NombreCta").ToString
-            RowDtDetalle("Debe") = dtCancelaciones("Debe").ToString
-            RowDtDetalle("Haber") = dtCancelaciones("Haber").ToString
+            RowDtDetalle("Debe") = dtCancelaciones("Debe")
+            RowDtDetalle("Haber") = dtCancelaciones("Haber")
             RowDtDetalle("Articulo") = dtCancelaciones("Articulo").ToString
-            RowDtDetalle("Gastos") = dtCancelaciones("Gastos").ToString
-            RowDtDetalle("Costo") = dtCancelaciones("Costo").ToString
-            RowDtDetalle("Cantidad") = dtCancelaciones("Cantidad").ToString
+            RowDtDetalle("Gastos") = dtCancelaciones("Gastos")
+            RowDtDetalle("Costo") = dtCancelaciones("Costo")
+            RowDtDetalle("Cantidad") = dtCancelaciones("Cantidad")
             RowDtDetalle("Descripcion") = dtCancelaciones("Descripcion").ToString
             RowDtDetalle("Agrupar") = dtCancelaciones("Agrupar").ToString
             RowDtDetalle("Orden") = dtCancelaciones("Orden").ToString
@@ -215,6 +214,8 @@ L0:
 
 L0:
         Me.Cursor = Cursors.Default
+        If dtCancelaciones IsNot Nothing AndAlso Not dtCancelaciones.IsClosed Then dtCancelaciones.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, vbCritical, "Error ( RellenaGrid )")
     End Sub
     ''' <summary>
@@ -335,18 +336,18 @@ L0:
 
         Rs_Cta.Read()
 
+        ValidaCuenta = True
+
         If Trim(UCase(Rs_Cta("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
 
-        If Trim(UCase(Rs_Cta("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs_Cta("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
         Rs_Cta.Close()
         Rs_Cta = Nothing
-
-        ValidaCuenta = True
 
         Exit Function
 L0:
@@ -412,7 +413,7 @@ L0:
         If e.RowIndex >= 0 Then
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
-            ElseIf dtDetallePoliza.Rows(e.RowIndex).Item("Debe") > 0 Then
+            ElseIf Not IsDBNull(CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Item("Debe")) AndAlso CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Item("Debe") > 0 Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
             Else
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
