@@ -72,11 +72,10 @@ Errsub:
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
 
-        ' These strings are turned into dates using the current culture, so they rely on a
-        ' day-first format. DaysInMonth gives the last day, for example 29 for February in a leap
-        ' year.
-        DpFechaIni.Value = CStr("01/" & Now.Month & "/" & Now.Year)
-        DpFechaFin.Value = CStr(DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year)
+        ' These dates are built from their parts, so they do not depend on the current culture.
+        ' DaysInMonth gives the last day, for example 29 for February in a leap year.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
     End Sub
 
     ''' <summary>
@@ -154,15 +153,15 @@ Errsub:
             DrDetallePoliza("Sucursal") = Rs_PreEntrada("Sucursal").ToString
             DrDetallePoliza("Fecha") = Rs_PreEntrada("Fecha")
             DrDetallePoliza("Tipo") = Rs_PreEntrada("Tipo").ToString
-            DrDetallePoliza("Folio") = Rs_PreEntrada("Folio").ToString
+            DrDetallePoliza("Folio") = Rs_PreEntrada("Folio")
             DrDetallePoliza("Cuenta") = Rs_PreEntrada("Cuenta").ToString
             DrDetallePoliza("NombreCta") = Rs_PreEntrada("NombreCta").ToString
-            DrDetallePoliza("Debe") = Rs_PreEntrada("Debe").ToString
-            DrDetallePoliza("Haber") = Rs_PreEntrada("Haber").ToString
+            DrDetallePoliza("Debe") = Rs_PreEntrada("Debe")
+            DrDetallePoliza("Haber") = Rs_PreEntrada("Haber")
             DrDetallePoliza("Articulo") = Rs_PreEntrada("Articulo").ToString
-            DrDetallePoliza("Gastos") = Rs_PreEntrada("Gastos").ToString
-            DrDetallePoliza("Costo") = Rs_PreEntrada("Costo").ToString
-            DrDetallePoliza("Cantidad") = Rs_PreEntrada("Cantidad").ToString
+            DrDetallePoliza("Gastos") = Rs_PreEntrada("Gastos")
+            DrDetallePoliza("Costo") = Rs_PreEntrada("Costo")
+            DrDetallePoliza("Cantidad") = Rs_PreEntrada("Cantidad")
             DrDetallePoliza("Descripcion") = Rs_PreEntrada("Descripcion").ToString
             DrDetallePoliza("Agrupar") = Rs_PreEntrada("Agrupar").ToString
             DrDetallePoliza("Orden") = Rs_PreEntrada("Orden").ToString
@@ -223,6 +222,8 @@ Errsub:
 
 HayError:
         Me.Cursor = Cursors.Default
+        If Rs_PreEntrada IsNot Nothing AndAlso Not Rs_PreEntrada.IsClosed Then Rs_PreEntrada.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
 
@@ -337,7 +338,8 @@ HayError:
         Rs.Read()
 
         If Trim(UCase(Rs!Afectable)) = "NO" Then
-            ValidaCuenta = False
+            Rs.Close()
+            Return False
         End If
 
         If Trim(UCase(Rs!BAJA)) = "NO" Then
@@ -420,7 +422,7 @@ HayError:
             ' TOTALES is tested first so the totals row stays yellow whatever its Debe holds.
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
-            ElseIf dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+            ElseIf Not IsDBNull(CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")) AndAlso CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe") > 0 Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
             Else
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
