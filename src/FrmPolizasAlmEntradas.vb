@@ -68,11 +68,10 @@ L0:
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
 
-        ' These strings are parsed with the current culture, so they give the first and last day
-        ' of the month only where the day comes first. For a 30-day month the end date is built as
-        ' 30/<month>/<year>.
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' The dates are built from year, month and day, so they give the first and last day of the
+        ' month under any regional setting. For a 30-day month the end date is day 30.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
     End Sub
 
     Sub CrearDtDetallePoliza()
@@ -146,7 +145,7 @@ L0:
             dRow("Sucursal") = Dr("Sucursal").ToString
             dRow("Fecha") = Dr("Fecha")
             dRow("Tipo") = Dr("Tipo").ToString
-            dRow("Folio") = Dr("Folio").ToString
+            dRow("Folio") = Dr("Folio")
             dRow("Cuenta") = Dr("Cuenta").ToString
             dRow("NombreCta") = Dr("NombreCta").ToString
             dRow("Debe") = Dr("Debe")
@@ -212,6 +211,8 @@ L0:
         End If
         Exit Sub
 L0:
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
+        Cmd_GrabarPoliza.Enabled = False
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
@@ -304,16 +305,17 @@ L0:
         End If
 
         Rs.Read()
+        ValidaCuenta = True
         If Trim(UCase(Rs("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
-        If Trim(UCase(Rs("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
         Rs.Close()
         Rs = Nothing
-        Return True
+        Return ValidaCuenta
 
         Exit Function
 L0:
