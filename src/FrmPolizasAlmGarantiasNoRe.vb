@@ -63,10 +63,10 @@ L0:
         pubRellenarCboSucursales(Cbo_id_Sucursal, False, Glb_TipoSucursales_Contabilidad)
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
-        ' The date is built as day/month/year text, so CDate must read it day first. In a 30-day
-        ' month the end date text starts with 30.
-        DpFechaIni.Value = CDate("01/" & Now.Month & "/" & Now.Year)
-        DpFechaFin.Value = CDate(DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year)
+        ' The dates are built from their parts, so they do not depend on the current culture. In
+        ' a 30-day month the end date is day 30.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
     End Sub
 
     ''' <summary>
@@ -149,17 +149,18 @@ L0:
 
             Dr("Fecha") = Rs.Item("Fecha")
             Dr("Tipo") = Rs.Item("Tipo").ToString()
-            ' Reader values are assigned as strings and converted to the column types by the
-            ' DataTable. A value that does not convert raises an error that jumps to L0.
-            Dr("Folio") = Rs.Item("Folio").ToString()
+            ' Text values are assigned as strings. Numeric values are assigned as read, so a NULL
+            ' stays a null in the Decimal columns. A value that does not convert raises an error
+            ' that jumps to L0.
+            Dr("Folio") = Rs.Item("Folio")
             Dr("Cuenta") = Rs.Item("Cuenta").ToString()
             Dr("NombreCta") = Rs.Item("NombreCta").ToString()
-            Dr("Debe") = Rs.Item("Debe").ToString()
-            Dr("Haber") = Rs.Item("Haber").ToString()
+            Dr("Debe") = Rs.Item("Debe")
+            Dr("Haber") = Rs.Item("Haber")
             Dr("Articulo") = Rs.Item("Articulo").ToString()
-            Dr("Gastos") = Rs.Item("Gastos").ToString()
-            Dr("Costo") = Rs.Item("Costo").ToString()
-            Dr("Cantidad") = Rs.Item("Cantidad").ToString()
+            Dr("Gastos") = Rs.Item("Gastos")
+            Dr("Costo") = Rs.Item("Costo")
+            Dr("Cantidad") = Rs.Item("Cantidad")
             Dr("Descripcion") = Rs.Item("Descripcion").ToString()
             Dr("Agrupar") = Rs.Item("Agrupar").ToString()
             Dr("Orden") = Rs.Item("Orden").ToString()
@@ -217,6 +218,8 @@ L0:
         Cursor = Cursors.Default
         Exit Sub
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
@@ -283,6 +286,8 @@ L0:
         End If
         Return True
 L0:
+        If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
+        If Trans IsNot Nothing Then Trans.Dispose()
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error al actualizar la caratula de la poliza")
     End Function
 
@@ -309,16 +314,17 @@ L0:
         End If
 
         Rs.Read()
+        ValidaCuenta = True
         If Trim(UCase(Rs.Item("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
-        If Trim(UCase(Rs.Item("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs.Item("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
         Rs.Close()
         Rs = Nothing
-        Return True
+        Return ValidaCuenta
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( ValidaCuenta )")
     End Function
@@ -392,7 +398,7 @@ L0:
             ' otherwise be painted as a debit line.
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString().Trim().ToUpper() = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
-            ElseIf dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+            ElseIf Not IsDBNull(CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")) AndAlso CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe") > 0 Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
             Else
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
