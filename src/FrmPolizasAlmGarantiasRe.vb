@@ -70,11 +70,11 @@ L0:
         pubRellenarCboSucursales(Me.Cbo_id_Sucursal, False, Glb_TipoSucursales_Contabilidad)
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
-        ' The date is built as day/month/year text and parsed with the current culture, so it is
-        ' correct only under a day-first format. Together with the next line, this sets the range
-        ' to the first and last day of the current month, for example 01 to 30 in a 30-day month.
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = System.DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' The date is built from its parts, so it does not depend on the current culture. Together
+        ' with the next line, this sets the range to the first and last day of the current month,
+        ' for example 01 to 30 in a 30-day month.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, System.DateTime.DaysInMonth(Now.Year, Now.Month))
     End Sub
     ''' <summary>
     ''' Runs once from Load. A second call would try to add columns that already exist. The order of
@@ -155,15 +155,15 @@ L0:
             fila("Sucursal") = Rs("Sucursal").ToString
             fila("Fecha") = Rs("Fecha")
             fila("Tipo") = Rs("Tipo").ToString
-            fila("Folio") = Rs("Folio").ToString
+            fila("Folio") = Rs("Folio")
             fila("Cuenta") = Rs("Cuenta").ToString
             fila("NombreCta") = Rs("NombreCta").ToString
-            fila("Debe") = Rs("Debe").ToString
-            fila("Haber") = Rs("Haber").ToString
+            fila("Debe") = Rs("Debe")
+            fila("Haber") = Rs("Haber")
             fila("Articulo") = Rs("Articulo").ToString
-            fila("Gastos") = Rs("Gastos").ToString
-            fila("Costo") = Rs("Costo").ToString
-            fila("Cantidad") = Rs("Cantidad").ToString
+            fila("Gastos") = Rs("Gastos")
+            fila("Costo") = Rs("Costo")
+            fila("Cantidad") = Rs("Cantidad")
             fila("Descripcion") = Rs("Descripcion").ToString
             fila("Agrupar") = Rs("Agrupar").ToString
             fila("Orden") = Rs("Orden").ToString
@@ -225,6 +225,8 @@ L0:
         Me.Cursor = Cursors.Default
         Exit Sub
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Me.Cmd_GrabarPoliza.Enabled = False
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
@@ -297,6 +299,10 @@ L0:
 
         Exit Function
 L0:
+        If MiTransaccion IsNot Nothing Then
+            If MiTransaccion.Connection IsNot Nothing Then MiTransaccion.Rollback()
+            MiTransaccion.Dispose()
+        End If
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error al actualizar la caratula de la poliza")
 
     End Function
@@ -325,18 +331,18 @@ L0:
         End If
 
         Rs.Read()
+        ValidaCuenta = True
 
         If Trim(UCase(Rs("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
-        If Trim(UCase(Rs("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
 
         Rs.Close()
         Rs = Nothing
-        ValidaCuenta = True
         Exit Function
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( ValidaCuenta )")
@@ -407,9 +413,9 @@ L0:
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
             Else
-                ' The grid row index is used directly as an index into dtDetallePoliza. This holds
-                ' only while the grid shows the table unsorted and in its own order.
-                If dtDetallePoliza.Rows(e.RowIndex).Item("Debe") > 0 Then
+                ' Debe is read from the row bound to this grid row, so sorting does not affect it.
+                Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Item("Debe")
+                If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
 
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
                 Else
