@@ -65,10 +65,10 @@ L0:
         txtSeriePoliza.Text = Trim(pubTraerSeriePoliza("ALMACEN", "TRASPASOS"))
         Cmd_GrabarPoliza.Enabled = False
 
-        ' These strings are parsed with the current culture as day/month/year. In June the range
-        ' runs from "01/6/year" to "30/6/year".
-        DpFechaIni.Value = "01/" & Now.Month & "/" & Now.Year
-        DpFechaFin.Value = Date.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year
+        ' These dates are built from their parts, so they do not depend on the current culture. In
+        ' June the range runs from day 1 to day 30.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, Date.DaysInMonth(Now.Year, Now.Month))
     End Sub
 
  
@@ -158,15 +158,15 @@ L0:
             DRow("Sucursal") = Drd_Datos("Sucursal").ToString
             DRow("Fecha") = Drd_Datos("Fecha")
             DRow("Tipo") = Drd_Datos("Tipo").ToString
-            DRow("Folio") = Drd_Datos("Folio").ToString
+            DRow("Folio") = Drd_Datos("Folio")
             DRow("Cuenta") = Drd_Datos("Cuenta").ToString
             DRow("NombreCta") = Drd_Datos("NombreCta").ToString
-            DRow("Debe") = Drd_Datos("Debe").ToString
-            DRow("Haber") = Drd_Datos("Haber").ToString
+            DRow("Debe") = Drd_Datos("Debe")
+            DRow("Haber") = Drd_Datos("Haber")
             DRow("Articulo") = Drd_Datos("Articulo").ToString
-            DRow("Gastos") = Drd_Datos("Gastos").ToString
-            DRow("Costo") = Drd_Datos("Costo").ToString
-            DRow("Cantidad") = Drd_Datos("Cantidad").ToString
+            DRow("Gastos") = Drd_Datos("Gastos")
+            DRow("Costo") = Drd_Datos("Costo")
+            DRow("Cantidad") = Drd_Datos("Cantidad")
             DRow("Descripcion") = Drd_Datos("Descripcion").ToString
             DRow("Agrupar") = Drd_Datos("Agrupar").ToString
             DRow("Orden") = Drd_Datos("Orden").ToString
@@ -223,6 +223,8 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Drd_Datos IsNot Nothing AndAlso Not Drd_Datos.IsClosed Then Drd_Datos.Close()
+        Cmd_GrabarPoliza.Enabled = False
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
 
@@ -288,6 +290,10 @@ L0:
 
         Exit Function
 L0:
+        If TranSQL IsNot Nothing AndAlso TranSQL.Connection IsNot Nothing Then
+            TranSQL.Rollback()
+            TranSQL.Dispose()
+        End If
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error al actualizar la caratula de la poliza")
     End Function
 
@@ -317,18 +323,19 @@ L0:
         End If
 
         Drd_Cuenta.Read()
+        ValidaCuenta = True
 
         If Trim(UCase(Drd_Cuenta("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
 
-        If Trim(UCase(Drd_Cuenta("BAJA"))) = "NO" Then
+        If Trim(UCase(Drd_Cuenta("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
         Drd_Cuenta.Close()
         Drd_Cuenta = Nothing
-        Return True
+        Return ValidaCuenta
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( ValidaCuenta )")
     End Function
@@ -413,7 +420,7 @@ L0:
         ' amount.
         If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
             Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
-        ElseIf dtDetallePoliza.Rows(e.RowIndex).Item("Debe") > 0 Then
+        ElseIf Not IsDBNull(CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.Item("Debe")) AndAlso CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.Item("Debe") > 0 Then
             Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
         Else
             Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
