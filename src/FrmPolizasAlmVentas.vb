@@ -66,11 +66,11 @@ L0:
         CrearDtDetallePoliza()
         Cmd_GrabarPoliza.Enabled = False
 
-        ' Both dates are built as day/month/year text, so this relies on the current culture
-        ' reading the day first. In a 30-day month the range runs from day 1 to day 30.
-        DpFechaIni.Value = CDate("01/" & Now.Month & "/" & Now.Year)
+        ' Both dates are built from their parts, so they do not depend on the current culture. In
+        ' a 30-day month the range runs from day 1 to day 30.
+        DpFechaIni.Value = New Date(Now.Year, Now.Month, 1)
 
-        DpFechaFin.Value = CDate(DateTime.DaysInMonth(Now.Year, Now.Month) & "/" & Now.Month & "/" & Now.Year)
+        DpFechaFin.Value = New Date(Now.Year, Now.Month, DateTime.DaysInMonth(Now.Year, Now.Month))
 
     End Sub
 
@@ -156,7 +156,7 @@ L0:
             drDetallePoliza("Sucursal") = Rs("Sucursal").ToString()
             drDetallePoliza("Fecha") = Rs("Fecha")
             drDetallePoliza("Tipo") = Rs("Tipo").ToString()
-            drDetallePoliza("Folio") = Rs("Folio").ToString()
+            drDetallePoliza("Folio") = Rs("Folio")
             drDetallePoliza("Cuenta") = Rs("Cuenta").ToString()
             drDetallePoliza("NombreCta") = Rs("NombreCta").ToString()
             drDetallePoliza("Debe") = Rs("Debe")
@@ -215,6 +215,8 @@ L0:
         End If
         Exit Sub
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
+        Cmd_GrabarPoliza.Enabled = False
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
@@ -338,7 +340,7 @@ L0:
             ValidaCuenta = False
         End If
 
-        If Trim(UCase(Rs.Item("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs.Item("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
