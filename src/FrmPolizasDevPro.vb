@@ -176,15 +176,15 @@ L0:
             Filas("Sucursal") = Rs("Sucursal").ToString
             Filas("Fecha") = Rs("Fecha")
             Filas("Tipo") = Rs("Tipo").ToString
-            Filas("Folio") = Rs("Folio").ToString
+            Filas("Folio") = Rs("Folio")
             Filas("Cuenta") = Rs("Cuenta").ToString
             Filas("NombreCta") = Rs("NombreCta").ToString
-            Filas("Debe") = Rs("Debe").ToString
-            Filas("Haber") = Rs("Haber").ToString
+            Filas("Debe") = Rs("Debe")
+            Filas("Haber") = Rs("Haber")
             Filas("Articulo") = Rs("Articulo").ToString
-            Filas("Gastos") = Rs("Gastos").ToString
-            Filas("Costo") = Rs("Costo").ToString
-            Filas("Cantidad") = Rs("Cantidad").ToString
+            Filas("Gastos") = Rs("Gastos")
+            Filas("Costo") = Rs("Costo")
+            Filas("Cantidad") = Rs("Cantidad")
             Filas("Descripcion") = Rs("Descripcion").ToString
             Filas("Agrupar") = Rs("Agrupar").ToString
             Filas("Orden") = Rs("Orden").ToString
@@ -254,8 +254,10 @@ L0:
         Exit Sub
 
 L0:
-        ' On error the post button keeps whatever state it had before this refresh.
+        ' On error the post button is disabled, since the lines may be incomplete.
         Cursor = Cursors.Default
+        Cmd_GrabarPoliza.Enabled = False
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
 
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
     End Sub
@@ -394,18 +396,20 @@ L0:
 
         Rs.Read()
 
+        ValidaCuenta = True
+
         If Trim(UCase(Rs!Afectable)) = "NO" Then
             ValidaCuenta = False
         End If
 
-        If Trim(UCase(Rs!BAJA)) = "NO" Then
+        If Trim(UCase(Rs!BAJA)) <> "NO" Then
             ValidaCuenta = False
         End If
 
         Rs.Close()
         Rs = Nothing
 
-        Return True
+        Return ValidaCuenta
 
 L0:
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( ValidaCuenta )")
@@ -492,9 +496,9 @@ L0:
             If Grid.Rows(e.RowIndex).Cells("ColMovimiento").Value.ToString.Trim.ToUpper = "TOTALES" Then
                 Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
             Else
-                ' Reads Debe from the table by the grid's row index, so grid rows must stay in
-                ' table order; sorting the grid would colour rows from the wrong table row.
-                If dtDetallePoliza.Rows(e.RowIndex)("Debe") > 0 Then
+                ' Reads Debe from the row bound to this grid row, so sorting does not affect it.
+                Dim DebeFila As Object = CType(Grid.Rows(e.RowIndex).DataBoundItem, DataRowView)("Debe")
+                If Not IsDBNull(DebeFila) AndAlso DebeFila > 0 Then
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Khaki
                 Else
                     Grid.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
