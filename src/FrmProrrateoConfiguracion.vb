@@ -6,7 +6,7 @@ Public Class FrmProrrateoConfiguracion
         ' Cleared first so a cancelled selection comes back empty and the previous account stays
         ' in place.
         NetVariables.NumCuentaContable = ""
-        On Error Resume Next
+        Try
         FrmSelCuentaContable.ShowDialog()
         If Trim(NetVariables.NumCuentaContable) <> "" Then
             TxtCuentaInicial.Text = NetVariables.NumCuentaContable
@@ -14,12 +14,16 @@ Public Class FrmProrrateoConfiguracion
             ' name wins.
             TxtNombreCuentaInicial.Text = TraeNomCuentaCtb(Trim(NetVariables.Glb_Id_Empresa), Trim(TxtCuentaInicial.Text))
         End If
+        Catch ex As Exception
+            TxtNombreCuentaInicial.Text = ""
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub TxtCuentaInicial_TextChanged(sender As Object, e As EventArgs) Handles TxtCuentaInicial.TextChanged
         ' A blank code leaves the previous name on screen.
         If Trim(TxtCuentaInicial.Text) <> "" Then
-            TxtNombreCuentaInicial.Text = TraeNomCuentaCtb(Trim(MdiPrincipal.CboEmpresas.Text), Trim(TxtCuentaInicial.Text))
+            TxtNombreCuentaInicial.Text = TraeNomCuentaCtb(Trim(NetVariables.Glb_Id_Empresa), Trim(TxtCuentaInicial.Text))
         End If
     End Sub
 
