@@ -77,7 +77,7 @@ Public Class FrmRelPolizaComprobantes
 
         Sq = Sq + " SELECT P.poliza, P.fecha, coalesce(P.Debe,0) as TotalPoliza,P.Concepto,P.Referencia, "
         Sq = Sq + " coalesce((SELECT SUM(R.Total) FROM [Rel_PolizaComprobantes] R "
-        Sq = Sq + " WHERE R.poliza = P.poliza),'') as TotalComprobante "
+        Sq = Sq + " WHERE R.poliza = P.poliza),0) as TotalComprobante "
         Sq = Sq + " FROM Polizas P INNER JOIN "
         Sq = Sq + " series S ON P.Serie = S.serie AND p.Id_Empresa=s.id_empresa "
         Sq = Sq + " WHERE S.Rel_Comprobante = 1 "
@@ -119,6 +119,7 @@ Public Class FrmRelPolizaComprobantes
         Cmd.Parameters.AddWithValue("@Final", Val(txtFinal.Text))
         Dim Rs As SqlDataReader
         Rs = Cmd.ExecuteReader
+        Try
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -145,7 +146,9 @@ Public Class FrmRelPolizaComprobantes
         Grid.Rows.Add("", "", "", "", "", "")
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
 
-        Rs.Close()
+        Finally
+            Rs.Close()
+        End Try
         Rs = Nothing
     End Sub
 
