@@ -151,18 +151,18 @@ Public Class FrmRelacionarActivosGastos
 
     'LIMPIAR LOS DGV
     Private Sub LimpiarPanel1()
+        txt_DescripcionConta.Clear()
         ' The grid must be unbound before Rows.Clear. Clearing the rows of a data-bound
         ' DataGridView throws.
         DGV_Contabilidad.DataSource = Nothing
         DGV_Contabilidad.Rows.Clear()
-        txt_DescripcionConta.Clear()
     End Sub
 
     Private Sub LimpiarPanel2()
-        DGV_AF.DataSource = Nothing
-        DGV_AF.Rows.Clear()
         txt_DescripcionAF.Clear()
         cmb_TipoAF.SelectedIndex = 0
+        DGV_AF.DataSource = Nothing
+        DGV_AF.Rows.Clear()
     End Sub
 
     ' ----- CONSULTAS -----
@@ -730,10 +730,14 @@ Public Class FrmRelacionarActivosGastos
                 If Not String.IsNullOrWhiteSpace(txt_DepreciacionPorcentaje.Text) Then
                     ' Monthly depreciation is the unit cost times the yearly rate over twelve
                     ' months. For example, MOI 12000 at 10 gives 12000 * (10 * 0.01) / 12 =
-                    ' 100.00. Double.Parse follows the current culture, so whether "." or "," is
+                    ' 100.00. Double.TryParse follows the current culture, so whether "." or "," is
                     ' read as the decimal separator depends on the machine.
-                    Dim tempTotalDepreciado As Double = Double.Parse(txt_MOIUnitario.Text) * (Double.Parse(txt_DepreciacionPorcentaje.Text) * 0.01) / 12
-                    txt_TotalDepreciado.Text = tempTotalDepreciado.ToString("N2")
+                    Dim tempMOI As Double
+                    Dim tempPorcentaje As Double
+                    If Double.TryParse(txt_MOIUnitario.Text, tempMOI) AndAlso Double.TryParse(txt_DepreciacionPorcentaje.Text, tempPorcentaje) Then
+                        Dim tempTotalDepreciado As Double = tempMOI * (tempPorcentaje * 0.01) / 12
+                        txt_TotalDepreciado.Text = tempTotalDepreciado.ToString("N2")
+                    End If
                 End If
             End If
         End If
