@@ -106,6 +106,7 @@ Public Class FrmSelCuentaContableSAT
 
 ErrorRellenaGrid:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
 
