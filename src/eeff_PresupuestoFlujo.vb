@@ -209,6 +209,7 @@ L0:
         Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
 
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -414,6 +415,7 @@ L0:
         Exit Function
 L0:
 
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
 
         TraerDatosPresupuesto = False
@@ -580,6 +582,7 @@ L0:
         Cursor = Cursors.Default
         Barra.Value = Barra.Maximum
 
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -608,7 +611,7 @@ L0:
             ActivaOpciones()
             ActivaControles()
             ResetTABS()
-            Me.Text = My.Application.Info.ProductName & " ( Modificar Registro de Presupesto de Flujo)"
+            Me.Text = My.Application.Info.ProductName & " ( Consultar Registro de Presupuesto de Flujo)"
 
         Else
 
