@@ -106,7 +106,7 @@ Public Class eeff_RptFlujoConceptos
         cmdRefrescar.Enabled = True
         cmdEliminar.Enabled = True
 
-        TxtFiltro.Enabled = False
+        TxtFiltro.Enabled = True
 
     End Sub
 
@@ -358,6 +358,7 @@ Public Class eeff_RptFlujoConceptos
         SqlComm.Parameters.AddWithValue("@Filtro", TxtFiltro.Text.Trim)
         Dim SqlDtr As SqlDataReader = SqlComm.ExecuteReader
 
+        Try
         Me.Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
 
@@ -400,8 +401,10 @@ Public Class eeff_RptFlujoConceptos
         Me.Text = My.Application.Info.ProductName + " ( " + CStr(nRegistros) + " Registros Encontrados)"
 
         Me.Cursor = Cursors.Default
+        Finally
         SqlDtr.Close()
         SqlDtr = Nothing
+        End Try
     End Sub
 
     Public Function TraerDatos(ByVal sel_Id_Concepto As String) As Boolean
@@ -455,6 +458,7 @@ Public Class eeff_RptFlujoConceptos
 
         Exit Function
 L0:
+        If SqlDtr IsNot Nothing Then SqlDtr.Close()
         SqlDtr = Nothing
         TraerDatos = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosReporte )")
@@ -549,6 +553,8 @@ L0:
             ' A blank order is sent as 1.
             If Len(Trim(txtOrden.Text)) <= 0 Then
                 iOrden = 1
+            Else
+                iOrden = CInt(Val(Trim(txtOrden.Text)))
             End If
         End If
 
@@ -658,6 +664,7 @@ L0:
 
         End Select
 
+        DesActivaOpciones()
         iAccionConceptoFlujo = 0
 
         Reset()
@@ -678,6 +685,7 @@ L0:
     End Sub
 
     Private Sub CmdCancela_Click(sender As Object, e As EventArgs) Handles CmdCancela.Click
+        DesActivaOpciones()
         iAccionConceptoFlujo = 0
 
         '------------------------
@@ -859,8 +867,8 @@ L0:
         If Lst_CtasExistentes.SelectedIndex < 0 Then Exit Sub
 
         I = Lst_CtasExistentes.SelectedIndex
-        ' The display string itself moves between lists. The id is read back from its first four
-        ' characters when saving.
+        ' The display string itself moves between lists. The id is read back from its leading
+        ' digits, up to the first space, when saving.
         Lst_CtasAsignadas.Items.Add(Lst_CtasExistentes.Text)
         Lst_CtasExistentes.Items.Remove(Lst_CtasExistentes.SelectedItem)
 
@@ -1029,10 +1037,9 @@ L0:
         dtTemp.Rows.Clear()
 
         For I = 0 To Lst_CtasAsignadas.Items.Count - 1
-            ' Recovers Id_Cuenta from the first four characters of the list text, which
-            ' LlenarListas pads to four digits: "0007  [..." gives Val("0007") = 7. An id above
-            ' 9999 prints five digits, and only its first four would be read.
-            sel_Id_Cuenta = Val(Mid(Lst_CtasAsignadas.Items(I), 1, 4))
+            ' Recovers Id_Cuenta from the list text up to its first space, which LlenarListas
+            ' pads to at least four digits: "0007  [..." gives Val("0007") = 7.
+            sel_Id_Cuenta = Val(Split(CStr(Lst_CtasAsignadas.Items(I)), " ")(0))
             dtTemp.Rows.Add(sel_Id_Cuenta)
         Next
 
