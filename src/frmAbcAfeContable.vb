@@ -208,6 +208,7 @@ L0:
 L0:
 
         Me.Cursor = Cursors.Default
+        If Not Dr Is Nothing Then Dr.Close()
 
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
 
@@ -279,6 +280,7 @@ L0:
         Dr = Nothing
         Return True
 L0:
+        If Not Dr Is Nothing Then Dr.Close()
         Dr = Nothing
         TraerDatosAfContable = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosAfContable )")
@@ -469,6 +471,7 @@ L0:
             Call ActivaControles()
             ' Tipo is part of the key, so it cannot be changed while modifying.
             Txt_Tipo.Enabled = False
+            Cbo_AfContable.Enabled = False
             Call ActivaOpciones()
             Call DesActivaAcciones()
             SSTab.SelectedTab = TabCaptura
