@@ -268,7 +268,7 @@ Error_Renamed:
 
             sSql = sSql & " Left Join "
 
-            sSql = sSql & " afcontable_Almacen A on F.familia=A.Familia   and F.depto=A.Depto and F.division = A.Division and F.Articulo =A.Articulo  "
+            sSql = sSql & " afcontable_Almacen A on A.Id_Empresa = @Id_Empresa and F.familia=A.Familia   and F.depto=A.Depto and F.division = A.Division and F.Articulo =A.Articulo  "
             If iOpc = 1 Then
                 sSql = sSql & " Where F.articulo <> ''"
                 If CboFamiliaConsulta.SelectedValue <> "0" Then
@@ -286,14 +286,14 @@ Error_Renamed:
                 End If
 
                 ' Only families that hold an assignment with PorArticulo = 1 show their articles.
-                sSql = sSql & " And F.Familia in  (select distinct(Familia) From afcontable_Almacen where PorArticulo =1 )"
+                sSql = sSql & " And F.Familia in  (select distinct(Familia) From afcontable_Almacen where PorArticulo =1 and Id_Empresa = @Id_Empresa and Division = F.Division and Depto = F.Depto )"
 
             Else
                 sSql = sSql & " Where F.articulo <> ''"
                 sSql = sSql & " And F.Familia ='" & Replace(Trim(sFam), "'", "''") & "'"
                 sSql = sSql & " And F.Depto ='" & Replace(Trim(sDep), "'", "''") & "'"
                 sSql = sSql & " And F.Division ='" & Replace(Trim(sDiv), "'", "''") & "'"
-                sSql = sSql & " And A.Articulo ='" & Replace(Trim(sArt), "'", "''") & "'"
+                sSql = sSql & " And F.Articulo ='" & Replace(Trim(sArt), "'", "''") & "'"
             End If
 
         End If
@@ -320,6 +320,7 @@ Error_Renamed:
 
         Barra.Value = 0
         Dim Cmd As New SqlCommand(sSql, Glb_cnnServer)
+        Cmd.Parameters.AddWithValue("@Id_Empresa", Trim(Glb_Id_Empresa))
         Dim dr As SqlDataReader = Cmd.ExecuteReader()
 
         If dr.HasRows Then
@@ -368,6 +369,7 @@ Error_Renamed:
         Exit Sub
 Error_Renamed:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         Beep()
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
 
@@ -383,6 +385,7 @@ Error_Renamed:
         sSql = EstableceSql(2)
 
         Dim Cmd As New SqlCommand(sSql, Glb_cnnServer)
+        Cmd.Parameters.AddWithValue("@Id_Empresa", Trim(Glb_Id_Empresa))
         Dim dr As SqlDataReader = Cmd.ExecuteReader()
 
         If dr.HasRows Then
@@ -422,6 +425,7 @@ Error_Renamed:
 
         Return True
 Error_Renamed:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
 
         ' Any error shows the message and returns False.
@@ -482,6 +486,7 @@ Error_Renamed:
 
         Exit Sub
 Error_Renamed:
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerCtasCliTipoDoctos )")
 
@@ -523,7 +528,7 @@ Error_Renamed:
 
         If dr.HasRows Then
             dr.Read()
-            bRes = True
+            bRes = (CInt(dr.Item(0)) > 0)
         End If
 
         dr.Close()
@@ -531,6 +536,7 @@ Error_Renamed:
         Return bRes
 
 Error_Renamed:
+        If dr IsNot Nothing Then dr.Close()
         ' An error yields True, the same answer as when rows are found.
         Return True
 
