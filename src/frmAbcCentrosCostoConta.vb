@@ -259,6 +259,7 @@ L0:
         Dim reg As SqlDataReader = cmd.ExecuteReader()
 
         Dim conta As Integer = 0
+        Try
 
         Cursor = Cursors.WaitCursor
         Grid.Rows.Clear()
@@ -282,6 +283,11 @@ L0:
             Loop
 
         End If
+        Catch
+            reg.Close()
+            Cursor = Cursors.Default
+            Throw
+        End Try
 
         ' Fills the bar at the end. With no rows, the maximum keeps its previous value.
         Barra.Value = Barra.Maximum
@@ -481,6 +487,7 @@ L0:
 
         Exit Function
 L0:
+        If reg IsNot Nothing Then reg.Close()
         TraerDatosCentroCosto = False
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosCentroCostoConta )")
 
