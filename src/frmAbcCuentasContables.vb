@@ -465,6 +465,7 @@ MError:
 
         Me.Cursor = Cursors.Default
 
+        If drdTmp IsNot Nothing Then drdTmp.Close()
         drdTmp = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -473,7 +474,7 @@ MError:
 
     ''' <summary>
     ''' Fills the capture tab from one account. It returns False when the company and code match no
-    ''' row. There is no error handler here, so a failing query raises into the calling click
+    ''' row, or when reading the row fails. A failing query still raises into the calling click
     ''' handler.
     ''' </summary>
     Function TraerDatosCuentaContable(ByVal id_Empresa As String, ByVal id_CuentaCtb As String) As Boolean
@@ -520,6 +521,7 @@ MError:
 
         Resultado = False
 
+        Try
         ' Company plus code is the lookup key; only the first matching row is read.
         If drdTmp.HasRows = True Then
             drdTmp.Read()
@@ -552,7 +554,12 @@ MError:
 
         End If
 
-        drdTmp.Close()
+        Catch ex As Exception
+            Resultado = False
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error ( TraerDatosCuentaContable )")
+        Finally
+            drdTmp.Close()
+        End Try
         drdTmp = Nothing
 
         Return Resultado
@@ -789,7 +796,7 @@ MError:
             sSql += " Where Id_Empresa = @Id_Empresa        "
             ' The prefix match includes the mayor row itself. For example, '1010' matches 1010,
             ' 1010.01 and 1010.01.001, so any successful run affects at least one row.
-            sSql += " And Id_CuentaCtb Like @Id_CuentaCtb + '%'"
+            sSql += " And (Id_CuentaCtb = @Id_CuentaCtb Or Id_CuentaCtb Like @Id_CuentaCtb + '.%')"
 
 
             Dim cmdTmp2 As New SqlClient.SqlCommand(sSql, Glb_cnnServer, Transa)
@@ -1023,7 +1030,7 @@ MError:
 
                 ' The company name is wrapped in single quotes so the formula field receives a
                 ' Crystal string literal.
-                Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Trim(TraerNombreEmpresa(Glb_Id_Empresa)) & "'"
+                Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Replace(Trim(TraerNombreEmpresa(Glb_Id_Empresa)), "'", "''") & "'"
 
                 Reporte.SetDataSource(DtCuentas)
 
@@ -1093,6 +1100,7 @@ MError:
 
 MError:
 
+        If drdTmp IsNot Nothing Then drdTmp.Close()
         drdTmp = Nothing
         Me.Cursor = Cursors.Default
         GeneraReporteCuentas = False
@@ -1421,6 +1429,7 @@ MError:
 
         Me.Cursor = Cursors.Default
 
+        If drdTmp IsNot Nothing Then drdTmp.Close()
         drdTmp = Nothing
 
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Error al Buscar Saldos de Arriba )")
@@ -1495,6 +1504,7 @@ MError:
 
         Me.Cursor = Cursors.Default
 
+        If drdTmp IsNot Nothing Then drdTmp.Close()
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Error al Buscar Niveles de Cuentas )")
 
     End Sub
