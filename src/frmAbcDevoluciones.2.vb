@@ -282,10 +282,11 @@ Partial Public Class frmAbcDevoluciones
         BdRead = Nothing
 
         Exit Function
-' A failure leaves the reader unclosed and returns ERROR, so the name box shows ERROR rather than
+' A failure closes the reader and returns ERROR, so the name box shows ERROR rather than
 ' staying blank.
 Falla:
         DatosProveedorRfc = "ERROR"
+        If Not BdRead Is Nothing Then BdRead.Close()
         BdRead = Nothing
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( DatosProveedorRfc )")
     End Function
@@ -370,8 +371,8 @@ Falla:
 
         ' The results carry thousands separators. CDbl on the next line reads txtIVA back in that
         ' formatted form.
-        txtIVA.Text = Format(CDbl(txtSubtotal.Text) * Tasa, "###,###.##")
-        txtTotal.Text = Format(CDbl(txtSubtotal.Text) + CDbl(txtIVA.Text), "###,###.##")
+        txtIVA.Text = Format(CDbl(txtSubtotal.Text) * Tasa, "#,##0.##")
+        txtTotal.Text = Format(CDbl(txtSubtotal.Text) + CDbl(txtIVA.Text), "#,##0.##")
     End Sub
 
     Private Sub txtTotal_GotFocus() Handles txtTotal.GotFocus
@@ -428,7 +429,7 @@ Falla:
         AccionDevoluciones = 2
         ' The status is read from the grid, so it can be out of date until the grid is refreshed.
         ' Comparison is case-insensitive through UCase.
-        EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString
+        EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         Select Case UCase(EstatusMov)
             Case "ACTUALIZAD"
                 MsgBox("El Movimiento Seleccionado ya Ha Sido Actualizado, No Es Posible Modificarlo", MsgBoxStyle.Critical, "Movimiento Actualizado")
@@ -490,6 +491,7 @@ Falla:
         Dim BdComando As New SqlCommand(SqlQuery, Glb_cnnServer)
         BdComando.Parameters.AddWithValue("@Movimiento", Movto)
         Dim BdRead As SqlDataReader = BdComando.ExecuteReader
+        Try
 
         TraerDatosMov = False
         If BdRead.HasRows Then
@@ -521,8 +523,10 @@ Falla:
             Loop
         End If
 
+        Finally
         BdRead.Close()
         BdRead = Nothing
+        End Try
     End Function
 
     ''' <summary>
