@@ -80,7 +80,7 @@ Partial Public Class frmAbcDevoluciones
         Cmd.Parameters.AddWithValue("@Estatus", Trim(CboEstatusConsulta.Text))
         Cmd.Parameters.AddWithValue("@TipoMov", Trim(CboTipoConsulta.Text))
         Cmd.Parameters.AddWithValue("@Empresa", Trim(Glb_Id_Empresa))
-        Dim Rsd As SqlDataReader
+        Dim Rsd As SqlDataReader = Nothing
         Rsd = Cmd.ExecuteReader()
         If Rsd.HasRows Then
             Do While Rsd.Read
@@ -139,6 +139,7 @@ Partial Public Class frmAbcDevoluciones
         Exit Sub
 ' Rows already added before an error stay in the grid, and no totals row is appended.
 Err_RellenaGrid:
+        If Rsd IsNot Nothing AndAlso Not Rsd.IsClosed Then Rsd.Close()
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (RellenaGrid)")
     End Sub
@@ -153,7 +154,7 @@ Err_RellenaGrid:
         AccionDevoluciones = 3
         ' The status is read from the grid, not from the database, so these checks reflect the
         ' last refresh.
-        EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString()
+        EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString()
         If TraerDatosMov(NumMovimiento) Then
             ' The record is loaded before its status is checked, so a blocked status is only
@@ -355,7 +356,7 @@ Err_CancelaMovimiento:
             Exit Sub
         End If
         AccionDevoluciones = 4
-        EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString()
+        EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString()
 
         ' Only CANCELADO records can be opened for deletion. Any other status stops here without
@@ -384,7 +385,7 @@ Err_CancelaMovimiento:
             Exit Sub
         End If
         AccionDevoluciones = 5
-        EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString()
+        EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString()
 
         ' Any status other than CANCELADO may be cancelled, including posted records.
@@ -411,7 +412,7 @@ Err_CancelaMovimiento:
             Exit Sub
         End If
         AccionDevoluciones = 6
-        EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString()
+        EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString()
         Select Case UCase(EstatusMov)
             ' This must match the exact ten-letter value ActualizaMovimiento writes, 'ACTUALIZAD',
@@ -449,7 +450,7 @@ Err_CancelaMovimiento:
                 ' Crystal formula text must be a string literal, hence the single quotes around
                 ' the whole caption.
                 Reporte.DataDefinition.FormulaFields("Filtro").Text = "'" & "Reporte de : " & Trim(Glb_Id_Empresa) & " Del " & Format(dpFechaIni.Value, "dd/MM/yyy") & " Al " & Format(dpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & "'"
-                Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Conexiones.TraerNombreEmpresa(Glb_Id_Empresa) & "'"
+                Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Replace(Conexiones.TraerNombreEmpresa(Glb_Id_Empresa), "'", "''") & "'"
                 Reporte.SetDataSource(DtCuentas)
                 Frm.Text = "Reporte De Devoluciones de IVA"
                 Frm.Visor.ReportSource = Reporte
