@@ -19,7 +19,7 @@ Partial Public Class frmAbcDevoluciones
             & " Del " & Format(dpFechaIni.Value, "dd/MM/yyy") & " Al " & Format(dpFechaFin.Value, "dd/MM/yyyy") _
             & ", Estatus = " & Trim(CboEstatusConsulta.Text) & "'"
         ' The company name goes into the same single-quoted literal form as Filtro.
-        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & TraerNombreEmpresa(Glb_Id_Empresa) & "'"
+        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Replace(TraerNombreEmpresa(Glb_Id_Empresa), "'", "''") & "'"
         ' The data source is set after the formulas, on the table just filled by
         ' GeneraReporteIVADet.
         Reporte.SetDataSource(DtCuentas)
@@ -80,6 +80,7 @@ Partial Public Class frmAbcDevoluciones
 ' Any error in the query or the row copy lands here, shows its description and returns False, so
 ' the report is not opened.
 Err_Llena:
+        If RsMovimSelecc IsNot Nothing Then RsMovimSelecc.Close()
         RsMovimSelecc = Nothing
         Cursor = Cursors.Default
         GeneraReporteIVA = False
@@ -124,6 +125,7 @@ Err_Llena:
         RsMovimSelecc = Nothing
         Exit Function
 Err_Llena:
+        If RsMovimSelecc IsNot Nothing Then RsMovimSelecc.Close()
         RsMovimSelecc = Nothing
         Cursor = Cursors.Default
         GeneraReporteIVADet = False
@@ -166,6 +168,7 @@ Err_Llena:
         RsMovimSelecc = Nothing
         Exit Function
 Err_Llena:
+        If RsMovimSelecc IsNot Nothing Then RsMovimSelecc.Close()
         RsMovimSelecc = Nothing
         Cursor = Cursors.Default
         GeneraReporteIVADetCheque = False
@@ -310,7 +313,7 @@ Err_Llena:
             & " Del " & Format(dpFechaIni.Value, "dd/MM/yyy") _
             & " Al " & Format(dpFechaFin.Value, "dd/MM/yyyy") _
             & ", Estatus = " & Trim(CboEstatusConsulta.Text) & "'"
-        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & TraerNombreEmpresa(Glb_Id_Empresa) & "'"
+        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Replace(TraerNombreEmpresa(Glb_Id_Empresa), "'", "''") & "'"
         Reporte.SetDataSource(DtCuentas)
         FRep.Text = "Reporte De Devoluciones de IVA"
         FRep.Visor.ReportSource = Reporte
@@ -332,7 +335,7 @@ Err_Llena:
         Reporte.DataDefinition.FormulaFields("Filtro").Text = "'Reporte de : " & Trim(Glb_Id_Empresa) _
             & " Del " & Format(dpFechaIni.Value, "dd/MM/yyy") _
             & " Al " & Format(dpFechaFin.Value, "dd/MM/yyyy") & ", Estatus = " & Trim(CboEstatusConsulta.Text) & "'"
-        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & TraerNombreEmpresa(Glb_Id_Empresa) & "'"
+        Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Replace(TraerNombreEmpresa(Glb_Id_Empresa), "'", "''") & "'"
         Reporte.SetDataSource(DtCuentas)
         FRep.Text = "Reporte De Devoluciones de IVA Agrupado Por Cheque"
         FRep.Visor.ReportSource = Reporte
