@@ -146,7 +146,7 @@ L0:
                     MsgBox("No Tienes Permiso de Realizar Esta Operacion ( MODIFICAR_SERIES_CTB ) ", vbCritical, "Permiso Denegado")
                     Exit Sub
                 End If
-            Else
+            End If
                 Supervisor = "NO"
                 AccionSeriesContables = 2
                 Serie = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColSerie").Value.ToString
@@ -164,7 +164,6 @@ L0:
                     MsgBox("La Serie Seleccionada No Se Localizo, Refresca Datos e Intenta de Nuevo", vbCritical, "Serie no Localizada")
                     Exit Sub
                 End If
-            End If
         End If
     End Sub
 
@@ -319,6 +318,7 @@ L0:
 L0:
         Barra.Value = Barra.Maximum
         Me.Cursor = Cursors.Default
+        If rstSeries IsNot Nothing Then rstSeries.Close()
         rstSeries = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
     End Sub
@@ -398,7 +398,7 @@ L0:
         rstDatos = Nothing
         Exit Function
 L0:
-        rstDatos.Close()
+        If rstDatos IsNot Nothing Then rstDatos.Close()
         rstDatos = Nothing
         TraerDatosSerie = False
         MsgBox(Err.Description, vbOKOnly, "Error ( TraerDatosSerie )")
@@ -431,9 +431,8 @@ L0:
         Sql = Sql & " fum   )       "
         Sql = Sql & " Values(       "
         Sql = Sql & " @id_empresa,  "
-        ' The branch column is written as an empty string literal; the CmbSucursal choice is not
-        ' stored.
-        Sql = Sql & " " & "''" & ", "
+        ' The branch column takes the CmbSucursal choice.
+        Sql = Sql & " @id_sucursal, "
         Sql = Sql & " @Serie,    "
         Sql = Sql & " @Nombre,   "
         Sql = Sql & " @Estatus,  "
@@ -452,6 +451,7 @@ L0:
         Sql = Sql & " @fum)"
         cmd = New SqlClient.SqlCommand(Sql, Glb_cnnServer)
         cmd.Parameters.AddWithValue("@id_empresa", Trim(Glb_Id_Empresa))
+        cmd.Parameters.AddWithValue("@id_sucursal", Trim(CmbSucursal.Text))
         cmd.Parameters.AddWithValue("@Serie", Trim(txtSerie.Text))
         cmd.Parameters.AddWithValue("@Nombre", Trim(txtNombre.Text))
         cmd.Parameters.AddWithValue("@Estatus", Trim(CmbEstatus.Text))
@@ -554,7 +554,7 @@ L0:
             MsgBox("La Serie de Polizas es Obligatorio, Verifica ", MsgBoxStyle.Critical, "Falta Serie de Polizas") : Exit Sub
         End If
 
-        If Trim(CboSucursalConsulta.Text) <> "" And ExisteSucursal(Trim(Glb_Id_Empresa), Trim(CboSucursalConsulta.Text)) < 0 Then
+        If Trim(CmbSucursal.Text) <> "" And ExisteSucursal(Trim(Glb_Id_Empresa), Trim(CmbSucursal.Text)) <= 0 Then
             MsgBox("La Sucursal Seleccionada no se Localizo en la Base de Datos, Verifica Sucursal", MsgBoxStyle.Critical, "Sucursal no Existe") : Exit Sub
         End If
 
@@ -609,7 +609,7 @@ L0:
 
             Case 4
                 If MsgBox("Deseas Eliminar la Serie de Polizas (" & Trim(txtSerie.Text) & ") ?", vbQuestion + vbYesNo, "Confirmar") = MsgBoxResult.Yes Then
-                    If EliminaSerieContable(Trim(Glb_Id_Empresa), Trim(CmbSucursal.Text), Trim(txtSerie.Text)) = True Then
+                    If EliminaSerieContable(Trim(Glb_Id_Empresa), Trim(Sucursal), Trim(txtSerie.Text)) = True Then
                         Reset()
                         SSTab.SelectedTab = TabConsulta
                         ActivaAcciones()
@@ -776,7 +776,7 @@ L0:
                 MsgBox("No Tienes Permiso de Realizar Esta Operacion ( MODIFICAR_SERIES_CTB ) ", vbCritical, "Permiso Denegado")
                 Exit Sub
             End If
-        Else
+        End If
             If Grid.Rows.Count > 0 Then
                 dtUpdateVigencia.Clear()
                 ' Only rows whose Select box is checked are copied. With none checked, an empty
@@ -797,11 +797,10 @@ L0:
                 ' shows a message.
                 If CONTA_SP_EDITA_VIGENCIA_SERIES(dtUpdateVigencia) = 0 Then
                     Call RellenaGrid()
-                    chkSeleccionar.Checked = True
+                    chkSeleccionar.Checked = False
                 Else
                     MsgBox("Error al intentar actualizar Vigencia de Series Contables, intenta nuevamente", vbExclamation, "Vigencia de Series Contables")
                 End If
             End If
-        End If
     End Sub
 End Class
