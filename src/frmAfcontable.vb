@@ -215,6 +215,7 @@ Public Class frmAfcontable
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If Not Dr_Renglon Is Nothing Then Dr_Renglon.Close()
         Dr_Renglon = Nothing
         MsgBox(Err.Description, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
     End Sub
@@ -306,22 +307,24 @@ L0:
             txtClave5.Text = Trim(Dr_Renglon("clave5"))
 
             TraerDatosSucursal = True
-            Dr_Renglon.Close()
         End If
 
+        Dr_Renglon.Close()
         Dr_Renglon = Nothing
         Exit Function
 L0:
+        If Not Dr_Renglon Is Nothing Then Dr_Renglon.Close()
         Dr_Renglon = Nothing
         TraerDatosSucursal = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( TraerDatosSucursal )")
     End Function
     ''' <summary>
-    ''' The new values come from the form and the match is on the grid's original key. There is no
-    ''' error trap, so a database error raises straight into CmdAceptar_Click. Returns True once
+    ''' The new values come from the form and the match is on the grid's original key. A database
+    ''' error shows its text and returns False. Returns True once
     ''' ExecuteNonQuery completes, including when zero rows match.
     ''' </summary>
     Private Function ModificaSucursal(ByVal Id_Empresa As String, ByVal id_Sucursal As String) As Boolean
+        On Error GoTo L0
         Dim strSql As String
 
         strSql = ""
@@ -357,7 +360,10 @@ L0:
         Cmd_consulta.Parameters.AddWithValue("@tipo_ant", Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells(2).Value.ToString))
         Cmd_consulta.ExecuteNonQuery()
         ModificaSucursal = True
-
+        Exit Function
+L0:
+        ModificaSucursal = False
+        MsgBox(Err.Description, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error ( ModificaSucursal )")
     End Function
 
     ''' <summary>
