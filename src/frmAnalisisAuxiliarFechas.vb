@@ -169,6 +169,7 @@ Public Class frmAnalisisAuxiliarFechas
         Cmd.Parameters.AddWithValue("@FechaIni", Format(dpFechaIni.Value, "yyyy/MM/dd"))
         Cmd.Parameters.AddWithValue("@FechaFin", Format(dpFechaFin.Value, "yyyy/MM/dd"))
         Dim Dr As SqlDataReader = Cmd.ExecuteReader()
+        Try
         If Dr.HasRows Then
             While Dr.Read
                 Me.Grid.Rows.Add("Ver",
@@ -211,8 +212,10 @@ Public Class frmAnalisisAuxiliarFechas
         End If
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
         Barra.Value = Barra.Maximum
+        Finally
         Me.Cursor = Cursors.Default
         Dr.Close()
+        End Try
         Dr = Nothing
     End Sub
 
@@ -260,7 +263,7 @@ Public Class frmAnalisisAuxiliarFechas
                     If IsNumeric(Numero) Then
                         frmCtbCopiarPoliza.CboSerie0.Text = Serie
                         frmCtbCopiarPoliza.TxtConcepto0.Text = Concepto
-                        frmCtbCopiarPoliza.TxtNumero0.Text = String.Format("{0:000000}", Numero)
+                        frmCtbCopiarPoliza.TxtNumero0.Text = Numero.PadLeft(6, "0"c)
                         frmCtbCopiarPoliza.DpFecha0.Value = CDate(Fecha)
                         frmCtbCopiarPoliza.TxtAccion.Text = "CERRAR"
                         frmCtbCopiarPoliza.ShowDialog()
