@@ -337,6 +337,7 @@ L0:
         Grid.CurrentCell = Grid.Rows(CboMesConsulta.Text).Cells(5)
         Exit Sub
 L0:
+        If Rst IsNot Nothing Then Rst.Close()
         Rst = Nothing
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
