@@ -890,6 +890,7 @@ ManejoError:
         Next
 
         Dim objApp As Excel.Application = New Excel.Application()
+        Try
         objApp.ScreenUpdating = False
         objApp.DisplayAlerts = False
         Dim objLibro As Excel.Workbook = objApp.Workbooks.Add()
@@ -1073,6 +1074,8 @@ ManejoError:
                     ' "I". A single letter is enough because totalCols is at most 9 here. Only the
                     ' column is fixed with $, so each row from 6 down tests its own marker cell.
                     Dim letraCol As Char = Chr(64 + totalCols)
+                    .Activate()
+                    .Cells(6, 1).Select()
                     With .Range(.Cells(6, 1), .Cells(totalFilas, lastColIdx))
                         With CType(.FormatConditions.Add(Microsoft.Office.Interop.Excel.XlFormatConditionType.xlExpression, , "=$" & letraCol & "6=""C"""), Excel.FormatCondition)
                             .Font.Bold = True
@@ -1129,6 +1132,12 @@ ManejoError:
         CType(objLibro.Worksheets(1), Excel.Worksheet).Activate()
         objApp.ScreenUpdating = True
         objApp.Visible = True
+        Catch
+            objApp.DisplayAlerts = False
+            objApp.Quit()
+            If Marshal.IsComObject(objApp) Then Marshal.ReleaseComObject(objApp)
+            Throw
+        End Try
     End Sub
 
     ' ======================================================================
