@@ -127,6 +127,7 @@ Public Class frmAuxCuentasCTB
 
          Barra.Value = 80
       End While
+      miConsulta.Close()
       Grid.DataSource = DtAuxiliar
       Cursor = Cursors.Default
 
@@ -142,9 +143,6 @@ Public Class frmAuxCuentasCTB
       VOficina.btnMostrar(cmdRefrescar)
 
       pubRellenarCboSucursales(cboSucursal, True, Glb_TipoSucursales_Contabilidad)
-      If Trim(TxtCuentaInicial.Text) <> "" Then
-         RellenaGrid()
-      End If
       dpFechaIni.Value = DateSerial(Now.Date.Year, Now.Date.Month, 1)
       ' Day 0 of next month is the last day of this month. For February 2024 this is
       ' DateSerial(2024, 3, 0), which is 29 Feb. For December, month 13 rolls into the next year
@@ -173,6 +171,9 @@ Public Class frmAuxCuentasCTB
       RowTemRpt("Nombre") = ""
       DtAuxiliar.Rows.Add(RowTemRpt)
       Grid.DataSource = DtAuxiliar
+      If Trim(TxtCuentaInicial.Text) <> "" Then
+         RellenaGrid()
+      End If
    End Sub
 
    Private Sub frmAuxCuentasCTB_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
@@ -246,7 +247,7 @@ Public Class frmAuxCuentasCTB
                   frmCtbCopiarPoliza.CboEmpresa0.Text = Empresa
                   frmCtbCopiarPoliza.CboSerie0.Text = Serie
                   frmCtbCopiarPoliza.TxtConcepto0.Text = Concepto
-                  frmCtbCopiarPoliza.TxtNumero0.Text = String.Format("{0:000000}", Numero)
+                  frmCtbCopiarPoliza.TxtNumero0.Text = String.Format("{0:000000}", CDec(Numero))
                   frmCtbCopiarPoliza.DpFecha0.Value = CDate(FechaPol)
                   frmCtbCopiarPoliza.TxtAccion.Text = "CERRAR"
                   frmCtbCopiarPoliza.ShowDialog()
@@ -339,11 +340,11 @@ Public Class frmAuxCuentasCTB
 
          ' Formula values are wrapped in single quotes so Crystal Reports reads them as string
          ' literals.
-         Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & GLb_NombreEmpresa.ToString & "'"
+         Reporte.DataDefinition.FormulaFields("Empresa").Text = "'" & Replace(GLb_NombreEmpresa.ToString, "'", "''") & "'"
          Reporte.DataDefinition.FormulaFields("RfcEmpresa").Text = "'" & Glb_Rfc_Empresa.ToString & "'"
 
          Reporte.DataDefinition.FormulaFields("Periodo").Text = "'" & "Auxiliar de Cuentas de " + Trim(MdiPrincipal.CboEmpresas.Text) + " desde el Dia : " + Format(dpFechaIni.Value, "dd/MM/yyyy") + " Hasta el Dia " + Format(dpFechaFin.Value, "dd/MM/yyyy") + "'"
-         frmRpt.Text = "'" & "Auxiliar de Cuentas de " + Trim(MdiPrincipal.CboEmpresas.Text) + " desde el Dia : " + Format(dpFechaIni.Value, "dd/MM/yyyy") + " Hasta el Dia " + Format(dpFechaFin.Value, "dd/MM/yyyy") + "'"
+         frmRpt.Text = "Auxiliar de Cuentas de " + Trim(MdiPrincipal.CboEmpresas.Text) + " desde el Dia : " + Format(dpFechaIni.Value, "dd/MM/yyyy") + " Hasta el Dia " + Format(dpFechaFin.Value, "dd/MM/yyyy")
          frmRpt.Visor.ReportSource = Reporte
          frmRpt.WindowState = FormWindowState.Maximized
          frmRpt.Show()
