@@ -242,8 +242,8 @@ Public Class frmBalanzaCom
     Private Sub AgregaParametrosSql(ByVal Comando As SqlCommand)
         Dim CtaFin As String
         '
-        CtaFin = Trim(TxtCuentaFinal.Text) & "99999999999999999999"
-        CtaFin = Mid(CtaFin, 1, 20)
+        CtaFin = Trim(TxtCuentaFinal.Text)
+        If InStr(CtaFin, "%") = 0 Then CtaFin = Mid(CtaFin & "99999999999999999999", 1, 20)
         '
         Comando.Parameters.AddWithValue("@Empresa", Trim(MdiPrincipal.CboEmpresas.Text))
         Comando.Parameters.AddWithValue("@Ejercicio", Trim(CboEjercicioConsulta.Text))
@@ -314,7 +314,7 @@ Public Class frmBalanzaCom
             While Not SqlDr.Read = False
                 ' Only 4-character account codes feed the opening and net movement totals, so
                 ' lower levels are not added on top of their parents.
-                If Len(Trim(SqlDr.Item("id_cuentactb"))) = 4 Then
+                If Len(Trim(SqlDr.Item("id_cuentactb"))) = 4 And Len(Trim(SqlDr.Item("id_sucursal"))) = 0 Then
                     TotSaldo_Ant = TotSaldo_Ant + SqlDr.Item("saldo_ant1")
                     TotMovto_Neto = TotMovto_Neto + SqlDr.Item("movto_neto")
                 End If
@@ -855,7 +855,7 @@ Public Class frmBalanzaCom
         End If
         ' The RFC must show 3 or 4 letters (Ñ and & allowed), six date digits, and up to three
         ' homoclave characters.
-        If Regex.IsMatch(txtRfc.Text, "[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]?") = False Then
+        If Regex.IsMatch(Trim(txtRfc.Text), "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]?$") = False Then
             MessageBox.Show("El Rfc ingresado para la empresa :   no es Valido" & vbCr & "Verifica que la empresa tenga bien asignado el Rfc y sea correcto", "Error al validar RFC de la empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -872,7 +872,7 @@ Public Class frmBalanzaCom
                    vbCr & "correspondiente al mes de : " & Trim(CboMesConsulta.Text) & " del " & Trim(CboEjercicioConsulta.Text) &
                    vbCr & "fue generada y guardada correctamente en la ruta especificada",
                    vbInformation + vbOKOnly, "La balanza de comprobacion fue creada correctamente")
-        Else
+        ElseIf Err.Number <> 0 Then
             MsgBox(Err.Description, MsgBoxStyle.Information, "Error al generar la balanza de comprobacion")
         End If
     End Sub
@@ -949,16 +949,21 @@ Public Class frmBalanzaCom
         Dim Cont As Integer = 0
         Sql = EstableceSql()
         Dim Comando As New SqlCommand
+        Dim SqlDtr As SqlClient.SqlDataReader = Nothing
+        TotSaldo_Ant = 0
+        TotMovto_Neto = 0
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim SqlCmd As New SqlClient.SqlCommand(Sql, Glb_cnnServer)
             AgregaParametrosSql(SqlCmd)
-            Dim SqlDtr As SqlClient.SqlDataReader = SqlCmd.ExecuteReader
+            SqlDtr = SqlCmd.ExecuteReader
 
             If SqlDtr.HasRows Then
                 While SqlDtr.Read
+                    ' Per-branch rows repeat accounts already sent in their consolidated row.
+                    If Len(Trim(SqlDtr.Item("id_sucursal"))) > 0 Then Continue While
 
-                    ' These lines add to the total fields without resetting them first.
+                    ' These lines add to the opening and net movement totals, reset above.
                     If Len(Trim(SqlDtr.Item("id_cuentactb"))) = 4 Then
                         TotSaldo_Ant = TotSaldo_Ant + SqlDtr.Item("saldo_ant1")
                         TotMovto_Neto = TotMovto_Neto + SqlDtr.Item("movto_neto")
@@ -985,7 +990,9 @@ Public Class frmBalanzaCom
             Me.Cursor = Cursors.Default
             CargarCuentasV13 = True
         Catch ex As Exception
+            If SqlDtr IsNot Nothing AndAlso Not SqlDtr.IsClosed Then SqlDtr.Close()
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error al cargar las cuentas de la balanza")
             CargarCuentasV13 = False
         End Try
     End Function
@@ -1063,7 +1070,7 @@ Public Class frmBalanzaCom
         DtBalanzaComprobacion.Rows.Clear()
         If SqlDr.HasRows Then
             While Not SqlDr.Read = False
-                If Len(Trim(SqlDr.Item("id_cuentactb"))) = 4 Then
+                If Len(Trim(SqlDr.Item("id_cuentactb"))) = 4 And Len(Trim(SqlDr.Item("id_sucursal"))) = 0 Then
                     TotSaldo_Ant = TotSaldo_Ant + SqlDr.Item("saldo_ant1")
                     TotMovto_Neto = TotMovto_Neto + SqlDr.Item("movto_neto")
                 End If
@@ -1092,8 +1099,8 @@ Public Class frmBalanzaCom
                 '
                 DtBalanzaComprobacion.Rows.Add(rowTemp)
 
-                ' Here the total requires only a 4-character code, with no branch condition.
-                If Len(Trim(SqlDr.Item("id_cuentactb"))) = 4 Then
+                ' Here the total requires a 4-character code and an empty branch.
+                If Len(Trim(SqlDr.Item("id_cuentactb"))) = 4 And Len(Trim(SqlDr.Item("id_sucursal"))) = 0 Then
                     TotDebe_Mes = TotDebe_Mes + SqlDr.Item("debe_mes")
                     TotHaber_Mes = TotHaber_Mes + SqlDr.Item("haber_mes")
                     Tot_SaldoDeudor = Tot_SaldoDeudor + SaldoDeudor
