@@ -81,7 +81,7 @@ L0:
         Sql = Sql & " 0.00  AS debe_mes,                    "
         Sql = Sql & " 0.00  AS haber_mes,                   "
         Sql = Sql & " 0.00  AS movto_neto,                  "
-        Sql = Sql & " Saldo_" & MesAnteriorStr & " AS saldo_act    "
+        Sql = Sql & " Saldo_" & LCase(Conexiones.pubMesCorto(MesActual)) & " AS saldo_act    "
         Sql = Sql & " From CuentasCtb C, CtbSaldos S        "
         Sql = Sql & " Where S.id_cuentactb = C.id_cuentactb "
         Sql = Sql & " And S.Id_empresa = C.id_empresa       "
@@ -129,6 +129,8 @@ L0:
         If Conexiones.SP_Reproceso_ra_SALDOSCTB(NetVariables.Glb_Id_Empresa, CboEjercicioConsulta.Text(), 1, 12) Then
             hiloLoading.Abort()
             MsgBox("Proceso Terminado", MsgBoxStyle.Information, "Regenera Saldos Contables")
+        Else
+            hiloLoading.Abort()
         End If
 
         Conexiones.Glb_cnnServer().Dispose()
@@ -163,7 +165,7 @@ L0:
         Cmd.Parameters.AddWithValue("@CtaInicial", Trim(TxtCuentaInicial.Text))
         ' This value must be built the same way as CtaFinal in EstableceSql, or the bound used in
         ' the query stops matching the filter text.
-        Cmd.Parameters.AddWithValue("@CtaFinal", Trim(Mid$(TxtCuentaFinal.Text & "99999999999999999999", 1, 20)))
+        Cmd.Parameters.AddWithValue("@CtaFinal", If(InStr(TxtCuentaFinal.Text, "%") > 0, Trim(TxtCuentaFinal.Text), Trim(Mid$(TxtCuentaFinal.Text & "99999999999999999999", 1, 20))))
         Dim saldo_deudor As Decimal
         Dim saldo_acreedor As Decimal
         Dim movto_div As Decimal
@@ -234,14 +236,15 @@ L0:
         End If
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightCyan
 
-        Me.Text = Application.ProductName & " Auxiliar de Mayor" & " (" & I & ")"
         Me.Cursor = Cursors.Default
         rst.Close()
+        Cmd.Dispose()
         rst = Nothing
         hiloLoading.Abort()
         Exit Sub
 L0:
         hiloLoading.Abort()
+        If rst IsNot Nothing Then rst.Close()
         rst = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (Error al Cargar Grid)")
