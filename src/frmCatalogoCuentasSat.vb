@@ -88,6 +88,7 @@ Public Class frmCatalogoCuentasSat
         Exit Sub
 Err_RellenaGrid:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, , "Error (RellenaGrid)")
     End Sub
@@ -173,6 +174,7 @@ Err_RellenaGrid:
         On Error GoTo 0
         Exit Function
 ErrGeneraReporteCuentasSAT:
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         Me.Cursor = Cursors.Default
         GeneraReporteCuentasSAT = False
