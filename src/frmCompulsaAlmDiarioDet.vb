@@ -128,7 +128,7 @@ Public Class frmCompulsaAlmDiarioDet
         End If
 
         ' A blank article is passed as an empty string rather than as spaces.
-        Dim Tbl As System.Data.SqlClient.SqlDataReader = CONTA_SP_COMPULSA_CTA_ALM_DET_1(SucursalDes, TxtArticulo1, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
+        Using Tbl As System.Data.SqlClient.SqlDataReader = CONTA_SP_COMPULSA_CTA_ALM_DET_1(SucursalDes, TxtArticulo1, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2))
         Dim Fila As Integer = 0
         Me.Cursor = Cursors.WaitCursor
 
@@ -157,6 +157,7 @@ Public Class frmCompulsaAlmDiarioDet
         Barra.Value = Barra.Maximum
         Me.Text = My.Application.Info.ProductName + " (" & Fila & ")" + " Registros Encontrados "
 
+        End Using
     End Sub
 
     Private Sub RellenaGridGral()
@@ -177,7 +178,7 @@ Public Class frmCompulsaAlmDiarioDet
         End If
         ' Tipo is 1 when per-branch detail is checked, otherwise 0.
         If chkDetxSucursal.Checked Then Tipo = 1 Else Tipo = 0
-        Dim Tbl As System.Data.SqlClient.SqlDataReader = CONTA_SP_COMPULSA_CTA_ALM_DET(SucursalDes, TxtArticulo1, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2), Tipo)
+        Using Tbl As System.Data.SqlClient.SqlDataReader = CONTA_SP_COMPULSA_CTA_ALM_DET(SucursalDes, TxtArticulo1, Pub_FechayHora_Str(DpFechaIni.Value, 1), Pub_FechayHora_Str(DpFechaFin.Value, 2), Tipo)
         Dim Fila As Integer = 0
         Me.Cursor = Cursors.WaitCursor
 
@@ -203,12 +204,17 @@ Public Class frmCompulsaAlmDiarioDet
         Barra.Value = Barra.Maximum
         Me.Text = My.Application.Info.ProductName + " (" & Fila & ")" + " Registros Encontrados "
 
+        End Using
     End Sub
 
     Private Sub BtnExporta_a_Excel_Click(sender As Object, e As EventArgs) Handles BtnExporta_a_Excel.Click
         If MsgBox("Deseas exportar la informacion mostrada en el Grid a Microsoft Excel", MsgBoxStyle.Question + vbYesNo, "Exportar a Excel") = MsgBoxResult.Yes Then
             Me.Cursor = Cursors.WaitCursor
-            Exporta_a_Excel(Grid)
+            If SSTab.SelectedTab.Name = "TabGral" Then
+                Exporta_a_Excel(GridGral)
+            Else
+                Exporta_a_Excel(Grid)
+            End If
             Me.Cursor = Cursors.Default
         End If
     End Sub
