@@ -128,6 +128,8 @@ L0:
         MuestraPolizaDet(Poliza)
         Return True
 L0:
+        If RsPoliza IsNot Nothing Then RsPoliza.Close()
+        Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Information, "Error ( MuestraPoliza )")
         Exit Function
     End Function
@@ -201,6 +203,7 @@ L0:
         End If
         Exit Sub
 L0:
+        If RsPoliza IsNot Nothing Then RsPoliza.Close()
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( MuestraPolizaDet )")
     End Sub
@@ -291,6 +294,7 @@ L0:
         RsSerie = Nothing
         Exit Sub
 L0:
+        If RsSerie IsNot Nothing Then RsSerie.Close()
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( CopiaroDesactualizarPoliza )")
     End Sub
@@ -323,6 +327,7 @@ L0:
         CStr(CInt(TxtNumero1.Text)), Poliza1, Format(DpFecha1.Value, "yyyyMM"), CStr(RsTPoliza!renglones), Trim(txtConcepto1.Text), CStr(RsTPoliza!debe), CStr(RsTPoliza!haber),
         Trim(Glb_Usuario), Format(Date.Today, "yyyy/MM/dd"), "AGREGAR", CStr(RsTPoliza!nomcheque), CStr(RsTPoliza!impcheque), CStr(RsTPoliza!cifra),
         Format(Now, "yyyy/MM/dd HH:mm:ss"), Poliza1, "", "0", CStr(IIf(IsDBNull(RsTPoliza!MovimientoOrigen), "", RsTPoliza!MovimientoOrigen)), CStr(RsTPoliza!tablaOrigen), Transa) <= 0 Then
+            RsTPoliza.Close()
             GrabaEnPolizasCaptura = False
             Exit Function
         End If
@@ -351,6 +356,7 @@ L0:
             RsPolizaDet.Close()
             RsPolizaDet = Nothing
             GrabaEnPolizasCaptura = False
+            RsTPoliza.Close()
             MsgBox("La Póliza '" & Poliza & "' No Tiene Renglones en la Base de Datos.", MsgBoxStyle.Critical, "Poliza Sin Renglones.")
             Exit Function
         Else
@@ -384,6 +390,8 @@ L0:
                 End If
                 strInsert = strInsert & "''"
                 If Inserta_PolizasCapturaDetOFI(strInsert, Transa) <= 0 Then
+                    RsPolizaDet.Close()
+                    RsTPoliza.Close()
                     GrabaEnPolizasCaptura = False
                     Exit Function
                 End If
