@@ -193,6 +193,7 @@ OcurrioError:
             dr = Nothing
             Exit Sub
 OcurrioError:
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             dr = Nothing
             MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Verifica Asistente )")
         End If
@@ -248,7 +249,7 @@ OcurrioError:
             CmbEmpresa.Text = Trim(dr.Item("id_empresa"))
             CmbSerie.Text = Trim(dr.Item("serie"))
             TxtFolioPoliza.Text = Trim(dr.Item("numero"))
-            DpFecha.Value = Format(dr.Item("fecha"), "dd/MM/yyyy")
+            DpFecha.Value = CDate(dr.Item("fecha")).Date
             TxtEstatus.Text = Trim(dr.Item("estatus"))
             TxtCifControl.Text = dr.Item("cifra")
             ' Keeps the loaded control figure as a Decimal, apart from the text box.
@@ -282,6 +283,7 @@ OcurrioError:
 
         Return True
 OcurrioError:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (Error al Mostrar Polizas en Captura)")
     End Function
@@ -328,6 +330,7 @@ OcurrioError:
         dr = Nothing
         Return True
 OcurrioError:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Error al Traer Serie de Poliza )")
     End Function
