@@ -148,10 +148,10 @@ Partial Public Class frmCtbPoliza
 
             End While
 
-            ' The panel is refreshed only when the voucher has at least one line.
-            MuestraPanel()
-
         End If
+
+        ' The panel is refreshed for every voucher, including one with no lines.
+        MuestraPanel()
 
         Rs.Close()
         Rs = Nothing
@@ -160,6 +160,8 @@ Partial Public Class frmCtbPoliza
         Exit Sub
 
 L0:
+        If myRdx IsNot Nothing AndAlso Not myRdx.IsClosed Then myRdx.Close()
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         myRdx = Nothing
 
@@ -593,18 +595,25 @@ L3:
             Sql = " Update Series Set Folio = " & (Folio + 1)
             Sql = Sql & " Where id_empresa  = @Empresa"
             Sql = Sql & " And Serie         = @Serie " & "        "
+            Sql = Sql & " And Folio         = @Folio"
 
-            Dim Cmd2 As New SqlClient.SqlCommand(Sql, Glb_cnnServer)
-            Cmd2.Parameters.AddWithValue("@Empresa", Trim(CmbEmpresa.Text))
-            Cmd2.Parameters.AddWithValue("@Serie", Trim(CmbSerie.Text))
+            Dim Cmd2 As New SqlClient.SqlCommand(Sql, Glb_cnnServer, Transa)
+            Cmd2.Parameters.AddWithValue("@Empresa", Trim(Empresa))
+            Cmd2.Parameters.AddWithValue("@Serie", Trim(Serie))
+            Cmd2.Parameters.AddWithValue("@Folio", Folio)
             RecAfe = Cmd2.ExecuteNonQuery
 
             If RecAfe > 0 Then Return Folio + 1
 
         End If
 
+        If Rs IsNot Nothing Then Rs.Close()
+        Rs = Nothing
+        Exit Function
+
 L0:
 
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         TraerFolio = 0
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error al Actualizar el Folio de La Serie")
