@@ -8,7 +8,7 @@ Partial Public Class frmCtbPoliza
     Private Sub ImportExcellToDataGridView(ByVal nombre As String)
         Me.Cursor = Cursors.WaitCursor
         Try
-            ' The flag is set before any work, so it stays True even if the workbook fails to
+            ' The flag is set before any work and is cleared again if the workbook fails to
             ' load.
             importarpoliza = True
 
@@ -74,12 +74,15 @@ Partial Public Class frmCtbPoliza
 
             Me.Cursor = Cursors.Default
 
-        Catch
+        Catch ex As Exception
             'Cleanup
-            If Not xlWorkBook Is Nothing Then
+            If Not XlApp Is Nothing Then
                 releaseObject()
             End If
+            importarpoliza = False
+            Grid.Rows.Clear()
             Me.Cursor = Cursors.Default
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -89,7 +92,7 @@ Partial Public Class frmCtbPoliza
     ''' </summary>
     Private Sub releaseObject()
         Try
-            xlWorkBook.Close()
+            If Not xlWorkBook Is Nothing Then xlWorkBook.Close()
             XlApp.Quit()
 
             ' References are released from sheet to book to application, inner objects first.
