@@ -208,9 +208,8 @@ Public Class frmCtbPolizaDet
     End Sub
 
     ''' <summary>
-    ''' Handles all four modes. Any runtime error jumps to L4, which only restores the cursor and
-    ''' shows the message. A transaction that is already open is neither committed nor rolled back
-    ''' there.
+    ''' Handles all four modes. Any runtime error jumps to L4, which restores the cursor and
+    ''' shows the message. A transaction that is still open is rolled back there.
     ''' </summary>
     Private Sub CmdAceptar_Click(sender As Object, e As EventArgs) Handles CmdAceptar.Click
         On Error GoTo L4
@@ -556,6 +555,7 @@ Public Class frmCtbPolizaDet
         Exit Sub
 
 L4:     Me.Cursor = Cursors.Default
+        If Transa IsNot Nothing AndAlso Transa.Connection IsNot Nothing Then Transa.Rollback()
         MsgBox(Err.Description, vbOKOnly, "Error al Aceptar")
     End Sub
 
@@ -694,9 +694,8 @@ L4:     Me.Cursor = Cursors.Default
         TxtEmpresa.Text = Trim(drdRegistros("Id_Empresa"))
         strSublibro = Trim(CStr(drdRegistros("sublibro")))
 
-        ' A NULL sublibro comes back as 0, whose text is not empty, so it lands in this branch
-        ' too.
-        If Len(RTrim(strSublibro)) > 0 Then
+        ' A NULL sublibro comes back as 0, which is treated the same as no sublibro.
+        If Len(RTrim(strSublibro)) > 0 And strSublibro <> "0" Then
             ' Setting Checked first matters. Its CheckedChanged handler clears the employee boxes,
             ' and the next two lines then fill them.
             chkSublibro.Checked = True
@@ -723,7 +722,8 @@ L4:     Me.Cursor = Cursors.Default
 
         Return True
 
-L0:     drdRegistros = Nothing
+L0:     If drdRegistros IsNot Nothing AndAlso Not drdRegistros.IsClosed Then drdRegistros.Close()
+        drdRegistros = Nothing
         MsgBox(Err.Description, vbOKOnly, "Error ( Error al Mostrar Polizas en Captura )")
         Exit Function
     End Function
