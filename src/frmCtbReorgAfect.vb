@@ -152,6 +152,7 @@ Public Class frmCtbReorgAfect
         Exit Sub
 L0:
         Barra.Value = Barra.Maximum
+        If Rdr IsNot Nothing AndAlso Not Rdr.IsClosed Then Rdr.Close()
         Rdr = Nothing
         Cmd = Nothing
         Me.Cursor = Cursors.Default
@@ -269,6 +270,8 @@ L0:
         RellenaGrid()
         Exit Sub
 errProceso:
+        If Transa IsNot Nothing AndAlso Transa.Connection IsNot Nothing Then Transa.Rollback()
+        If Transa IsNot Nothing Then Transa.Dispose()
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (Error al Actualizar Afectaciones)")
     End Sub
