@@ -90,8 +90,8 @@ L0:
         If Len(Trim(TxtMayor.Text)) > 0 Then
             cmd.Parameters.AddWithValue("@Id_Mayor", Trim(TxtMayor.Text))
         End If
-        dr = cmd.ExecuteReader
         cmd.CommandTimeout = MiTiempoEspera
+        dr = cmd.ExecuteReader
         If dr.HasRows Then
             Do While dr.Read()
                 ' The derived level becomes ColNivelNew, which BtnReorganizarCuentas later writes
@@ -155,6 +155,7 @@ L0:
 ' Restores the bar and cursor so the form stays usable after a failed load.
 L0:
         Barra.Value = Barra.Maximum
+        If Not dr Is Nothing Then dr.Close()
         dr = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, vbOKOnly, "Error (Error al Cargar Grid)")
@@ -232,7 +233,15 @@ L0:
                 ' Each account gets its own transaction. A failure rolls back only that account;
                 ' accounts already committed stay updated, and the loop stops at that point.
                 Transa = Glb_cnnServer.BeginTransaction
-                If ActualizaNivelCuenta(Id_Empresa, Id_Cuenta, Nivel, Transa) <= 0 Then
+                Dim Afectados As Integer
+                Try
+                    Afectados = ActualizaNivelCuenta(Id_Empresa, Id_Cuenta, Nivel, Transa)
+                Catch
+                    Transa.Rollback()
+                    Me.Cursor = Cursors.Default
+                    Throw
+                End Try
+                If Afectados <= 0 Then
                     Transa.Rollback()
                     Me.Cursor = Cursors.Default
                     MsgBox("Ocurrio un Error al Actualizar Afectabilidad en la Cuenta '" & Id_Cuenta & "'.", vbCritical, "Error (Roll Back en Cuenta Efectuado)")
