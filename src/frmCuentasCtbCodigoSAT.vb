@@ -204,6 +204,7 @@ Public Class frmCuentasCtbCodigoSAT
 
 L0:
         Me.Cursor = Cursors.Default
+        If dr IsNot Nothing Then dr.Close()
         dr = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
 
