@@ -184,10 +184,15 @@ Public Class frmDiarioGenCTB
         ' Closes the last entry, which never reaches a key change inside the loop. It is added
         ' even when the query returns nothing, showing 0.00 totals.
         Grid.Rows.Add("", "", "", "", "Totales de Poliza", FormatNumber(TotalDebe, 2), FormatNumber(TotalHaber, 2))
-        Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightCyan
+        If TotalDebe = TotalHaber Then
+            Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightCyan
+        Else
+            Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightPink
+        End If
 
         Exit Sub
 L0:
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         rs = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error (Error al Cargar Grid)")
@@ -242,7 +247,7 @@ L0:
                 rowTemp = DtDiarioGeneral.NewRow()
                 ' Fecha is stored as yyyy/MM/dd text, so it sorts correctly as a string.
                 rowTemp.Item("Fecha") = Format(rs.Item("Fecha"), "yyyy/MM/dd")
-                rowTemp.Item("Empresa") = Trim(rs.Item("Numero"))
+                rowTemp.Item("Empresa") = Trim(rs.Item("id_Empresa"))
                 rowTemp.Item("Poliza") = Trim(rs.Item("Poliza"))
                 rowTemp.Item("Serie") = Trim(rs.Item("Serie"))
                 rowTemp.Item("Numero") = Trim(rs.Item("Numero"))
@@ -266,6 +271,7 @@ L0:
         Exit Function
 L0:
         Me.Cursor = Cursors.Default
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
         rs = Nothing
         GeneraReporteDiarioGeneral = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( GeneraReporteAuxiliarmayor )")
@@ -323,14 +329,14 @@ L0:
                 PolizaTransacciones(Contador).NumCta = "2873"
                 PolizaTransacciones(Contador).TipCamb = 10
                 PolizaTransacciones(Contador).TipCambSpecified = True
-                Polizas(Contador).Transaccion = PolizaTransacciones
+                Polizas(Contador).Transaccion = New PolizasPolizaTransaccion() {PolizaTransacciones(Contador)}
 
                 ReDim Preserve PolizaTransaccionComprobantes(Contador + 1)
                 PolizaTransaccionComprobantes(Contador) = New PolizasPolizaTransaccionComprobantes
                 PolizaTransaccionComprobantes(Contador).Monto = 1000
                 PolizaTransaccionComprobantes(Contador).RFC = "AAA010101AA1"
                 PolizaTransaccionComprobantes(Contador).UUID_CFDI = "0000000000"
-                PolizaTransacciones(Contador).Comprobantes = PolizaTransaccionComprobantes
+                PolizaTransacciones(Contador).Comprobantes = New PolizasPolizaTransaccionComprobantes() {PolizaTransaccionComprobantes(Contador)}
 
                 _crearPoliza.obtenerPolizas(2014, PolizasMes.Item01, Polizas, "RFC", "1.0")
                 _crearPoliza.crearPolizaXml()
@@ -339,6 +345,7 @@ L0:
             End While
             CargaPolizas = True
         End If
+        rs.Close()
 
     End Function
 
