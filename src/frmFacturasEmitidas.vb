@@ -132,6 +132,7 @@ Public Class frmFacturasEmitidas
         Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.Yellow
         Exit Sub
 L0:
+        If RsFacturas IsNot Nothing AndAlso Not RsFacturas.IsClosed Then RsFacturas.Close()
         RsFacturas = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, , "Error ( RellenaGrid )")
