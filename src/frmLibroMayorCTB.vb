@@ -147,6 +147,7 @@ Public Class frmLibroMayorCTB
                     ' Cells 0 to 2 hold the id, name and opening balance, so month Fm lands in
                     ' cell Fm + 2 (January is cell 3).
                     Grid.Rows.Add(Trim(Rs.Item("id_cuentactb")), Rs.Item("nombre"), FormatNumber(Saldos(0), 2))
+                    Cuantos = Cuantos + 1
                     If Chk_SolounMes.Checked = False Then
                         For Fm = 1 To CboMesConsulta.Text Step 1
                             Grid.Rows(Grid.Rows.Count - 1).Cells(Fm + 2).Value = FormatNumber(Saldos(Fm), 2)
@@ -166,6 +167,7 @@ Public Class frmLibroMayorCTB
         Me.Cursor = Cursors.Default
         Exit Sub
 L0:
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
 
         Me.Cursor = Cursors.Default
