@@ -245,6 +245,10 @@ Public Class frmPolizasActCTB
                         TotPolizas = TotPolizas + 1
 
                     End If
+                ElseIf UltimoNumPoliza <> Trim(Reg("Poliza")) And Fila >= 1 Then
+                    ' In summary mode a voucher is counted at its first row, so one whose lines
+                    ' span two branches (two rows) counts once.
+                    TotPolizas = TotPolizas + 1
                 End If
 
                 If ChkResumen.Checked Then
@@ -281,7 +285,7 @@ Public Class frmPolizasActCTB
         ' only the last voucher's subtotal, because CDebe and CHaber are reset at each voucher
         ' change. In summary mode they are never reset, so it holds the grand total.
         Grid.Rows.Add("", "", "", "", "", "", "", FormatNumber(CDebe, 2), FormatNumber(CHaber, 2))
-        Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = Color.LightCyan
+        Grid.Rows(Grid.Rows.Count - 1).DefaultCellStyle.BackColor = If(CDebe = CHaber, Color.LightCyan, Color.LightPink)
 
         Barra.Value = Barra.Maximum
         Reg.Close()
@@ -297,6 +301,7 @@ Public Class frmPolizasActCTB
         Exit Sub
 
 MError:
+        If Reg IsNot Nothing Then Reg.Close()
         Reg = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -332,7 +337,7 @@ MError:
             Reporte.Load(GlbRutaAccesoReportes & "\" & My.Application.Info.Title & "\" & NombreReporteCrystal)
 
             ' The value is wrapped in single quotes so Crystal reads it as a string literal.
-            Reporte.DataDefinition.FormulaFields("NombreEmpresa").Text = "'" & GLb_NombreEmpresa & "'"
+            Reporte.DataDefinition.FormulaFields("NombreEmpresa").Text = "'" & Replace(GLb_NombreEmpresa, "'", "''") & "'"
             Reporte.DataDefinition.FormulaFields("EstatusPoliza").Text = "'" & Trim("La Poliza se encuentra en estatus Actualizada") & "'"
 
             Reporte.SetDataSource(DtPoliza)
@@ -363,6 +368,7 @@ MError:
         Barra.Value = 0
         Fila = 0
 
+        Try
         Cmd = New SqlClient.SqlCommand(Sql, Glb_cnnServer)
         Cmd.Parameters.AddRange(ParametrosSql.ToArray())
         Reg = Cmd.ExecuteReader()
@@ -404,10 +410,12 @@ MError:
         End If
 
         Barra.Value = Barra.Maximum
-        Reg.Close()
+        Finally
+            If Reg IsNot Nothing Then Reg.Close()
 
-        Reg = Nothing
-        Me.Cursor = Cursors.Default
+            Reg = Nothing
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Function
 
@@ -428,7 +436,7 @@ MError:
                 NombreReporteCrystal = "rptPolizaContable.rpt"
                 Reporte.Load(GlbRutaAccesoReportes & "\" & My.Application.Info.Title & "\" & NombreReporteCrystal)
 
-                Reporte.DataDefinition.FormulaFields("NombreEmpresa").Text = "'" & GLb_NombreEmpresa & "'"
+                Reporte.DataDefinition.FormulaFields("NombreEmpresa").Text = "'" & Replace(GLb_NombreEmpresa, "'", "''") & "'"
                 Reporte.DataDefinition.FormulaFields("EstatusPoliza").Text = "'" & Trim("La Poliza se encuentra en estatus Actualizada") & "'"
 
                 Reporte.SetDataSource(DtPoliza)
@@ -494,6 +502,7 @@ MError:
         Exit Function
 
 MError:
+        If Reg IsNot Nothing Then Reg.Close()
         Reg = Nothing
         Me.Cursor = Cursors.Default
 
