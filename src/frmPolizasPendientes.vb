@@ -113,6 +113,8 @@ L0:
         ' Counters and totals are reset before any row is read, so a refresh never adds to the
         ' previous run.
         PolizasxActualizar = 0
+        Frm_Actualiza.Enabled = False
+        Frm_Actualiza.Text = "Actualiza " & PolizasxActualizar & " Pólizas"
         TotalDebe = 0
         TotalHaber = 0
         Barra.Value = 0
@@ -202,6 +204,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If XRs IsNot Nothing Then XRs.Close()
         XRs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid ) ")
     End Sub
@@ -458,6 +461,10 @@ L0:
 
         Poliza = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPoliza").Value.ToString)
         EmpresaPoliza = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value.ToString)
+        If Trim(Poliza) = "" Then
+            MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
+            Exit Sub
+        End If
         If (MsgBox("Esta Opción actualizará solo una Póliza (" & Poliza & ") " & vbCr & "en Captura con el estatus 'AGREGAR'. " & vbCr & "Esta acción es la requerida para afectar los saldos de las Cuentas." & Chr(13) & "Desea Continuar con la Actualizacion de la Poliza ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Actualizar Póliza " & sPoliza(Poliza)) = MsgBoxResult.Yes) Then
             Me.Cursor = Cursors.WaitCursor
             Me.Text = My.Application.Info.ProductName & "Actualizando Póliza " & Poliza
@@ -495,23 +502,25 @@ L0:
         PolizasConErrores = 0
         Barra.Value = 0
         Barra.Maximum = 1
-        ' Every grid row is sent to SP_ActualizaPoliza, whatever its Estatus column shows, and the
-        ' closing totals row is included. The prompt above quotes only the AGREGAR count.
+        ' Every grid row is sent to SP_ActualizaPoliza, whatever its Estatus column shows, except the
+        ' closing totals row. The prompt above quotes only the AGREGAR count.
         For Renglon = 0 To Grid.Rows.Count - 1
             Poliza = Trim(Grid.Rows(Renglon).Cells("ColPoliza").Value.ToString)
             EmpresaPoliza = Trim(Grid.Rows(Renglon).Cells("ColEmpresa").Value.ToString)
-            Glb_cnnServer().Dispose()
-            LblEstatus.Text = "Actualizando Póliza " & Poliza
-            LblEstatus.Refresh()
-            ' A failure is counted and reported, and the loop goes on with the next row. Only a
-            ' runtime error jumps to L0 and stops the remaining rows, and then the summary is not
-            ' shown.
-            If False = SP_ActualizaPoliza(EmpresaPoliza.Trim, Poliza) Then
-                Me.Cursor = Cursors.Default
-                MsgBox("No Se Ha Completado Correctamente el Procedimiento Debido a Un Error, Revise el Error y Trate de Nuevo la Operación.", MsgBoxStyle.Critical, "Roll Back con Poliza '" & sPoliza(Poliza) & ".")
-                PolizasConErrores = PolizasConErrores + 1
-            Else
-                PolizasActualizadas = PolizasActualizadas + 1
+            If Poliza <> "" Then
+                Glb_cnnServer().Dispose()
+                LblEstatus.Text = "Actualizando Póliza " & Poliza
+                LblEstatus.Refresh()
+                ' A failure is counted and reported, and the loop goes on with the next row. Only a
+                ' runtime error jumps to L0 and stops the remaining rows, and then the summary is not
+                ' shown.
+                If False = SP_ActualizaPoliza(EmpresaPoliza.Trim, Poliza) Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox("No Se Ha Completado Correctamente el Procedimiento Debido a Un Error, Revise el Error y Trate de Nuevo la Operación.", MsgBoxStyle.Critical, "Roll Back con Poliza '" & sPoliza(Poliza) & ".")
+                    PolizasConErrores = PolizasConErrores + 1
+                Else
+                    PolizasActualizadas = PolizasActualizadas + 1
+                End If
             End If
             ' This uses the same ordering as in RellenaGrid, so Value never passes Maximum.
             Barra.Value = Renglon
