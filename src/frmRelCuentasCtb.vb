@@ -124,9 +124,9 @@ Public Class frmRelCuentasCtb
         Sql = Sql & " And S.id_empresa      = @Empresa   "
         Sql = Sql & " And C.id_empresa      = @Empresa   "
         Sql = Sql & " And S.Ejercicio       = @Ejercicio "
-        ' CtaInicial holds the value stored by the last RellenaGrid. When it is empty, no account
+        ' The range is taken from the start account box. When it is empty, no account
         ' range is applied.
-        If Len(Trim(CtaInicial)) > 0 Then
+        If Len(Trim(TxtCuentaInicial.Text)) > 0 Then
             Sql = Sql & " And S.id_cuentactb >= @CtaInicial   "
             Sql = Sql & " And S.id_cuentactb <= @CtaFinal               "
         End If
@@ -159,7 +159,7 @@ Public Class frmRelCuentasCtb
             End If
             ' Branch detail rows come only from afectable accounts.
             Sql = Sql & " And C.Afectable='SI' "
-            If Len(Trim(CtaInicial)) > 0 Then
+            If Len(Trim(TxtCuentaInicial.Text)) > 0 Then
                 Sql = Sql & " And S.id_cuentactb >= @CtaInicial   "
                 Sql = Sql & " And S.id_cuentactb <= @CtaFinal               "
             End If
@@ -241,6 +241,7 @@ Public Class frmRelCuentasCtb
 
         Cmd = New SqlClient.SqlCommand(Sql, Conexiones.Glb_cnnServer)
         AgregaParametros(Cmd)
+        Try
         Rc = Cmd.ExecuteReader
 
         If Rc.HasRows Then
@@ -300,7 +301,11 @@ Public Class frmRelCuentasCtb
 
             Loop
         End If
-        Rc.Close() : Rc = Nothing
+        Finally
+            If Rc IsNot Nothing Then Rc.Close()
+            Rc = Nothing
+            Me.Cursor = Cursors.Default
+        End Try
 
 
         ' The total row is always added last, even when the query returns nothing. Analiza relies
@@ -472,6 +477,7 @@ Public Class frmRelCuentasCtb
         Exit Function
 lError:
         Cursor = Cursors.Default
+        If Rc IsNot Nothing Then Rc.Close()
         Rc = Nothing
         GeneraReporterelacionCuentasCTB = False
         MsgBox(Err.Description, , "Error ( GeneraReporterelacionCuentasCTB)")
@@ -487,7 +493,7 @@ lError:
             Reporte.Load(GlbRutaAccesoReportes & "\" & My.Application.Info.Title & "\" & NombreReporteCrystal)
             Reporte.SetDataSource(DtRelCuentasCtb)
             'Encabezado
-            Reporte.DataDefinition.FormulaFields("Periodo").Text = UCase(pubMesLargo(CboMesConsulta.Text)) & " Del " & Trim(CboEjercicioConsulta.Text) & "'"
+            Reporte.DataDefinition.FormulaFields("Periodo").Text = "'" & UCase(pubMesLargo(CboMesConsulta.Text)) & " Del " & Trim(CboEjercicioConsulta.Text) & "'"
             FrmR.Visor.ReportSource = Reporte
             FrmR.WindowState = FormWindowState.Maximized
             FrmR.Show()
