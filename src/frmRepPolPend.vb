@@ -228,6 +228,7 @@ Public Class frmRepPolPend
 ' message is shown.
 L0:
         Barra.Value = Barra.Maximum
+        If drB IsNot Nothing Then drB.Close()
         drB = Nothing
         Cursor = Cursors.Default
         MsgBox(Err.Description, vbOKOnly, "Error ( RellenaGrid )")
@@ -381,6 +382,7 @@ L0:
         Return GeneraReportePoliza
 
 L0:
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         Cursor = Cursors.Default
         MsgBox(Err.Description, vbOKOnly, "Error ( GeneraReportePoliza )")
