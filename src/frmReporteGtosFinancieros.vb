@@ -190,7 +190,14 @@ Public Class frmReporteGtosFinancieros
         cmd2.Connection = Conexiones.Glb_cnnServer
         cmd2.CommandTimeout = 120
 
-        Dim polIn2 As String = BuildInClause(cmd2, polizas6101, "pol")
+        ' Solo las polizas aun sin proveedor entran en la lista IN del fallback
+        Dim pendientes As New List(Of String)
+        For Each p As String In polizas6101
+            If Not contraparte.ContainsKey(p) Then pendientes.Add(p)
+        Next
+        If pendientes.Count = 0 Then Return contraparte
+
+        Dim polIn2 As String = BuildInClause(cmd2, pendientes, "pol")
         cmd2.Parameters.AddWithValue("@emp", emp)
         cmd2.Parameters.AddWithValue("@pIni", pIni)
         cmd2.Parameters.AddWithValue("@pFin", pFin)
