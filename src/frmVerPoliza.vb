@@ -51,7 +51,7 @@ Public Class frmVerPoliza
 
         CboEmpresa.Text = Trim(Rs!Id_Empresa)
 
-        DPFecha.Value = CDate(Format(Rs!Fecha, "dd/MM/yyyy"))
+        DPFecha.Value = CDate(Rs!Fecha)
         Txt_Serie.Text = Trim(Rs!serie)
         Msk_NumPoliza.Text = Trim(Rs!numero)
         Txt_FechaCap.Text = Format(Rs!fecha, "dd/MM/yyyy")
@@ -79,6 +79,7 @@ Public Class frmVerPoliza
         Return True
 ' Any runtime error lands here and returns False, so Load also closes the form.
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         MuestraPoliza = False
         Cursor = Cursors.Default
@@ -153,6 +154,7 @@ L0:
         Exit Sub
 
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( MuestraPolizaDet )")
@@ -252,6 +254,7 @@ L0:
         Cursor = Cursors.Default
         Exit Function
 L0:
+        If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then Rs.Close()
         Rs = Nothing
         Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( GeneraReportePoliza )")
