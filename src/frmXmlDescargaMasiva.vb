@@ -399,6 +399,7 @@ Public Class frmXmlDescargaMasiva
                             i2 = i2 + 1
                         End While
                         While i3 < Xml.ChildNodes(i1).ChildNodes.Count
+                            i4 = 0
                             If Xml.ChildNodes(i1).ChildNodes(i3).Name.Trim.ToUpper = "FOLIOS" Then
                                 While i4 < Xml.ChildNodes(i1).ChildNodes(i3).ChildNodes.Count
                                     If Xml.ChildNodes(i1).ChildNodes(i3).ChildNodes(i4).Name.Trim.ToUpper = "UUID" Then
@@ -532,8 +533,11 @@ Public Class frmXmlDescargaMasiva
                     Cmd.Parameters.Add("@msg", SqlDbType.NVarChar, 250)
                     Cmd.Parameters.Item("@msg").Direction = ParameterDirection.Output
 
-                    Cmd.ExecuteNonQuery()
-                    Rd.Close()
+                    Try
+                        Cmd.ExecuteNonQuery()
+                    Finally
+                        Rd.Close()
+                    End Try
                     ' Only @iError = 0 counts as registered; Columna is the number shown in the
                     ' closing message.
                     If Cmd.Parameters.Item("@iError").Value = 0 Then
@@ -609,8 +613,8 @@ Public Class frmXmlDescargaMasiva
                     End If
                 End If
                 ' Actualiza Avance de la Barra de Progreso 
-                BarraCargaNavegador.Maximum = BarraCargaNavegador.Value + 1
-                ' Maximum was raised to Value + 1 just above, so this stays in range. A
+                BarraCargaNavegador.Maximum = Math.Max(BarraCargaNavegador.Maximum, BarraCargaNavegador.Value + 1)
+                ' Maximum is at least Value + 1 after the line above, so this stays in range. A
                 ' ProgressBar throws when Value goes past Maximum.
                 BarraCargaNavegador.Value = BarraCargaNavegador.Value + 1
 
