@@ -143,6 +143,9 @@ L0:
 
         Dim TotalNetoFactura As Decimal = 0
 
+        Dim UUIDAnterior As String = ""
+        Dim EsNuevaFactura As Boolean
+
         Dim RutaPdfTemp As String = ""
         Dim RutaXmlTemp As String = ""
 
@@ -172,38 +175,41 @@ L0:
                 ImpuestoRetenidoFactura = 0
                 TotalFactura = 0
 
+                EsNuevaFactura = (Trim(Dr("UUID")) <> UUIDAnterior)
+                UUIDAnterior = Trim(Dr("UUID"))
+
                 ' IsNumeric is False for DBNull, so a null header amount counts as 0 both in the
                 ' row and in the totals.
                 If IsNumeric(Dr("SubTotal")) Then
                     SubTotalFactura = CDec(Dr("SubTotal"))
-                    TotalImportes += Dr("SubTotal")
+                    If EsNuevaFactura Then TotalImportes += Dr("SubTotal")
                 End If
 
                 If IsNumeric(Dr("Descuento")) Then
                     DescuentoFactura = CDec(Dr("Descuento"))
-                    TotalDescuentos += Dr("Descuento")
+                    If EsNuevaFactura Then TotalDescuentos += Dr("Descuento")
                 End If
 
 
                 If IsNumeric(Dr("Total")) Then
                     TotalFactura = CDec(Dr("Total"))
-                    TotalTotales += Dr("Total")
+                    If EsNuevaFactura Then TotalTotales += Dr("Total")
                 End If
 
                 If IsNumeric(Dr("TotalImpuestosTrasladados")) Then
                     ImpuestoTrasladadoFactura = CDec(Dr("TotalImpuestosTrasladados"))
-                    TotalImpuestos += Dr("TotalImpuestosTrasladados")
+                    If EsNuevaFactura Then TotalImpuestos += Dr("TotalImpuestosTrasladados")
                 End If
 
                 If IsNumeric(Dr("TotalImpuestosRetenidos")) Then
                     ImpuestoRetenidoFactura = CDec(Dr("TotalImpuestosRetenidos"))
-                    TotalRetenciones += Dr("TotalImpuestosRetenidos")
+                    If EsNuevaFactura Then TotalRetenciones += Dr("TotalImpuestosRetenidos")
                 End If
 
                 ' Net recomputed from the parts, for example 1000 + 160 - 0 - 100 = 1060. It is
                 ' shown in ColTotalDet and compared with Total below.
                 TotalNetoFactura = SubTotalFactura + ImpuestoTrasladadoFactura - ImpuestoRetenidoFactura - DescuentoFactura
-                TotalNetos += TotalNetoFactura
+                If EsNuevaFactura Then TotalNetos += TotalNetoFactura
                 ' Importe and Cantidad have no IsNumeric guard, so they must be non-null.
                 ' Otherwise the error jumps to L0 with the grid only partly filled.
                 TotalContabilizable += Dr("Importe")
@@ -287,6 +293,7 @@ L0:
 
         Exit Sub
 L0:
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         Dr = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( RellenaGrid )")
@@ -444,38 +451,39 @@ L0:
         cm.Parameters.AddWithValue("@UUID", Trim(UUID))
         Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader
         Dim MontoEnLetra As Double
+        Try
 
         If dr.HasRows Then
             dr.Read()
             MontoFact = Trim(dr("Total"))
 
-            ' Each value is wrapped in single quotes to form a Crystal string literal, so a value
-            ' containing a single quote breaks that formula.
+            ' Each value is wrapped in single quotes to form a Crystal string literal. Name and
+            ' address values go through TextoFormula, which doubles any single quote inside.
             Reporte.DataDefinition.FormulaFields("RfcEmisor").Text = "'" & Trim(dr("RfcEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("NombreEmisor").Text = "'" & Trim(dr("NombreEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("CalleEmisor").Text = "'" & Trim(dr("CalleEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("ColoniaEmisor").Text = "'" & Trim(dr("ColoniaEmisor")) & "'"
+            Reporte.DataDefinition.FormulaFields("NombreEmisor").Text = TextoFormula(dr("NombreEmisor"))
+            Reporte.DataDefinition.FormulaFields("CalleEmisor").Text = TextoFormula(dr("CalleEmisor"))
+            Reporte.DataDefinition.FormulaFields("ColoniaEmisor").Text = TextoFormula(dr("ColoniaEmisor"))
 
-            Reporte.DataDefinition.FormulaFields("noExteriorEmisor").Text = "'" & Trim(dr("noExteriorEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("noInteriorEmisor").Text = "'" & Trim(dr("noInteriorEmisor")) & "'"
+            Reporte.DataDefinition.FormulaFields("noExteriorEmisor").Text = TextoFormula(dr("noExteriorEmisor"))
+            Reporte.DataDefinition.FormulaFields("noInteriorEmisor").Text = TextoFormula(dr("noInteriorEmisor"))
             Reporte.DataDefinition.FormulaFields("CodigoPostalEmisor").Text = "'" & Trim(dr("CodigoPostalEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("LocalidadEmisor").Text = "'" & Trim(dr("LocalidadEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("MunicipioEmisor").Text = "'" & Trim(dr("MunicipioEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("EstadoEmisor").Text = "'" & Trim(dr("EstadoEmisor")) & "'"
-            Reporte.DataDefinition.FormulaFields("PaisEmisor").Text = "'" & Trim(dr("PaisEmisor")) & "'"
+            Reporte.DataDefinition.FormulaFields("LocalidadEmisor").Text = TextoFormula(dr("LocalidadEmisor"))
+            Reporte.DataDefinition.FormulaFields("MunicipioEmisor").Text = TextoFormula(dr("MunicipioEmisor"))
+            Reporte.DataDefinition.FormulaFields("EstadoEmisor").Text = TextoFormula(dr("EstadoEmisor"))
+            Reporte.DataDefinition.FormulaFields("PaisEmisor").Text = TextoFormula(dr("PaisEmisor"))
 
             Reporte.DataDefinition.FormulaFields("RfcReceptor").Text = "'" & Trim(dr("RfcReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("NombreReceptor").Text = "'" & Trim(dr("NombreReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("CalleReceptor").Text = "'" & Trim(dr("CalleReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("ColoniaReceptor").Text = "'" & Trim(dr("ColoniaReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("noExteriorReceptor").Text = "'" & Trim(dr("noExteriorReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("noInteriorReceptor").Text = "'" & Trim(dr("noInteriorReceptor")) & "'"
+            Reporte.DataDefinition.FormulaFields("NombreReceptor").Text = TextoFormula(dr("NombreReceptor"))
+            Reporte.DataDefinition.FormulaFields("CalleReceptor").Text = TextoFormula(dr("CalleReceptor"))
+            Reporte.DataDefinition.FormulaFields("ColoniaReceptor").Text = TextoFormula(dr("ColoniaReceptor"))
+            Reporte.DataDefinition.FormulaFields("noExteriorReceptor").Text = TextoFormula(dr("noExteriorReceptor"))
+            Reporte.DataDefinition.FormulaFields("noInteriorReceptor").Text = TextoFormula(dr("noInteriorReceptor"))
 
             Reporte.DataDefinition.FormulaFields("CodigoPostalReceptor").Text = "'" & Trim(dr("CodigoPostalReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("LocalidadReceptor").Text = "'" & Trim(dr("LocalidadReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("MunicipioReceptor").Text = "'" & Trim(dr("MunicipioReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("EstadoReceptor").Text = "'" & Trim(dr("EstadoReceptor")) & "'"
-            Reporte.DataDefinition.FormulaFields("PaisReceptor").Text = "'" & Trim(dr("PaisReceptor")) & "'"
+            Reporte.DataDefinition.FormulaFields("LocalidadReceptor").Text = TextoFormula(dr("LocalidadReceptor"))
+            Reporte.DataDefinition.FormulaFields("MunicipioReceptor").Text = TextoFormula(dr("MunicipioReceptor"))
+            Reporte.DataDefinition.FormulaFields("EstadoReceptor").Text = TextoFormula(dr("EstadoReceptor"))
+            Reporte.DataDefinition.FormulaFields("PaisReceptor").Text = TextoFormula(dr("PaisReceptor"))
 
             Reporte.DataDefinition.FormulaFields("Serie").Text = "'" & Trim(dr("Serie")) & "'"
             Reporte.DataDefinition.FormulaFields("Folio").Text = "'" & Trim(dr("Folio")) & "'"
@@ -527,7 +535,7 @@ L0:
                 Case "PESO", "PESOS", "MN", "MXN", "PESO MEXICANO", "PESOS MEXICANOS"
                     Moneda = "PESOS"
                     sMoneda = "MN"
-                Case "DOLAR", "USD", "DOLÁR", "DOLÁRES AMERICANOS", "DOLÁR AMERICANO"
+                Case "DOLAR", "DOLARES", "USD", "DOLÁR", "DOLÁRES AMERICANOS", "DOLÁR AMERICANO"
                     Moneda = "DOLARES"
                     sMoneda = "ME"
                 Case Else
@@ -576,6 +584,7 @@ L0:
                     Else
                         GrabaCadena = "Update XmlEmitidos Set CadenaOriginal = @CadenaOriginal Where UUID = @UUID"
                     End If
+                    dr.Close()
                     Dim cm1 As New SqlClient.SqlCommand(GrabaCadena, Glb_cnnServer)
                     cm1.Parameters.AddWithValue("@CadenaOriginal", Trim(cadenaoriginal_TFD_1_1))
                     cm1.Parameters.AddWithValue("@UUID", Trim(UUID))
@@ -633,6 +642,13 @@ L0:
 
             GeneraReporteFacturaPDF = True
         End If
+        Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+        End Try
+    End Function
+
+    Private Function TextoFormula(ByVal Valor As Object) As String
+        Return "'" & Replace(Trim(Valor), "'", "''") & "'"
     End Function
 
 
