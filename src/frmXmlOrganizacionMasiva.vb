@@ -292,7 +292,7 @@ L0:
                                 Dialogo.CheckFileExists = True
                                 Dialogo.CheckPathExists = True
                                 Dialogo.FileName = Replace(RutaArchivoXml.Substring(RutaArchivoXml.LastIndexOf("\") + 1).ToString, ".xml", ".pdf")
-                                Dialogo.FileName = Replace(RutaArchivoXml.Substring(RutaArchivoXml.LastIndexOf("\") + 1).ToString, ".XML", ".pdf")
+                                Dialogo.FileName = Replace(Dialogo.FileName, ".XML", ".pdf")
                                 Dialogo.DefaultExt = ".pdf"
                                 Dialogo.Filter = "File pdf|*.pdf|File pdf|*.pdf"
                                 Dialogo.ShowDialog()
@@ -759,11 +759,15 @@ L0:
                         toInsertsXml.Parameters("@msg").Direction = ParameterDirection.Output
 
 
-                        toInsertsXml.ExecuteNonQuery()
-                        ' The reader streams the file during ExecuteNonQuery, so it can be closed
-                        ' only afterwards. It must be closed before the Rename below, or the move
-                        ' would find the file still open.
-                        XmlText.Close()
+                        Try
+                            toInsertsXml.ExecuteNonQuery()
+                        Finally
+                            ' The reader streams the file during ExecuteNonQuery, so it can be closed
+                            ' only afterwards. It must be closed before the Rename below, or the move
+                            ' would find the file still open.
+                            XmlText.Close()
+                            toInsertsXml.Dispose()
+                        End Try
 
                         ' @iError = 0 is counted as a successful insert; any other value, and the
                         ' message in @msg, is not shown to the user.
@@ -775,7 +779,6 @@ L0:
                     '*** Fin Inserta R Servidor ***
 
 
-                End If
 
 
                 '<>>> Establece los Directorios de Emisor y Receptor Segun se Cargue Com REcibidos o Emitidos <<<>>>>
@@ -865,6 +868,8 @@ L0:
 
                     End If
 
+
+                End If
 
                 End If
 
