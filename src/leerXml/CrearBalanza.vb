@@ -31,7 +31,7 @@ Namespace leerXml
                     End If
                 End If
 
-                Dim Writer As New System.Xml.XmlTextWriter(Archivo, System.Text.Encoding.UTF8)
+                Using Writer As New System.Xml.XmlTextWriter(Archivo, System.Text.Encoding.UTF8)
                 Dim namespaces As New System.Xml.Serialization.XmlSerializerNamespaces()
                 Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(Balanza))
                 ' Supplying these namespaces replaces XmlSerializer's default xsi and xsd
@@ -40,7 +40,7 @@ Namespace leerXml
                 namespaces.Add("BCE", "http://www.sat.gob.mx/esquemas/ContabilidadE/1_3/BalanzaComprobacion")
                 namespaces.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
                 serializer.Serialize(Writer, balanza, namespaces)
-                Writer.Close()
+                End Using
 
 
                 Dim documento As XDocument = XDocument.Load(Archivo)
