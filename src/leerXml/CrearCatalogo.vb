@@ -29,7 +29,7 @@ Namespace leerXml
                     End If
                 End If
 
-                Dim Writer As New System.Xml.XmlTextWriter(NombreArchivo, System.Text.Encoding.UTF8)
+                Using Writer As New System.Xml.XmlTextWriter(NombreArchivo, System.Text.Encoding.UTF8)
                 Dim namespaces As New System.Xml.Serialization.XmlSerializerNamespaces()
                 Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(catalogocuentas))
                 namespaces.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
@@ -37,6 +37,7 @@ Namespace leerXml
                 ' The writer must be closed before the reload below, because it still holds the
                 ' file open.
                 Writer.Close()
+                End Using
 
                 ' Loading and saving again rewrites the same content with XDocument's default
                 ' indentation.
