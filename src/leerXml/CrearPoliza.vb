@@ -27,12 +27,15 @@ Namespace leerXml
         Sub crearPolizaXml()
             Dim dir As String = "C:\DropBox\xmlPoliza.xml"
             Dim Writer As New System.Xml.XmlTextWriter(dir, System.Text.Encoding.UTF8)
+            Try
             Dim namespaces As New System.Xml.Serialization.XmlSerializerNamespaces()
             Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(Polizas))
             ' Only the PLZ prefix is declared, so the output carries no xsi or xsd declarations.
             namespaces.Add("PLZ", "http://www.sat.gob.mx/polizas")
             serializer.Serialize(Writer, poliza, namespaces)
-            Writer.Close()
+            Finally
+                Writer.Close()
+            End Try
 
             Dim documento As XDocument = XDocument.Load(dir)
             documento.Save(dir)
