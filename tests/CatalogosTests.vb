@@ -105,6 +105,23 @@ Public Class CatalogosTests
         Assert.That(Valor("Select Count(*) From CuentasCtb Where id_cuentactb = '9T03'"), [Is].EqualTo(1))
     End Sub
 
+    <Test>
+    Public Sub LosAtributosDeUnaMayorNoPasanAOtraMayorQueEmpiezaIgual()
+        ConsultaAparte("Insert Into CuentasCtb (id_empresa, id_cuentactb, id_mayor, nombre, nivel) Values " &
+                       "('01', '9T1', '9T1', 'MAYOR PRUEBA', 1), ('01', '9T1.01', '9T1', 'SUBCUENTA PRUEBA', 2), ('01', '9T10', '9T10', 'OTRA MAYOR PRUEBA', 1)")
+        Dim F = Abrir("frmAbcCuentasContables")
+        C(Of TextBox)(F, "txtFiltroCuenta").Text = "9T1"
+        Clic(F, "CmdRefrescar")
+        Elige(F, "ColId_CuentaCtb", "9T1")
+        Clic(F, "CmdModificar")
+        C(Of TextBox)(F, "TxtClave1").Text = "GRUPO 9T1"
+        ' Yes to the change and to passing the attributes down to the subaccounts.
+        Dialogos.Respuesta = MsgBoxResult.Yes
+        Clic(F, "CmdAceptar")
+        Assert.That(Valor("Select clave1 From CuentasCtb Where id_cuentactb = '9T1.01'"), [Is].EqualTo("GRUPO 9T1"))
+        Assert.That(Valor("Select clave1 From CuentasCtb Where id_cuentactb = '9T10'"), [Is].EqualTo(""))
+    End Sub
+
     '##### Centros de costo #####
 
     <Test>
@@ -266,6 +283,28 @@ Public Class CatalogosTests
         RemoveHandler Supervisor.VisibleChanged, Cancela
         Assert.That(Hubo("Permiso"), [Is].True)
         Assert.That(AccionSeriesContables, [Is].Not.EqualTo(2))
+    End Sub
+
+    <Test>
+    Public Sub ConAutorizacionDelSupervisorSeModificaUnaSerie()
+        ConsultaAparte("Insert Into Series (id_empresa, serie, nombre) Values ('01', 'TZ', 'SERIE AUTORIZADA')")
+        Dim F = Abrir("frmAbcSeries")
+        Clic(F, "CmdRefrescar")
+        Elige(F, "ColSerie", "TZ")
+        Dim Supervisor As frmSupervisor = Global.elraVia.My.MyProject.Forms.frmSupervisor
+        Dim Autoriza As EventHandler = Sub() If Supervisor.Visible Then Supervisor.BeginInvoke(New MethodInvoker(
+            Sub()
+                Supervisor.txtUsuario.Text = "ADMIN"
+                Supervisor.txtPassword.Text = "admin"
+                Supervisor.CmdAceptar.PerformClick()
+            End Sub))
+        AddHandler Supervisor.VisibleChanged, Autoriza
+        Clic(F, "CmdModificar")
+        RemoveHandler Supervisor.VisibleChanged, Autoriza
+        C(Of TextBox)(F, "txtNombre").Text = "SERIE AUTORIZADA CAMBIADA"
+        Dialogos.Respuesta = MsgBoxResult.Yes
+        Clic(F, "CmdAceptar")
+        Assert.That(Valor("Select nombre From Series Where serie = 'TZ'"), [Is].EqualTo("SERIE AUTORIZADA CAMBIADA"))
     End Sub
 
     '##### Catalogo SAT #####

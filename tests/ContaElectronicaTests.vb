@@ -122,10 +122,15 @@ Public Class ContaElectronicaTests
         F.TxtRutaDestino.Text = Destino
         Dim Tipo As String = Left(Trim(F.CboTipoBalanza.Text), 1)
         Evento(F, "BtnCatalogoAlSat_Click")
-        F.Close()
-
         Dim Archivo As String = IO.Path.Combine(Destino, "EDE010101AB1203403B" & Tipo & ".xml")
         Assert.IsTrue(IO.File.Exists(Archivo), String.Join(" | ", Dialogos.Mensajes))
+        'With the branch rows shown, the same file comes out: each account once, with its whole balance.
+        Dim SinSucursales As String = IO.File.ReadAllText(Archivo)
+        F.ChkIncluirSucursal.Checked = True
+        Evento(F, "BtnCatalogoAlSat_Click")
+        F.Close()
+        Assert.AreEqual(SinSucursales, IO.File.ReadAllText(Archivo))
+
         Dim Ns As XNamespace = "http://www.sat.gob.mx/esquemas/ContabilidadE/1_3/BalanzaComprobacion"
         Dim Raiz As XElement = XDocument.Load(Archivo).Root
         Assert.AreEqual(Ns + "Balanza", Raiz.Name)
@@ -169,6 +174,10 @@ Public Class ContaElectronicaTests
         Relacion.txtFile.Text = Organizado
         Clic(Relacion, "CmdAceptar")
         Dim Filas As Integer = Relacion.Grid.Rows.Count
+        'Delete with the blank end row selected is refused and removes nothing.
+        Relacion.Grid.CurrentCell = Relacion.Grid.Rows(Filas - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Clic(Relacion, "cmdEliminar")
+        Assert.IsTrue(Dialogos.Mensajes.Any(Function(m) m.Contains("Selecciona Una Celda Valida")), String.Join(" | ", Dialogos.Mensajes))
         Relacion.Close()
         Assert.AreEqual("X9E-1", Valor("Select string_agg(poliza, ',') From Rel_PolizaComprobantes Where uuid = @U", "@U", Uuid1))
         Assert.AreEqual(2, Filas)
@@ -256,9 +265,13 @@ Public Class ContaElectronicaTests
         Clic(F, "cmdRefrescar")
         Dim Grid = C(Of DataGridView)(F, "Grid")
         Dim Filas = Grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ColUUID").Value & "|" & r.Cells("ColXml").Value & "|" & r.Cells("ColDescripcion").Value & "|" & r.Cells("ColCantidad").Value & "|" & r.Cells("ColImporte").Value).ToList()
+        Dim Totales As DataGridViewRow = Grid.Rows(Grid.Rows.Count - 1)
+        Dim Sumas As String = Totales.Cells("ColSubTotal").Value & "|" & Totales.Cells("ColImpuestos").Value & "|" & Totales.Cells("ColTotal").Value & "|" & Totales.Cells("ColTotalDet").Value
         Dim Titulo As String = F.Text
         F.Close()
         CollectionAssert.AreEqual({Uuid6 & "|Ver Xml|TORNILLO|2.00|500.00", Uuid6 & "|Ver Xml|SERVICIO|1.00|500.00", "|||3.00|1,000.00"}, Filas, String.Join(" | ", Dialogos.Mensajes))
+        'The invoice's header amounts count once in the totals, not once per concept line.
+        Assert.AreEqual("1,000.00|160.00|1,160.00|1,160.00", Sumas)
         StringAssert.EndsWith("RECIBIDAS (2)", Titulo)
     End Sub
 

@@ -90,6 +90,22 @@ Public Class EstadosFinancierosTests
     End Sub
 
     <Test>
+    Public Sub AceptarEnLosConceptosDeUnEstadoCierraSuPestana()
+        NuevoLayout("EFECTIVO 9E|9E01")
+        Dim F As New FrmAbcEdosFinancieros
+        F.Show()
+        Clic(F, "cmdRefrescar")
+        Dim Fila As DataGridViewRow = F.Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Colrepcontable").Value) = Layout)
+        F.Grid.CurrentCell = Fila.Cells("ColNumConceptos")
+        Evento(F, "Grid_CellContentClick", New DataGridViewCellEventArgs(Fila.Cells("ColNumConceptos").ColumnIndex, Fila.Index))
+        Assert.IsNotNull(F.SSTab.TabPages("TabConceptos"))
+        Clic(F, "CmdAceptar")
+        Dim Pestana As TabPage = F.SSTab.TabPages("TabConceptos")
+        F.Close()
+        Assert.IsNull(Pestana, String.Join(" | ", Dialogos.Mensajes))
+    End Sub
+
+    <Test>
     Public Sub EliminarUnConceptoQuitaSusCuentas()
         Dim Id As String = NuevoLayout("EFECTIVO 9E|9E01|9E02", "VENTAS 9E|9E03")
         Dim C As New FrmAbcEdosFinConceptos

@@ -133,4 +133,19 @@ Public Class PolizasMovimientosTests
         Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P And debe = haber And debe > 0", "@P", Poliza), [Is].EqualTo("AGREGAR"))
     End Sub
 
+    'A movement without a folio (NULL) is listed and generated like any other.
+    <TestCase("FrmPolizaCliDevo", "F", "DEVOLUCION", 1)>
+    <TestCase("FrmPolizasAlmAcond", "M", "ACONDICIONAMIENTO", 2)>
+    Public Sub UnMovimientoSinFolioTambienGeneraSuPoliza(ByVal Pantalla As String, ByVal Origen As String, ByVal Tipo As String, ByVal n As Integer)
+        Dim Dia As Date = #4/1/2032#.AddDays(n)
+        Dim Tabla As String = If(Origen = "F", "Facturas", "MovtosInvent")
+        Movimiento(Origen, 990200 + n, Tipo, False, Dia)
+        Sql("Update " & Tabla & " Set folio = Null Where id_empresa = '01' And movimiento = @N", "@N", 990200 + n)
+        Genera(Pantalla, Dia).Close()
+        Assert.That(Hubo("RellenaGrid"), [Is].False)
+        Dim Poliza As Object = Valor("Select poliza From " & Tabla & " Where id_empresa = '01' And movimiento = @N", "@N", 990200 + n)
+        Assert.That(Poliza & "", [Is].Not.Empty)
+        Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P And debe = haber And debe > 0", "@P", Poliza), [Is].EqualTo("AGREGAR"))
+    End Sub
+
 End Class

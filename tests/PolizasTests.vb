@@ -82,6 +82,16 @@ Public Class PolizasTests
             Evento(Det, "CmdAceptar_Click")
             Det.Close()
         Next
+        'A line without sublibro, modified, keeps no sublibro.
+        Dim Cambio As New frmCtbPolizaDet
+        Cambio.TxtAccion.Text = "MODIFICA" : Cambio.TxtPoliza.Text = Clave : Cambio.TxtEmpresa.Text = "01" : Cambio.TxtSerie.Text = "PTA"
+        Cambio.TxtFolioPoliza.Text = "000001" : Cambio.TxtRenglon.Text = "1" : Cambio.DpFecha.Value = #3/10/2031#
+        Cambio.Show()
+        Cambio.TxtConcepto.Text = "ASIENTO CORREGIDO"
+        Evento(Cambio, "CmdAceptar_Click")
+        Cambio.Close()
+        Assert.That(Valor("Select concepto From PolizasCapturaDet Where poliza = @P And renglon = 1", "@P", Clave), [Is].EqualTo("ASIENTO CORREGIDO"))
+        Assert.That(Valor("Select tiposublibro From PolizasCapturaDet Where poliza = @P And renglon = 1", "@P", Clave), [Is].EqualTo(""))
         Poliza.Close()
         Assert.That(Valor("Select estatus From PolizasCaptura Where poliza = @P", "@P", Clave), [Is].EqualTo("AGREGAR"))
 
@@ -154,6 +164,10 @@ Public Class PolizasTests
         Dim Grid = C(Of DataGridView)(F, "Grid")
         Assert.That(F.Text, [Does].Contain("( 4 ) Asientos Contables en : ( 2 )"))
         Assert.That(Grid.Rows(2).Cells("ColDebe").Value, [Is].EqualTo("100.00"))
+        C(Of CheckBox)(F, "ChkResumen").Checked = True
+        Clic(F, "cmdRefrescar")
+        Assert.That(F.Text, [Does].Contain("Pólizas Actualizadas ( 2 )"))
+        C(Of CheckBox)(F, "ChkResumen").Checked = False
 
         C(Of TextBox)(F, "TxtNumeroInicial").Text = "2"
         Clic(F, "cmdRefrescar")

@@ -97,14 +97,15 @@ Public Class ReportesTests
         Next
     End Sub
 
-    Private Function Balanza() As frmBalanzaCom
+    Private Function Balanza(Optional ByVal Cuenta As String = "97", Optional ByVal Sucursales As Boolean = False) As frmBalanzaCom
         Dim F As New frmBalanzaCom
         F.Show()
         F.CboEjercicioConsulta.Text = "2033"
         F.CboMesConsulta.SelectedItem = "03"
         F.CboNivelConsulta.SelectedItem = "2"
-        F.TxtCuentaInicial.Text = "97"
-        F.TxtCuentaFinal.Text = "97"
+        F.TxtCuentaInicial.Text = Cuenta
+        F.TxtCuentaFinal.Text = Cuenta
+        F.ChkIncluirSucursal.Checked = Sucursales
         Evento(F, "cmdRefrescar_Click")
         Return F
     End Function
@@ -128,6 +129,18 @@ Public Class ReportesTests
         Assert.That(Num(Total, "ColDebeDelMes"), [Is].EqualTo(1200D).And.EqualTo(Num(Total, "ColHaberDelMes")))
         Assert.That(Num(Total, "ColSaldoDeudor"), [Is].EqualTo(1500D).And.EqualTo(Num(Total, "ColSaldoAcreedor")))
         Assert.That(Dialogos.Mensajes, Has.Some.Contains("Correcto"))
+        F.Close()
+    End Sub
+
+    'With the branch rows shown, the totals count each account once, on screen and in print.
+    <Test>
+    Public Sub LaBalanzaConSucursalesTotalizaCadaCuentaUnaVez()
+        Dim F As frmBalanzaCom = Balanza("9701", True)
+        Dim Total As DataGridViewRow = F.Grid.Rows(F.Grid.Rows.Count - 1)
+        Assert.That({Num(Total, "ColSaldoAnterior"), Num(Total, "ColDebeDelMes"), Num(Total, "ColMovimientoNeto")}, [Is].EqualTo({300D, 1200D, 1200D}))
+        Evento(F, "BtnReporte_Click")
+        Dim Formulas = Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields
+        Assert.That({Formulas("SaldoAnterior").Value, Formulas("DebeDelMes").Value, Formulas("MovimientoNeto").Value}, [Is].EqualTo({"300.00", "1,200.00", "1,200.00"}))
         F.Close()
     End Sub
 
@@ -193,6 +206,8 @@ Public Class ReportesTests
         Dim Totales = Filas(F.Grid, "ColNombreCuentaCtb", "Totales de Poliza")
         Assert.That(Totales.Select(Function(r) Num(r, "ColDebe")).ToList(), [Is].EqualTo({1000D, 200D}))
         Assert.That(Totales.Select(Function(r) Num(r, "ColHaber")).ToList(), [Is].EqualTo({1000D, 200D}))
+        Evento(F, "BtnReporte_Click")
+        Assert.That(Impreso().Rows.Cast(Of DataRow).Select(Function(r) r("Empresa")).Distinct(), [Is].EqualTo({"01"}))
         F.Close()
     End Sub
 
@@ -248,6 +263,16 @@ Public Class ReportesTests
         F.Close()
     End Sub
 
+    'With the branch rows shown, the printed totals count each account once.
+    <Test>
+    Public Sub LaBalanzaPorFechasConSucursalesTotalizaCadaCuentaUnaVez()
+        Dim F = BalanzaPorFechas(#3/6/2033#, #3/31/2033#, "9701", True)
+        Evento(F, "BtnReporte_Click")
+        Dim Formulas = Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields
+        Assert.That({Formulas("SaldoAnterior").Value, Formulas("DebeDelMes").Value, Formulas("SaldoDeudor").Value}, [Is].EqualTo({"1,300.00", "200.00", "1,500.00"}))
+        F.Close()
+    End Sub
+
     <Test>
     Public Sub LaBalanzaPorFechasRechazaUnPeriodoAlReves()
         Dim F As New frmBalanzaComFechas
@@ -271,6 +296,7 @@ Public Class ReportesTests
         F.TxtCuentaFinal.Text = "97"
         Evento(F, "cmdRefrescar_Click")
         Assert.That(Num(Filas(F.Grid, "ColCuentaCtb", "9701.01").Single(), "ColSaldoAnterior"), [Is].EqualTo(1500D))
+        Assert.That(Num(Filas(F.Grid, "ColCuentaCtb", "9721").Single(), "ColSaldoAcreedor"), [Is].EqualTo(270D))
         F.Close()
     End Sub
 
@@ -378,6 +404,21 @@ Public Class ReportesTests
         Assert.That({Num(Fila, "ColSaldoAnterior"), Num(Fila, "ColHaberDelMes"), Num(Fila, "ColSaldoAcreedor")}, [Is].EqualTo({0D, 270D, 270D}))
         Assert.That(Num(Filas(Fechas.Grid, "ColCuentaCtb", "9701").Single(), "ColSaldoDeudor"), [Is].EqualTo(1500D))
         Fechas.Close()
+    End Sub
+
+    'Printed without a refresh first, the month's relation keeps to the typed range and names its month.
+    <Test>
+    Public Sub LaRelacionDeCuentasDelMesSeImprimeSinRefrescar()
+        Dim F As New frmRelCuentasCtb
+        F.Show()
+        F.CboEjercicioConsulta.Text = "2033"
+        F.CboMesConsulta.Text = "04"
+        F.TxtCuentaInicial.Text = "97"
+        F.TxtCuentaFinal.Text = "97"
+        Evento(F, "BtnReporte_Click")
+        Assert.That(Impreso().Rows.Cast(Of DataRow).Select(Function(r) Trim(r("id_cuentaCtb"))), Has.Member("9721").And.All.StartsWith("97"))
+        Assert.That(Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields("Periodo").Value, [Is].EqualTo("ABRIL Del 2033"))
+        F.Close()
     End Sub
 
     'The relation of accounts by dates of the accounts under 97.

@@ -93,11 +93,20 @@ Public Class UtileriasTests
         ConsultaAparte("Insert Into PolizasDet (id_empresa, id_sucursal, fecha, serie, numero, poliza, renglon, periodo, id_cuentactb, debe, haber) Values " &
                        "('01', '001', '" & Anio & "-03-10', 'UC', 1, 'UC-REGENERA', 1, '" & Anio & "03', '9U01.01', 500, 0), " &
                        "('01', '001', '" & Anio & "-03-10', 'UC', 1, 'UC-REGENERA', 2, '" & Anio & "03', '9U01.01', 0, 120)")
-        Dim F = Abrir("FrmCtbRegeneraSal")
-        C(Of ComboBox)(F, "Txt_Ejercicio").Text = Anio
-        C(Of ComboBox)(F, "Cbo_Empresas").Text = "01"
-        Evento(F, "Txt_PerFin_LostFocus")
-        Clic(F, "Cmd_Aceptar")
+        'The main window is on another company: the one chosen on the screen is regenerated.
+        ConsultaAparte("Insert Into Empresas (id_empresa, nombre, rfc) Values ('02', 'SEGUNDA EMPRESA', 'SEM020202AB2') On Conflict Do Nothing")
+        Carga_dtEmpresas()
+        If Not Principal.CboEmpresas.Items.Contains("02") Then Principal.CboEmpresas.Items.Add("02")
+        Principal.CboEmpresas.Text = "02"
+        Try
+            Dim F = Abrir("FrmCtbRegeneraSal")
+            C(Of ComboBox)(F, "Txt_Ejercicio").Text = Anio
+            C(Of ComboBox)(F, "Cbo_Empresas").Text = "01"
+            Evento(F, "Txt_PerFin_LostFocus")
+            Clic(F, "Cmd_Aceptar")
+        Finally
+            Principal.CboEmpresas.Text = "01"
+        End Try
         Assert.That(Hubo("Proceso Terminado"), [Is].True)
         Assert.That(Valor("Select debe_mar - haber_mar From CtbSaldos Where id_cuentactb = '9U01.01' And ejercicio = " & Anio), [Is].EqualTo(380D))
         Assert.That(Valor("Select saldo_dic From CtbSaldos Where id_cuentactb = '9U01' And ejercicio = " & Anio), [Is].EqualTo(380D))
@@ -221,6 +230,14 @@ Public Class UtileriasTests
         Assert.That(Reporte.FileName, [Does].EndWith("rptDevolucionesIVADetGarnozo.rpt"))
         Dim Renglon As DataRow = Reporte.DataSource.Rows.Cast(Of DataRow).Single()
         Assert.That({Renglon("Cheque"), Renglon("IVA"), Renglon("Importe")}, [Is].EqualTo({"4455", "160.00", "1,160.00"}))
+
+        'The totals row is no movement to view or roll back.
+        Dim Lista = C(Of DataGridView)(F, "Grid")
+        Lista.CurrentCell = Lista.Rows(Lista.Rows.Count - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Clic(F, "cmdConsultar")
+        Assert.That(Hubo("No Ha Sido Localizado"), [Is].True)
+        Clic(F, "CmdDesactualizar")
+        Assert.That(Dialogos.Mensajes.Where(Function(m) m.Contains("No Ha Sido Localizado")).Count(), [Is].EqualTo(2))
     End Sub
 
     <Test>
