@@ -58,7 +58,7 @@ Partial Public Class frmAbcDevoluciones
         Else
             AccionDevoluciones = 7
 
-            EstatusMov = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value.ToString
+            EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
             NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString
 
             ' The status is upper-cased, so the check ignores case; any status other than CAPTURA

@@ -110,8 +110,8 @@ Public Class frmBalanzaComFechas
         ' Pads the typed upper account with nines and cuts it to 20 characters, so every
         ' subaccount under that prefix stays inside the range. For example, "1105" becomes
         ' "11059999999999999999" (4 characters plus 16 nines), and "110501" still sorts below it.
-        CtaFinalF = Trim(TxtCuentaFinal.Text) + "99999999999999999999"
-        CtaFinalF = Mid(CtaFinalF, 1, 20)
+        CtaFinalF = Trim(TxtCuentaFinal.Text)
+        If InStr(CtaFinalF, "%") = 0 Then CtaFinalF = Mid(CtaFinalF & "99999999999999999999", 1, 20)
 
         FechaAuxIni = AñoAux & "/" & Month(dpFechaIni.Value) & "/" & "01"
         ' The day before the start date, in the string format Pub_FechayHora_Str uses with option
@@ -1146,10 +1146,10 @@ Public Class frmBalanzaComFechas
                     Movtoneto = Movtoneto * -1
                 End If
 
-                If Len(Trim(Rs("id_cuentactb"))) = 4 Then
+                If Len(Trim(Rs("id_cuentactb"))) = 4 And Rs("id_sucursal").ToString.Trim.Length <= 0 Then
                     TotSaldo_Ant += Rs("saldo_ant1")
                     ' Here the net total adds each row's net after the sign change by nature, and
-                    ' the branch of a row is not checked.
+                    ' only rows with an empty branch count.
                     TotMovto_Neto += Movtoneto
                     TotDebe_Mes += SaldoDebe
                     TotHaber_Mes += SaldoHaber

@@ -311,7 +311,7 @@ L0:
 
         ' When the UUID is not in XmlRecibidos the function returns False, so the caller opens no
         ' viewer.
-        If dr.HasRows = False Then Exit Function
+        If dr.HasRows = False Then dr.Close() : Exit Function
 
         dr.Read()
         Dim Total As Decimal = Trim(dr!Total)
@@ -323,29 +323,29 @@ L0:
 
         ' Each value is wrapped in single quotes so Crystal reads it as a string literal.
         Reporte.DataDefinition.FormulaFields("RfcEmisor").Text = "'" & Trim(dr!RfcEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("NombreEmisor").Text = "'" & Trim(dr!NombreEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("CalleEmisor").Text = "'" & Trim(dr!CalleEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("ColoniaEmisor").Text = "'" & Trim(dr!ColoniaEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("noExteriorEmisor").Text = "'" & Trim(dr!noExteriorEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("noInteriorEmisor").Text = "'" & Trim(dr!noInteriorEmisor) & "'"
+        Reporte.DataDefinition.FormulaFields("NombreEmisor").Text = "'" & Replace(Trim(dr!NombreEmisor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("CalleEmisor").Text = "'" & Replace(Trim(dr!CalleEmisor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("ColoniaEmisor").Text = "'" & Replace(Trim(dr!ColoniaEmisor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("noExteriorEmisor").Text = "'" & Replace(Trim(dr!noExteriorEmisor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("noInteriorEmisor").Text = "'" & Replace(Trim(dr!noInteriorEmisor), "'", "''") & "'"
         Reporte.DataDefinition.FormulaFields("CodigoPostalEmisor").Text = "'" & Trim(dr!CodigoPostalEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("LocalidadEmisor").Text = "'" & Trim(dr!LocalidadEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("MunicipioEmisor").Text = "'" & Trim(dr!MunicipioEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("EstadoEmisor").Text = "'" & Trim(dr!EstadoEmisor) & "'"
-        Reporte.DataDefinition.FormulaFields("PaisEmisor").Text = "'" & Trim(dr!PaisEmisor) & "'"
+        Reporte.DataDefinition.FormulaFields("LocalidadEmisor").Text = "'" & Replace(Trim(dr!LocalidadEmisor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("MunicipioEmisor").Text = "'" & Replace(Trim(dr!MunicipioEmisor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("EstadoEmisor").Text = "'" & Replace(Trim(dr!EstadoEmisor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("PaisEmisor").Text = "'" & Replace(Trim(dr!PaisEmisor), "'", "''") & "'"
 
 
         Reporte.DataDefinition.FormulaFields("RfcReceptor").Text = "'" & Trim(dr!RfcReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("NombreReceptor").Text = "'" & Trim(dr!NombreReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("CalleReceptor").Text = "'" & Trim(dr!CalleReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("ColoniaReceptor").Text = "'" & Trim(dr!ColoniaReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("noExteriorReceptor").Text = "'" & Trim(dr!noExteriorReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("noInteriorReceptor").Text = "'" & Trim(dr!noInteriorReceptor) & "'"
+        Reporte.DataDefinition.FormulaFields("NombreReceptor").Text = "'" & Replace(Trim(dr!NombreReceptor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("CalleReceptor").Text = "'" & Replace(Trim(dr!CalleReceptor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("ColoniaReceptor").Text = "'" & Replace(Trim(dr!ColoniaReceptor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("noExteriorReceptor").Text = "'" & Replace(Trim(dr!noExteriorReceptor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("noInteriorReceptor").Text = "'" & Replace(Trim(dr!noInteriorReceptor), "'", "''") & "'"
         Reporte.DataDefinition.FormulaFields("CodigoPostalReceptor").Text = "'" & Trim(dr!CodigoPostalReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("LocalidadReceptor").Text = "'" & Trim(dr!LocalidadReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("MunicipioReceptor").Text = "'" & Trim(dr!MunicipioReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("EstadoReceptor").Text = "'" & Trim(dr!EstadoReceptor) & "'"
-        Reporte.DataDefinition.FormulaFields("PaisReceptor").Text = "'" & Trim(dr!PaisReceptor) & "'"
+        Reporte.DataDefinition.FormulaFields("LocalidadReceptor").Text = "'" & Replace(Trim(dr!LocalidadReceptor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("MunicipioReceptor").Text = "'" & Replace(Trim(dr!MunicipioReceptor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("EstadoReceptor").Text = "'" & Replace(Trim(dr!EstadoReceptor), "'", "''") & "'"
+        Reporte.DataDefinition.FormulaFields("PaisReceptor").Text = "'" & Replace(Trim(dr!PaisReceptor), "'", "''") & "'"
 
         Reporte.DataDefinition.FormulaFields("Serie").Text = "'" & Trim(dr!Serie) & "'"
         Reporte.DataDefinition.FormulaFields("Folio").Text = "'" & Trim(dr!Folio) & "'"
@@ -391,7 +391,7 @@ L0:
         OrElse Mon = "MXN" OrElse Mon = "PESO MEXICANO" OrElse Mon = "PESOS MEXICANOS" Then
             MonD = "PESOS"
             MonDCanONLY = "MN"
-        ElseIf Mon = "DOLAR" OrElse Mon = "USD" OrElse Mon = "DOLÁR" _
+        ElseIf Mon = "DOLAR" OrElse Mon = "DOLARES" OrElse Mon = "USD" OrElse Mon = "DOLÁR" _
             OrElse Mon = "DOLÁRES AMERICANOS" OrElse Mon = "DOLÁR AMERICANO" Then
 
             MonD = "DOLARES"
@@ -444,6 +444,7 @@ L0:
                 Dim CadenaUpdate As String = "Update XmlRecibidos Set CadenaOriginal = @CadenaOriginal" &
                          " Where UUID = @UUID"
 
+                dr.Close()
                 Dim CmdUpdate As New SqlCommand(CadenaUpdate, Glb_cnnServer)
                 CmdUpdate.Parameters.AddWithValue("@CadenaOriginal", Trim(CadenaOriginal))
                 CmdUpdate.Parameters.AddWithValue("@UUID", Trim(UUID))
@@ -510,6 +511,7 @@ L0:
 
         Exit Function
 L0:
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         dr = Nothing
         GeneraReporteFacturaPDF = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( GeneraReporteFacturaPDF ) ")

@@ -32,10 +32,10 @@ Public Class frmCrearCatalogoXml
 
 
     Private Sub CmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAceptar.Click
-        ' The pattern has no anchors, so the check passes when any part of the RFC text fits it. A
-        ' fitting part is 3 or 4 letters, six date digits and up to three more characters. The box
+        ' The pattern is anchored, so the whole RFC text (trimmed) must fit it. A
+        ' fitting text is 3 or 4 letters, six date digits and up to three more characters. The box
         ' is upper-cased and capped at 13 characters by its designer settings.
-        If Not System.Text.RegularExpressions.Regex.IsMatch(txtRfc.Text, "[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]?") Then : MessageBox.Show("El Rfc ingresado para la empresa :   no es valido, Verifica que la empresa tenga bien Asignado el Rfc y sea Correcto", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub : End If
+        If Not System.Text.RegularExpressions.Regex.IsMatch(Trim(txtRfc.Text), "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]?$") Then : MessageBox.Show("El Rfc ingresado para la empresa :   no es valido, Verifica que la empresa tenga bien Asignado el Rfc y sea Correcto", "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub : End If
         If Not Directory.Exists(Trim(Me.TxtRutaDestino.Text)) Then : MsgBox("El directorio especificado no existe, selecciona un directorio valido", MsgBoxStyle.Exclamation, "Directorio no encontrado") : Exit Sub : End If
         Dim CatalogoMesSel As CatalogoMes
         Select Case Trim(CboMes.Text)
