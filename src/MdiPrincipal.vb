@@ -106,11 +106,11 @@ Public Class MdiPrincipal
         lblEmpresaAplicacion.Text = String.Concat("   ", GLb_NombreEmpresa)
         lblVersionApp.Text = String.Concat(" V-", My.Application.Info.Version.ToString())
 
-        If Glb_iRaibmac_ssap = 1 Then
-            ' The dialog keeps reopening until something sets Glb_iRaibmac_ssap to a value other
+        If Glb_iCambiar_pass = 1 Then
+            ' The dialog keeps reopening until something sets Glb_iCambiar_pass to a value other
             ' than 1. Load does not finish and the form stays hidden until then.
-            While Glb_iRaibmac_ssap = 1
-                frmCambiarContraseña.txtPassword.Text = Glb_resu_ssap
+            While Glb_iCambiar_pass = 1
+                frmCambiarContraseña.txtPassword.Text = Glb_user_pass
                 frmCambiarContraseña.ShowDialog()
             End While
         End If

@@ -9,8 +9,8 @@ Public Module NetVariables
     Public Glb_GrupoUsuario As String = ""
     Public Glb_TipoPerfil As String = ""
     Public Glb_dtAccesos_Perfil As New DataTable
-    Public Glb_iRaibmac_ssap As Integer = 0
-    Public Glb_resu_ssap As String = ""
+    Public Glb_iCambiar_pass As Integer = 0
+    Public Glb_user_pass As String = ""
     Public Glb_Id_Empleado As String = ""
     Public Glb_Nombre_Empleado As String = ""
 

@@ -13,8 +13,8 @@ Public Class frmCambiarContraseña
         Cmd.Parameters.AddWithValue("@Password", TxtNueva.Text)
         Cmd.Parameters.AddWithValue("@Usuario", Glb_Usuario)
         Cmd.ExecuteNonQuery()
-        Glb_resu_ssap = TxtNueva.Text
-        Glb_iRaibmac_ssap = 0
+        Glb_user_pass = TxtNueva.Text
+        Glb_iCambiar_pass = 0
         Me.Close()
         Exit Sub
 L0:

@@ -68,16 +68,16 @@ Public Class InicioTests
     Public Sub CambiarLaContraseñaTerminaElCicloDeInicio()
         Sql("Delete From Gob_Usuarios Where usuario = 'NUEVO'")
         Sql("Insert Into Gob_Usuarios (usuario, nombre, password, id_perfil, id_empresa, id_sucursal, cambiar_password) Values ('NUEVO', 'USUARIO NUEVO', 'temp', 1, '01', '001', 1)")
-        Glb_Usuario = "NUEVO" : Glb_iRaibmac_ssap = 1
+        Glb_Usuario = "NUEVO" : Glb_iCambiar_pass = 1
         Dim Cambio As New frmCambiarContraseña
         Cambio.Show()
         Cambio.txtPassword.Text = "temp"
         Cambio.TxtNueva.Text = "nueva1" : Cambio.TxtConfirmar.Text = "otra"
         Cambio.CmdAceptar.PerformClick()
-        Assert.That(Glb_iRaibmac_ssap, [Is].EqualTo(1))
+        Assert.That(Glb_iCambiar_pass, [Is].EqualTo(1))
         Cambio.TxtConfirmar.Text = "nueva1"
         Cambio.CmdAceptar.PerformClick()
-        Assert.That(Glb_iRaibmac_ssap, [Is].EqualTo(0))
+        Assert.That(Glb_iCambiar_pass, [Is].EqualTo(0))
         Assert.That(Valor("Select password From Gob_Usuarios Where usuario = 'NUEVO'"), [Is].EqualTo("nueva1"))
         Assert.That(Valor("Select cambiar_password From Gob_Usuarios Where usuario = 'NUEVO'"), [Is].EqualTo(0))
         Cambio.Dispose()
