@@ -56,7 +56,7 @@ Partial Public Class frmAbcDevoluciones
         If Grid.Rows.Count < 1 Then
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", vbInformation, "Celda Invalida")
         Else
-            AccionDevoluciones = 7
+            AccionDevoluciones = Accion.Bloquear
 
             EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
             NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString

@@ -261,7 +261,7 @@ Partial Public Class frmAbcDevoluciones
                 DatosProveedorRfc = Trim(BdRead("Nombre"))
 
                 ' Pedir RFC cuando no este en los datos del Proveedor
-                If (AccionDevoluciones = "1") Or (AccionDevoluciones = "2") Then
+                If (AccionDevoluciones = Accion.Insertar) Or (AccionDevoluciones = Accion.Modificar) Then
                     ' An empty RFC opens frmActualizarRFC modally for this supplier while the
                     ' reader is still open. Focus then returns to the supplier code.
                     If Len(Trim(BdRead("RFC"))) = 0 Then
@@ -396,7 +396,7 @@ Falla:
     ''' for a missing RFC.
     ''' </summary>
     Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Click
-        AccionDevoluciones = 1
+        AccionDevoluciones = Accion.Insertar
         DesActivaAcciones()
         ActivaOpciones()
         ActivaControles()
@@ -426,7 +426,7 @@ Falla:
             Return
         End If
 
-        AccionDevoluciones = 2
+        AccionDevoluciones = Accion.Modificar
         ' The status is read from the grid, so it can be out of date until the grid is refreshed.
         ' Comparison is case-insensitive through UCase.
         EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)

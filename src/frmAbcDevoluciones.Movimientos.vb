@@ -151,7 +151,7 @@ Err_RellenaGrid:
         End If
         ' Each action button sets its own value before loading the record: 3 here, 4 delete, 5
         ' cancel, 6 post.
-        AccionDevoluciones = 3
+        AccionDevoluciones = Accion.Consultar
         ' The status is read from the grid, not from the database, so these checks reflect the
         ' last refresh.
         EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
@@ -355,7 +355,7 @@ Err_CancelaMovimiento:
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
-        AccionDevoluciones = 4
+        AccionDevoluciones = Accion.Eliminar
         EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString()
 
@@ -384,7 +384,7 @@ Err_CancelaMovimiento:
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
-        AccionDevoluciones = 5
+        AccionDevoluciones = Accion.Cancelar
         EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString()
 
@@ -411,7 +411,7 @@ Err_CancelaMovimiento:
             MsgBox("Selecciona Una Celda Valida e Intenta de Nuevo La Funcion", MsgBoxStyle.Information, "Celda Invalida")
             Exit Sub
         End If
-        AccionDevoluciones = 6
+        AccionDevoluciones = Accion.Desbloquear
         EstatusMov = Convert.ToString(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEstatus").Value)
         NumMovimiento = Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColMovto").Value.ToString()
         Select Case UCase(EstatusMov)
