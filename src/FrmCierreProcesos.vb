@@ -177,7 +177,6 @@ L0:
     End Sub
 
     Private Function EstableceSql(ByVal cmb As SqlClient.SqlCommand) As String
-        Dim sSql As String
         Dim sSqlTemp As String = ""
         sSqlTemp = sSqlTemp + " Select sistema,id_empresa ,id_sucursal,Ejercicio,    "
         ' The Enero..Diciembre aliases are the names RellenaGrid reads from the reader; renaming
@@ -206,8 +205,7 @@ L0:
         End If
 
         sSqlTemp = sSqlTemp + " " + "ORDER BY SISTEMA,Ejercicio "
-        sSql = sSqlTemp
-        Return sSql
+        Return sSqlTemp
 
     End Function
     Private Sub cmdRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdRefrescar.Click

@@ -100,7 +100,6 @@ L0:
     End Sub
     Private Function EstableceSql() As String
 
-        Dim Temporal As String
         Dim Sql As String = ""
 
         Sql = Sql & " Select id_empresa,    "
@@ -137,8 +136,7 @@ L0:
         ' the names added there; parameters not used in the text are ignored.
         Sql = Sql & " Order By Id_empresa, AfContable, Tipo, Orden    "
 
-        Temporal = Sql
-        Return Temporal
+        Return Sql
     End Function
     Private Sub RellenaGrid()
 

@@ -120,9 +120,7 @@ Public Class frmCrearCatalogoXml
         Sql = Sql & " And Id_empresa = @IdEmpresa  "
         Sql = Sql & " And Nivel     <= @Nivel "
         Sql = Sql & " And CodigoSat In (Select Cuenta From CuentasCtbSAT) "
-        Dim TempSql As String
-        TempSql = Sql
-        Sql = TempSql & " Order By id_CuentaCtb , Nivel              "
+        Sql = Sql & " Order By id_CuentaCtb , Nivel              "
         Return Sql
     End Function
 
