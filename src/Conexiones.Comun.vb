@@ -414,13 +414,13 @@ Partial Public Module Conexiones
 
     '##### Excel #####
 
-    'Writes the visible columns and rows of the grid to a new workbook in the temp folder and opens
-    'it; returns the file.
     'The grid's visible columns in the order they are shown.
     Friend Function ColumnasVisibles(ByVal Grid As DataGridView) As List(Of DataGridViewColumn)
         Return Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
     End Function
 
+    'Writes the visible columns and rows of the grid to a new workbook in the temp folder and opens
+    'it; returns the file.
     Public Function Exporta_a_Excel(ByVal Grid As DataGridView) As String
         Dim Tabla As New DataTable
         Dim Columnas As List(Of DataGridViewColumn) = ColumnasVisibles(Grid)

@@ -77,7 +77,7 @@ Public Module Conexiones
         If Combo.Items.Count > 0 Then Combo.SelectedIndex = Math.Max(Combo.Items.IndexOf(Glb_Id_Empresa), 0)
     End Sub
 
-    'Colour of the side menu buttons, by product.
+    'Font of the grids (called where the side menu is coloured).
     Public Sub pubColorButtonsBackColorMenu()
         Glb_TipoLetraGrid = "Arial"
         Glb_TamLetraGrid = 8.25

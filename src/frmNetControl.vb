@@ -7,12 +7,12 @@ Public Class frmNetControl
         On Error GoTo siguiente
         Dim RutaTempo As String
         RutaTempo = "C:\NetVOficina\"
-        Dim monArbitrador As String = "C:\NetVOficina\Temporal.accdb"
+        Dim ArchivoTemporal As String = "C:\NetVOficina\Temporal.accdb"
         If Not System.IO.Directory.Exists(RutaTempo) Then
             Dim Carpeta As System.IO.DirectoryInfo = System.IO.Directory.CreateDirectory(RutaTempo)
         End If
 
-        If System.IO.File.Exists(monArbitrador) = True Then
+        If System.IO.File.Exists(ArchivoTemporal) = True Then
             Dim DeseaActualizar As MsgBoxResult = MsgBox("La Carpeta  'C:\NetVOficina\' ya contiene un archivo 'Temporal.Accdb', " + Chr(13) + "Deseas actualizar a la ultima version de base de datos Temporal ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Actualizar Base De Datos")
             If DeseaActualizar = MsgBoxResult.Yes Then
                 My.Computer.Network.DownloadFile( _
