@@ -79,6 +79,11 @@ Public Class ReportesTests
         Return Impreso().Select("id_cuentaCtb = '" & Cuenta & "'").Single()
     End Function
 
+    'What a formula of the report last opened in the viewer prints.
+    Private Shared Function Formula(ByVal Nombre As String) As String
+        Return Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields(Nombre).Value
+    End Function
+
     Private Shared Sub Elige(ByVal Combo As ComboBox, ByVal Valor As Object)
         If Not Combo.Items.Contains(Valor) Then Combo.Items.Add(Valor)
         Combo.SelectedItem = Valor
@@ -139,8 +144,7 @@ Public Class ReportesTests
         Dim Total As DataGridViewRow = F.Grid.Rows(F.Grid.Rows.Count - 1)
         Assert.That({Num(Total, "ColSaldoAnterior"), Num(Total, "ColDebeDelMes"), Num(Total, "ColMovimientoNeto")}, [Is].EqualTo({300D, 1200D, 1200D}))
         Evento(F, "BtnReporte_Click")
-        Dim Formulas = Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields
-        Assert.That({Formulas("SaldoAnterior").Value, Formulas("DebeDelMes").Value, Formulas("MovimientoNeto").Value}, [Is].EqualTo({"300.00", "1,200.00", "1,200.00"}))
+        Assert.That({Formula("SaldoAnterior"), Formula("DebeDelMes"), Formula("MovimientoNeto")}, [Is].EqualTo({"300.00", "1,200.00", "1,200.00"}))
         F.Close()
     End Sub
 
@@ -268,8 +272,7 @@ Public Class ReportesTests
     Public Sub LaBalanzaPorFechasConSucursalesTotalizaCadaCuentaUnaVez()
         Dim F = BalanzaPorFechas(#3/6/2033#, #3/31/2033#, "9701", True)
         Evento(F, "BtnReporte_Click")
-        Dim Formulas = Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields
-        Assert.That({Formulas("SaldoAnterior").Value, Formulas("DebeDelMes").Value, Formulas("SaldoDeudor").Value}, [Is].EqualTo({"1,300.00", "200.00", "1,500.00"}))
+        Assert.That({Formula("SaldoAnterior"), Formula("DebeDelMes"), Formula("SaldoDeudor")}, [Is].EqualTo({"1,300.00", "200.00", "1,500.00"}))
         F.Close()
     End Sub
 
@@ -417,7 +420,7 @@ Public Class ReportesTests
         F.TxtCuentaFinal.Text = "97"
         Evento(F, "BtnReporte_Click")
         Assert.That(Impreso().Rows.Cast(Of DataRow).Select(Function(r) Trim(r("id_cuentaCtb"))), Has.Member("9721").And.All.StartsWith("97"))
-        Assert.That(Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields("Periodo").Value, [Is].EqualTo("ABRIL Del 2033"))
+        Assert.That(Formula("Periodo"), [Is].EqualTo("ABRIL Del 2033"))
         F.Close()
     End Sub
 
@@ -439,8 +442,7 @@ Public Class ReportesTests
         Evento(F, "BtnReporte_Click")
         Assert.That(Impreso().Rows.Count, [Is].EqualTo(F.Grid.Rows.Count))
         Assert.That(Impreso("9721").ItemArray, [Is].EqualTo({"9721", "PROVEEDORES", "200.00", "0.00", "70.00", "70.00", "0.00", "270.00"}))
-        Dim Periodo = Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataDefinition.FormulaFields("Periodo")
-        Assert.That(Periodo.Value, [Is].EqualTo("Del 01/04/2033 al 30/04/2033"))
+        Assert.That(Formula("Periodo"), [Is].EqualTo("Del 01/04/2033 al 30/04/2033"))
         F.Close()
     End Sub
 
