@@ -96,7 +96,7 @@ Public Class FrmAnalisisAuxiliar
         FrmSelCuentaContable.ShowDialog()
         If Trim(NumCuentaContable) <> "" Then
             TxtCuentaInicial.Text = NumCuentaContable
-            TxtNombreCuentaInicial.Text = TraeNomCuentaCtb(Trim(CboSucursal.Text), Trim(TxtCuentaInicial.Text))
+            TxtNombreCuentaInicial.Text = TraeNomCuentaCtb(Trim(MdiPrincipal.CboEmpresas.Text), Trim(TxtCuentaInicial.Text))
         End If
     End Sub
 
@@ -237,6 +237,7 @@ Public Class FrmAnalisisAuxiliar
 
         Exit Sub
 L0:
+        If Dr IsNot Nothing Then Dr.Close()
         Dr = Nothing
         Me.Cursor = Cursors.Default
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGrid )")
@@ -250,6 +251,7 @@ L0:
     End Sub
 
     Private Sub VerPoliza()
+        If Grid.CurrentCell Is Nothing Then Exit Sub
         Dim NumPoliza As String = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPolizaDet").Value)
 
         If Grid.Rows.Count > 1 Then
@@ -271,6 +273,7 @@ L0:
     End Sub
 
     Private Sub DesactualizarPoliza()
+        If Grid.CurrentCell Is Nothing Then Exit Sub
         Dim NumPoliza As String = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColPolizaDet").Value)
         Dim FechaPoliza As String = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColFechaDet").Value)
         Dim Empresa As String = Trim(Grid.Rows(Grid.CurrentCell.RowIndex).Cells("ColEmpresa").Value)
@@ -355,8 +358,10 @@ L0:
         ' negative under Haber.
         If TotalNeto > 0 Then
             Grid.Rows(Grid.Rows.Count - 1).Cells("ColDebe").Value = FormatNumber(TotalNeto, 2)
+            Grid.Rows(Grid.Rows.Count - 1).Cells("ColHaber").Value = ""
         Else
             Grid.Rows(Grid.Rows.Count - 1).Cells("ColHaber").Value = FormatNumber(TotalNeto, 2)
+            Grid.Rows(Grid.Rows.Count - 1).Cells("ColDebe").Value = ""
         End If
         ' The TOTAL row is second to last, directly above the net row.
         Grid.Rows(Grid.Rows.Count - 2).Cells("ColDebe").Value = FormatNumber(DebeTotal, 2)

@@ -365,6 +365,49 @@ Public Class ReportesTests
         F.Close()
     End Sub
 
+    'The account picked in the selector is named from the company in use.
+    <Test>
+    Public Sub ElAnalisisAuxiliarNombraLaCuentaElegida()
+        Dim F As New FrmAnalisisAuxiliar
+        F.Show()
+        GastosTests.Atiende(Of FrmSelCuentaContable)(Sub(d)
+                                                          d.txtFiltro.Text = "9701.01"
+                                                          d.cmdRefrescar.PerformClick()
+                                                          d.cmdAceptar.PerformClick()
+                                                      End Sub)
+        F.BtnBuscaCuenta1.PerformClick()
+        Assert.That(F.TxtNombreCuentaInicial.Text, [Is].EqualTo("CAJA GENERAL"))
+        F.Close()
+    End Sub
+
+    'Before any query the grid is empty: Ver and Copiar do nothing.
+    <Test>
+    Public Sub ElAnalisisAuxiliarSinConsultaNoVeNiCopia()
+        Dim F As New FrmAnalisisAuxiliar
+        F.Show()
+        Evento(F, "Cmd_VerPoliza_Click")
+        Evento(F, "Cmd_CopiarPoliza_Click")
+        F.Close()
+    End Sub
+
+    'Unposting the month's only entry (keyed as the program keys it) leaves a net of zero, under Haber only.
+    <Test>
+    Public Sub ElAnalisisAuxiliarDesactualizaYRecalculaElNeto()
+        Postea("0120330110R97000001", #1/10/2033#, "9701.01", 40, 0, "9741.01", 0, 40)
+        Dim F As New FrmAnalisisAuxiliar
+        F.Show()
+        F.TxtCuentaInicial.Text = "9701.01"
+        F.CboEjercicioConsulta.Text = "2033"
+        F.CboMesConsulta.Text = "01"
+        F.RellenaGrid()
+        F.Grid.CurrentCell = F.Grid.Rows(0).Cells(0)
+        GastosTests.Atiende(Of frmCtbCopiarPoliza)(Sub(d) Evento(d, "CmdAceptar_Click"))
+        Evento(F, "Cmd_CopiarPoliza_Click")
+        Dim Neto = F.Grid.Rows(F.Grid.Rows.Count - 1)
+        Assert.That({Neto.Cells("ColDebe").Value, Neto.Cells("ColHaber").Value}, [Is].EqualTo({"", "0.00"}))
+        F.Close()
+    End Sub
+
     <Test>
     Public Sub ElAnalisisAuxiliarPorFechasListaLasPolizas()
         Dim F As New frmAnalisisAuxiliarFechas
