@@ -110,8 +110,9 @@ Public Class frmBalanzaComFechas
         ' Pads the typed upper account with nines and cuts it to 20 characters, so every
         ' subaccount under that prefix stays inside the range. For example, "1105" becomes
         ' "11059999999999999999" (4 characters plus 16 nines), and "110501" still sorts below it.
+        ' A pattern (with "%") gives no bound: the query matches it as typed.
         CtaFinalF = Trim(TxtCuentaFinal.Text)
-        If InStr(CtaFinalF, "%") = 0 Then CtaFinalF = Mid(CtaFinalF & "99999999999999999999", 1, 20)
+        If InStr(CtaFinalF, "%") = 0 Then CtaFinalF = Mid(CtaFinalF & "99999999999999999999", 1, 20) Else CtaFinalF = ""
 
         FechaAuxIni = AñoAux & "/" & Month(dpFechaIni.Value) & "/" & "01"
         ' The day before the start date, in the string format Pub_FechayHora_Str uses with option
@@ -191,7 +192,7 @@ Public Class frmBalanzaComFechas
 
         If Len(Trim(TxtCuentaFinal.Text)) > 0 Then
             If InStr(TxtCuentaFinal.Text, "%") > 0 Then
-                Sql += " And S.id_cuentactb Like ('" & Replace(Trim(CtaFinalF), "'", "''") & "')   "
+                Sql += " And S.id_cuentactb Like ('" & Replace(Trim(TxtCuentaFinal.Text), "'", "''") & "')   "
             Else
                 Sql += " And S.id_cuentactb <= '" & Replace(Trim(CtaFinalF), "'", "''") & "'       "
             End If
@@ -256,7 +257,7 @@ Public Class frmBalanzaComFechas
 
             If Len(Trim(TxtCuentaFinal.Text)) > 0 Then
                 If InStr(TxtCuentaFinal.Text, "%") > 0 Then
-                    Sql += " And S.id_cuentactb Like ('" & Replace(Trim(CtaFinalF), "'", "''") & "')   "
+                    Sql += " And S.id_cuentactb Like ('" & Replace(Trim(TxtCuentaFinal.Text), "'", "''") & "')   "
                 Else
                     Sql += " And S.id_cuentactb <= '" & Replace(Trim(CtaFinalF), "'", "''") & "'       "
                 End If
@@ -338,7 +339,7 @@ Public Class frmBalanzaComFechas
         Dim Rs As SqlClient.SqlDataReader = cmd.ExecuteReader
 
         'VALIDAMOS SI EL PERIODO CONSULTADO ES CORRECTO
-        If dpFechaFin.Value < dpFechaIni.Value Then
+        If dpFechaFin.Value.Date < dpFechaIni.Value.Date Then
             MsgBox("La fecha inicial es mayor a la fecha final, verifica periodo a consultar", vbCritical, "Periodo de Consulta Incorrecto")
             Rs.Close()
             Cursor = Cursors.Default
@@ -909,8 +910,8 @@ Public Class frmBalanzaComFechas
         Sql = Sql + " C.naturaleza,     "
         Sql = Sql + " C.Afectable,      "
 
-        CtaFinalFBalanza = Trim(TxtCuentaFinal.Text) + "99999999999999999999"
-        CtaFinalFBalanza = Mid(CtaFinalFBalanza, 1, 20)
+        CtaFinalFBalanza = Trim(TxtCuentaFinal.Text)
+        If InStr(CtaFinalFBalanza, "%") = 0 Then CtaFinalFBalanza = Mid(CtaFinalFBalanza & "99999999999999999999", 1, 20)
 
         Dim mes_val As Integer = Month(dpFechaIni.Value)
 
@@ -1105,7 +1106,7 @@ Public Class frmBalanzaComFechas
         GeneraBalanzaComprobacion = False
 
         'VALIDAMOS SI EL PERIODO CONSULTADO ES CORRECTO
-        If dpFechaIni.Value > dpFechaFin.Value Then
+        If dpFechaIni.Value.Date > dpFechaFin.Value.Date Then
             MsgBox("La Fecha Inicial es Mayor a la Fecha Final, Verifica Periodo a Consultar", MsgBoxStyle.Critical, "Periodo de Consulta Incorrecto")
             Rs.Close()
             Cursor = Cursors.Default

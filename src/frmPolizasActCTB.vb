@@ -56,14 +56,14 @@ Public Class frmPolizasActCTB
         Me.Close()
 
     End Sub
-    Private Function EstableceSql() As String
+    Private Function EstableceSql(Optional Detalle As Boolean = False) As String
         Dim s As String
 
         ParametrosSql.Clear()
 
-        ' A Boolean compared with 0 is True when the box is unchecked, so unchecked gives one row
-        ' per voucher line and checked gives one row per voucher with summed Debe and Haber.
-        If ChkResumen.Checked = 0 Then
+        ' A Boolean compared with 0 is True when the box is unchecked, so unchecked (or Detalle)
+        ' gives one row per voucher line and checked gives one row per voucher with summed Debe and Haber.
+        If ChkResumen.Checked = 0 Or Detalle Then
             s = ""
             s = s & " Select       P.Id_Empresa,      "
             s = s & " Pd.id_sucursal,    "
@@ -350,7 +350,7 @@ MError:
 
     ''' <summary>
     ''' This reads PolConcepto, PolReferencia, Renglon, id_cuentaCtb and Nombre, which only the
-    ''' detail query returns. It therefore expects ChkResumen to be unchecked. It has no error
+    ''' detail query returns, so it asks for that query whatever ChkResumen shows. It has no error
     ''' handler, so a failure reaches the click event.
     ''' </summary>
     Private Function GeneraReportePolizasAct() As Boolean
@@ -363,7 +363,7 @@ MError:
 
         Me.Cursor = Cursors.WaitCursor
 
-        Sql = EstableceSql()
+        Sql = EstableceSql(True)
 
         Barra.Value = 0
         Fila = 0

@@ -187,6 +187,9 @@ Public Class PolizasTests
                     [Is].EqualTo({Primera & ":991101", Primera & ":9941", Segunda & ":991101", Segunda & ":9941"}))
         Assert.That(Visor.Visor.ReportSource.DataDefinition.FormulaFields("EstatusPoliza").Text, [Does].Contain("Actualizada"))
         Visor.Close()
+        C(Of CheckBox)(F, "ChkResumen").Checked = True
+        Clic(F, "CmdReporte")
+        Assert.That(Application.OpenForms.OfType(Of FrmReporte)().Last().Visor.ReportSource.DataSource.Rows.Count, [Is].EqualTo(4))
         F.Close()
     End Sub
 

@@ -276,10 +276,21 @@ Public Class ReportesTests
         F.Close()
     End Sub
 
+    'A pattern in the account boxes keeps its matches, a summary account with its subaccounts' sums.
+    <Test>
+    Public Sub LaBalanzaPorFechasAceptaUnPatronDeCuentas()
+        Dim F = BalanzaPorFechas(#3/6/2033#, #3/31/2033#, "97%")
+        Assert.That(Num(Filas(F.Grid, "ColCuentaCtb", "9701").First(), "ColDebeDelMes"), [Is].EqualTo(200D))
+        F.Close()
+    End Sub
+
     <Test>
     Public Sub LaBalanzaPorFechasRechazaUnPeriodoAlReves()
         Dim F As New frmBalanzaComFechas
         F.Show()
+        ' The screen opens with today in both boxes: one day, not a reversed period.
+        Evento(F, "cmdRefrescar_Click")
+        Assert.That(Dialogos.Mensajes, Has.None.Contains("La fecha inicial es mayor"))
         F.dpFechaIni.Value = #3/31/2033#
         F.dpFechaFin.Value = #3/1/2033#
         Evento(F, "cmdRefrescar_Click")
