@@ -38,7 +38,7 @@ CREATE TABLE IF NOT EXISTS CuentasCtbSAT (
 );
 
 -- The first-level codes of the SAT's published list (level 0: the screens mark those rows as the top
--- level); the import screen, which opens only on a catalog that holds codes, replaces them with a full list.
+-- level); the import screen replaces them with a full list.
 INSERT INTO CuentasCtbSAT (cuenta, nivel, nombre) VALUES
 ('100', 0, 'Activo'), ('200', 0, 'Pasivo'), ('300', 0, 'Capital contable'), ('400', 0, 'Ingresos'),
 ('500', 0, 'Costos'), ('600', 0, 'Gastos'), ('700', 0, 'Resultado integral de financiamiento'),

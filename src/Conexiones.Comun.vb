@@ -298,9 +298,9 @@ Partial Public Module Conexiones
         End Try
     End Sub
 
-    'Empties the SAT grouping catalog before a new one is imported.
-    Public Sub EliminaCatalogoSatAnterior()
-        Dim Cmd As New SqlCommand("Delete From CuentasCtbSAT", Glb_cnnServer)
+    'Empties the SAT grouping catalog in the transaction that imports the new one.
+    Public Sub EliminaCatalogoSatAnterior(ByVal Transa As SqlTransaction)
+        Dim Cmd As New SqlCommand("Delete From CuentasCtbSAT", Glb_cnnServer, Transa)
         Cmd.ExecuteNonQuery()
     End Sub
 

@@ -249,9 +249,6 @@ Public Class frmImpCuentasCtbSAT
 
         If VOficina.NumeroCuentasCatalogoSAT() >= 1 Then
             If MsgBox("El Catalogo del SAT ya tiene Cuentas , deseas Remplazarlo ?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Remplazar Catalogo de Cuentas del SAT") <> MsgBoxResult.Yes Then Exit Sub
-            ' Runs when replacement is accepted, before the import confirmation below and before
-            ' the transaction begins, so it is not part of it.
-            EliminaCatalogoSatAnterior()
         End If
 
         If MsgBox("Desea Importar el Catalogo del SAT al Sistema Contable", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmar Cambios") = MsgBoxResult.Yes Then
@@ -259,9 +256,10 @@ Public Class frmImpCuentasCtbSAT
             Cursor = Cursors.WaitCursor
 
             InsertaCatalogoSATTodos = True
-            ' All inserts share this transaction. It must be committed or rolled back below, and
-            ' is cleared afterwards so it is not reused.
+            ' The old catalog's delete and all inserts share this transaction. It must be committed
+            ' or rolled back below, and is cleared afterwards so it is not reused.
             Transa = Glb_cnnServer.BeginTransaction
+            EliminaCatalogoSatAnterior(Transa)
             Fila = 0
             Do While Fila < Grid.Rows.Count
                 ' Trim strips the display indentation added while loading, so accounts and names

@@ -118,15 +118,12 @@ Err_RellenaGrid:
     Private Sub CmdImportarCuentas_Click(sender As Object, e As System.EventArgs) Handles CmdImportarCuentas.Click
         Dim RegresoValor As Integer
         RegresoValor = NumeroCuentasCatalogoSAT()
-        ' The import screen opens only when the catalogue already has at least one account and the
-        ' user agrees to replace it.
-        If RegresoValor >= 1 Then
-            If MsgBox("El Catalogo del SAT ya tiene Cuentas , deseas Remplazarlo ?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Remplazar Catalogo de Cuentas del SAT") = MsgBoxResult.Yes Then
-                frmImpCuentasCtbSAT.MdiParent = MdiPrincipal
-                frmImpCuentasCtbSAT.WindowState = FormWindowState.Maximized
-                frmImpCuentasCtbSAT.Show()
-                Me.Close()
-            End If
+        ' The import screen opens when the catalogue is empty, or when the user agrees to replace it.
+        If RegresoValor < 1 OrElse MsgBox("El Catalogo del SAT ya tiene Cuentas , deseas Remplazarlo ?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Remplazar Catalogo de Cuentas del SAT") = MsgBoxResult.Yes Then
+            frmImpCuentasCtbSAT.MdiParent = MdiPrincipal
+            frmImpCuentasCtbSAT.WindowState = FormWindowState.Maximized
+            frmImpCuentasCtbSAT.Show()
+            Me.Close()
         End If
     End Sub
 

@@ -344,11 +344,41 @@ Public Class CatalogosTests
             Assert.That(Valor("Select nombre From CuentasCtbSAT Where cuenta = '102'"), [Is].EqualTo("Bancos"))
             Assert.That(Valor("Select Count(*) From CuentasCtbSAT"), [Is].EqualTo(3))
         Finally
-            ConsultaAparte("Delete From CuentasCtbSAT")
-            For Each Fila As DataRow In Inicio.Rows
-                ConsultaAparte("Insert Into CuentasCtbSAT (cuenta, nivel, nombre) Values (@Cuenta, @Nivel, @Nombre)", "@Cuenta", Fila(0), "@Nivel", Fila(1), "@Nombre", Fila(2))
-            Next
+            ReponeCatalogoSat(Inicio)
         End Try
+    End Sub
+
+    'Puts back the SAT catalog rows read before a test.
+    Private Shared Sub ReponeCatalogoSat(ByVal Inicio As DataTable)
+        ConsultaAparte("Delete From CuentasCtbSAT")
+        For Each Fila As DataRow In Inicio.Rows
+            ConsultaAparte("Insert Into CuentasCtbSAT (cuenta, nivel, nombre) Values (@Cuenta, @Nivel, @Nombre)", "@Cuenta", Fila(0), "@Nivel", Fila(1), "@Nombre", Fila(2))
+        Next
+    End Sub
+
+    <Test>
+    Public Sub ConElCatalogoSatVacioSeAbreLaImportacion()
+        Dim Inicio As DataTable = ConsultaAparte("Select cuenta, nivel, nombre From CuentasCtbSAT")
+        Try
+            ConsultaAparte("Delete From CuentasCtbSAT")
+            Clic(Abrir("frmCatalogoCuentasSat"), "CmdImportarCuentas")
+            Assert.That(Principal.MdiChildren.Any(Function(h) h.Name = "frmImpCuentasCtbSAT"), [Is].True)
+        Finally
+            ReponeCatalogoSat(Inicio)
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub UnaImportacionSatQueFallaDejaElCatalogoAnterior()
+        Dim Antes = Valor("Select Count(*) From CuentasCtbSAT")
+        Dim F = Abrir("frmImpCuentasCtbSAT")
+        ' What loading a sheet that lists the code 100 twice leaves.
+        C(Of DataGridView)(F, "Grid").Rows.Add("0", "100", "Activo")
+        C(Of DataGridView)(F, "Grid").Rows.Add("0", "100", "Activo")
+        C(Of Button)(F, "CmdImportarCuentas").Enabled = True
+        Dialogos.Respuesta = MsgBoxResult.Yes
+        Clic(F, "CmdImportarCuentas")
+        Assert.That(Valor("Select Count(*) From CuentasCtbSAT"), [Is].EqualTo(Antes))
     End Sub
 
     'Lists the account 9T05 in the code-assignment screen with editing on, its row the current one.
