@@ -9,7 +9,7 @@ Public Class frmActualizarRFC
         Me.txtRFC.Text = ""
     End Sub
 
-    Private Sub cmdBuscaProv_Click() Handles cmdBuscaProvConsulta.Click
+    Private Sub cmdBuscaProv_Click()
         On Error Resume Next
         frmSelProveedor.ShowDialog()
         Me.txtCodProveedor.Text = Glb_Proveedor
@@ -86,6 +86,7 @@ ErrorTrap:
         Exit Function
 ErrorTrap:
         DatosProveedor = "NO LOCALIZADO"
+        If Not EXEX Is Nothing Then EXEX.Close()
         EXEX = Nothing
         MsgBox(Err.Description, MsgBoxStyle.Critical, "Error ( DatosProveedor )")
     End Function

@@ -116,8 +116,8 @@ L0:
             Do While RsConsulta.Read
                 ' These values are reset for every row, so a row whose amount is missing or not
                 ' numeric shows 0 instead of the previous row's value.
-                Xml = ""
-                Pdf = ""
+                Xml = If(File.Exists(RsConsulta!RutaXml), "Ver Xml", "")
+                Pdf = If(File.Exists(RsConsulta!RutaPdf), "Ver Pdf", "")
 
                 TotalXml = 0
                 SubTotalXml = 0
@@ -268,6 +268,7 @@ L0:
 
         Exit Sub
 L0:
+        If RsConsulta IsNot Nothing AndAlso Not RsConsulta.IsClosed Then RsConsulta.Close()
         RsConsulta = Nothing
 
         Me.Cursor = Cursors.Default
@@ -512,6 +513,7 @@ L0:
         Exit Function
 L0:
         If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+        If RsFactura IsNot Nothing AndAlso Not RsFactura.IsClosed Then RsFactura.Close()
         dr = Nothing
         GeneraReporteFacturaPDF = False
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( GeneraReporteFacturaPDF ) ")

@@ -26,8 +26,8 @@ Public Class frmCrearCatalogoXml
     End Sub
 
     Private Sub CboEmpresa_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboEmpresa.LostFocus
-        ' The RFC is taken from the shared value, not from the selected item.
-        txtRfc.Text = Glb_Rfc_Empresa
+        ' The RFC is that of the selected company.
+        txtRfc.Text = Trim(EscalarAparte("Select rfc From Empresas Where id_empresa = @Empresa", "@Empresa", Trim(CboEmpresa.Text)) & "")
     End Sub
 
 
@@ -162,6 +162,7 @@ Public Class frmCrearCatalogoXml
             Return True
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error ( CargarCuentasV13 )")
             Return False
         End Try
     End Function

@@ -95,6 +95,17 @@ Public Class ContaElectronicaTests
     End Sub
 
     <Test>
+    Public Sub ElCatalogoXmlTomaElRfcDeLaEmpresaElegida()
+        Sql("Insert Into Empresas (id_empresa, nombre, rfc) Values ('02', 'SEGUNDA EMPRESA', 'SEM020202AB2') On Conflict Do Nothing")
+        Dim F As New frmCrearCatalogoXml
+        F.Show()
+        F.CboEmpresa.Text = "02"
+        Evento(F, "CboEmpresa_LostFocus")
+        Assert.AreEqual("SEM020202AB2", F.txtRfc.Text)
+        F.Close()
+    End Sub
+
+    <Test>
     Public Sub LaBalanzaXmlDelMesSaleConUnaCtasPorCuenta()
         Sql("Delete From CuentasCtbSAT Where cuenta Like 'T9E%'")
         Sql("Insert Into CuentasCtbSAT (cuenta, nivel, nombre) Values ('T9E.01', 1, 'CAJA SAT'), ('T9E.02', 1, 'PROVEEDORES SAT')")
@@ -205,8 +216,8 @@ Public Class ContaElectronicaTests
         Next
     End Sub
 
-    'A double-click on a received invoice's Xml cell checks the file stored for it: no message while the
-    'file is there, its path reported once it is gone.
+    'A double-click on a received invoice's Xml cell checks the file stored for it: no red mark or message
+    'while the file is there, its path reported once it is gone.
     <Test>
     Public Sub ElXmlDeUnRecibidoSeBuscaEnSuRutaGuardada()
         IO.File.WriteAllText(IO.Path.Combine(Origen, "a.xml"), Cfdi(Uuid1, "101"))
@@ -217,6 +228,7 @@ Public Class ContaElectronicaTests
         C(Of TextBox)(F, "TxtFolioFiscal").Text = Uuid1
         Clic(F, "cmdRefrescar")
         Dim Xml As New DataGridViewCellEventArgs(C(Of DataGridView)(F, "Grid").Columns("ColXml").Index, 0)
+        Assert.AreNotEqual(Drawing.Color.Red, C(Of DataGridView)(F, "Grid").Rows(0).Cells(Xml.ColumnIndex).Style.BackColor)
         Dialogos.Mensajes.Clear()
         Evento(F, "Grid_CellContentDoubleClick", Xml)
         Assert.IsFalse(Hubo("no existe"), String.Join(" | ", Dialogos.Mensajes))

@@ -248,4 +248,21 @@ Public Class UtileriasTests
         Assert.That(Valor("Select Count(*) From DevolucionesIVA Where proveedor = '9902'"), [Is].EqualTo(0))
     End Sub
 
+    'The supplier search of the RFC update (opened from a refund) shows the picker once.
+    <Test>
+    Public Sub LaBusquedaDelProveedorDelRfcMuestraUnaVezLaLista()
+        Dim Sel As frmSelProveedor = Global.elraVia.My.MyProject.Forms.frmSelProveedor
+        Dim Veces As Integer
+        Dim Cancela As EventHandler = Sub()
+                                          If Sel.Visible Then Veces += 1 : Sel.BeginInvoke(New MethodInvoker(AddressOf Sel.cmdCancelar.PerformClick))
+                                      End Sub
+        AddHandler Sel.VisibleChanged, Cancela
+        Dim F As frmActualizarRFC = Global.elraVia.My.MyProject.Forms.frmActualizarRFC
+        F.Show()
+        Clic(F, "cmdBuscaProvConsulta")
+        RemoveHandler Sel.VisibleChanged, Cancela
+        F.Close()
+        Assert.That(Veces, [Is].EqualTo(1))
+    End Sub
+
 End Class
