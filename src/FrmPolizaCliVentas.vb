@@ -341,18 +341,18 @@ Err_Total_Poliza:
         Else
             Rs.Read()
         End If
+        ValidaCuenta = True
         If Trim(UCase(Rs("Afectable"))) = "NO" Then
             ValidaCuenta = False
         End If
 
-        If Trim(UCase(Rs("BAJA"))) = "NO" Then
+        If Trim(UCase(Rs("BAJA"))) <> "NO" Then
             ValidaCuenta = False
         End If
 
         Rs.Close()
         Rs = Nothing
 
-        ValidaCuenta = True
         Exit Function
 
 Err_ValidaCuenta:
@@ -399,8 +399,8 @@ Err_ValidaCuenta:
 
             Dim ArrResultado(4) As String
 
-            ' Saving is refused if any line's account name is 'NOEXISTE'.
-            If dtDetallePoliza.Compute("count(cuenta)", "NombreCta='NOEXISTE'") > 0 Then
+            ' Saving is refused if any line's account name is 'NO EXISTE'.
+            If dtDetallePoliza.Compute("count(cuenta)", "NombreCta='NO EXISTE'") > 0 Then
                 MsgBox("Imposible generar la Poliza cuando hay cuentas No Existentes, revice su informacion", MsgBoxStyle.Exclamation,
                     "Informacion Incorrecta")
                 Exit Sub

@@ -84,6 +84,17 @@ Public Class PolizasMovimientosTests
         Assert.That(Valor("Select poliza From FacturasDet Where id_empresa = '01' And movimiento = 990001"), [Is].EqualTo(Poliza))
     End Sub
 
+    'A sale whose article account is not in the catalog (NO EXISTE) generates no entry.
+    <Test>
+    Public Sub UnaVentaConUnaCuentaQueNoExisteNoGeneraPoliza()
+        Sql("Delete From CuentasCtb Where id_empresa = '01' And id_cuentactb = '9941'")
+        Movimiento("F", 990003, "FACTURA", False, #1/7/2032#)
+        Genera("FrmPolizaCliVentas", #1/7/2032#).Close()
+        Cuentas("9941", "VENTAS")
+        Assert.That(Hubo("cuentas No Existentes"), [Is].True)
+        Assert.That(Valor("Select poliza From Facturas Where id_empresa = '01' And movimiento = 990003") & "", [Is].Empty)
+    End Sub
+
     <Test>
     Public Sub LasEntradasDeAlmacenGeneranUnaPolizaCuadradaConLasCuentasDelArticulo()
         Movimiento("M", 990002, "ENTRADA", False, #1/6/2032#)
