@@ -84,6 +84,18 @@ Public Module Pantallas
         Return If(Tabla.Rows.Count = 0, Nothing, Tabla.Rows(0)(0))
     End Function
 
+    'Runs Accion on the dialog of type T once the screen shows it modally.
+    Public Sub Atiende(Of T As Form)(Accion As Action(Of T))
+        Dim Reloj As New Timer With {.Interval = 100}
+        AddHandler Reloj.Tick, Sub()
+                                   Dim Dialogo = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(d) d.Visible)
+                                   If Dialogo Is Nothing Then Exit Sub
+                                   Reloj.Dispose()
+                                   Accion(Dialogo)
+                               End Sub
+        Reloj.Start()
+    End Sub
+
     Public Function Hubo(Texto As String) As Boolean
         Return Dialogos.Mensajes.Any(Function(m) m.Contains(Texto))
     End Function

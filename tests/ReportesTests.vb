@@ -381,11 +381,11 @@ Public Class ReportesTests
     Public Sub ElAnalisisAuxiliarNombraLaCuentaElegida()
         Dim F As New FrmAnalisisAuxiliar
         F.Show()
-        GastosTests.Atiende(Of FrmSelCuentaContable)(Sub(d)
-                                                          d.txtFiltro.Text = "9701.01"
-                                                          d.cmdRefrescar.PerformClick()
-                                                          d.cmdAceptar.PerformClick()
-                                                      End Sub)
+        Atiende(Of FrmSelCuentaContable)(Sub(d)
+                                               d.txtFiltro.Text = "9701.01"
+                                               d.cmdRefrescar.PerformClick()
+                                               d.cmdAceptar.PerformClick()
+                                           End Sub)
         F.BtnBuscaCuenta1.PerformClick()
         Assert.That(F.TxtNombreCuentaInicial.Text, [Is].EqualTo("CAJA GENERAL"))
         F.Close()
@@ -412,7 +412,7 @@ Public Class ReportesTests
         F.CboMesConsulta.Text = "01"
         F.RellenaGrid()
         F.Grid.CurrentCell = F.Grid.Rows(0).Cells(0)
-        GastosTests.Atiende(Of frmCtbCopiarPoliza)(Sub(d) Evento(d, "CmdAceptar_Click"))
+        Atiende(Of frmCtbCopiarPoliza)(Sub(d) Evento(d, "CmdAceptar_Click"))
         Evento(F, "Cmd_CopiarPoliza_Click")
         Dim Neto = F.Grid.Rows(F.Grid.Rows.Count - 1)
         Assert.That({Neto.Cells("ColDebe").Value, Neto.Cells("ColHaber").Value}, [Is].EqualTo({"", "0.00"}))
